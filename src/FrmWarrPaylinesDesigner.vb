@@ -1,0 +1,4 @@
+Partial Class FrmWarrPaylines
+    Inherits System.Windows.Forms.Form
+
+End Class

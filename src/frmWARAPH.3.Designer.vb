@@ -1,0 +1,4 @@
+Partial Class frmWARAPH
+    Inherits System.Windows.Forms.Form
+
+End Class
