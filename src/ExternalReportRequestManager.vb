@@ -50,7 +50,7 @@ Public Class ExternalReportRequestManager
             Call TELTANORGlobal.RegisterTerminator(theReportForm)
             Call TELTANORGlobal.ShowProgress(TELTANORGlobal.ApplicationFriendlyName, "Launching Report..", 95, True, False, 0)
             ' Runs a message loop on this thread and returns only after the report form closes.
-            Application.Run(theReportForm)
+            Application.Run(CType(theReportForm, Form))
             Return True
         End If
 

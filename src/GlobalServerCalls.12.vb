@@ -6,7 +6,7 @@ Imports TELTANORSystem.Databases.GLDSYS
 Imports TELTANORSystem.TELTANORNetBase
 Imports TELTANORSystem.TELTANORNetBase.FileFormats.FormatManagement
 
-Partial Public Module GlobalServerCalls
+Partial Public NotInheritable Class GlobalServerCalls
 
 
 #Region "APPARTvD (AP_DETAIL)"
@@ -1004,4 +1004,4 @@ Partial Public Module GlobalServerCalls
     End Class
 
 
-End Module
+End Class

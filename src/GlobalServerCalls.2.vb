@@ -9,10 +9,6 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' These are used as the option codes of command 12. 03 and 04 are also compared with the reply
     ''' status.
     ''' </summary>
-    Private Const STR_01 As String = "01"
-    Private Const STR_02 As String = "02"
-    Private Const STR_03 As String = "03"
-    Private Const STR_04 As String = "04"
 
     'GetWarrantPAYPDFLists
     ''' <summary>

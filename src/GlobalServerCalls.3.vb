@@ -7,10 +7,6 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' These codes serve both as command options in requests and as reply status values ("03"
     ''' success, "04" error).
     ''' </summary>
-    Private Const STR_01 As String = "01"
-    Private Const STR_03 As String = "03"
-    Private Const STR_04 As String = "04"
-    Private Const STR_05 As String = "05"
 
 
 #Region "Get WROUTL Data"

@@ -6,10 +6,6 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' Codes used both when sending requests and when reading replies. As reply statuses, "03" is
     ''' success and "04" is failure.
     ''' </summary>
-    Const STR_01 As String = "01"
-    Const STR_02 As String = "02"
-    Const STR_03 As String = "03"
-    Const STR_04 As String = "04"
 
 #Region "WROUTL OPR"
     Public Shared Function UpdateWROUTL(ByRef SearchSocket As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy, ByVal parms As WROUTLUpdateParms) As Boolean

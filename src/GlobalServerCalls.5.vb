@@ -9,36 +9,6 @@ Imports TELTANORSystem.Databases
 Partial Public NotInheritable Class GlobalServerCalls
 
     ''' <summary>
-    ''' reqeust header pass 1
-    ''' </summary>
-    ''' <remarks></remarks>
-    Private Const STR_01 As String = "01"
-
-    ''' <summary>
-    ''' reqeust header pass 2
-    ''' </summary>
-    ''' <remarks></remarks>
-    Private Const STR_02 As String = "02"
-
-    ''' <summary>
-    ''' reqeust header pass 3
-    ''' </summary>
-    ''' <remarks></remarks>
-    Private Const STR_03 As String = "03"
-
-    ''' <summary>
-    ''' reqeust header pass 10
-    ''' </summary>
-    ''' <remarks></remarks>
-    Private Const STR_10 As String = "10"
-
-    ''' <summary>
-    ''' reqeust header option 04
-    ''' </summary>
-    ''' <remarks></remarks>
-    Private Const STR_04 As String = "04"
-
-    ''' <summary>
     ''' get the program options record (09.04).
     ''' </summary>
     Public Shared Function GetProgramOption(ByVal Dino As String, ByVal strProgramOpt As String) As TELTANORSystem.Databases.GLDSYS.PROGRAM_OPTION
@@ -210,7 +180,7 @@ Partial Public NotInheritable Class GlobalServerCalls
             ' A lookup that throws is swallowed and msg stays Nothing, so an unknown option number
             ' returns Nothing.
             Try
-                msg = _VendorHoldMsgInfo.ProgOptionMessages.Item(option_value)
+                msg = _VendorHoldMsgInfo.ProgOptionMessages(option_value)
             Catch ex As Exception
             End Try
             Return msg
@@ -255,7 +225,7 @@ Partial Public NotInheritable Class GlobalServerCalls
             Dim msg As String = Nothing
             ' A lookup that throws is swallowed and msg stays Nothing.
             Try
-                msg = _VendorHoldMsgInfo.ProgOptionMessages.Item(option_value)
+                msg = _VendorHoldMsgInfo.ProgOptionMessages(option_value)
             Catch ex As Exception
             End Try
             Return msg

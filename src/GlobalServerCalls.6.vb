@@ -12,12 +12,6 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' These two-character codes serve as reply status values (01 through 05) and also as command
     ''' and option codes in requests, so STR_10 and STR_06 appear on both sides.
     ''' </summary>
-    Private Const STR_01 As String = "01"
-    Private Const STR_02 As String = "02"
-    Private Const STR_03 As String = "03"
-    Private Const STR_10 As String = "10"
-    Private Const STR_04 As String = "04"
-    Private Const STR_05 As String = "05"
 
 
     Private Shared Sub ProcessSetupHRServer(ByVal sender As Object,

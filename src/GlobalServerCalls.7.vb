@@ -10,7 +10,6 @@ Partial Public NotInheritable Class GlobalServerCalls
 
 	'~ EVERYTHING BELOW THIS COMMENT ARE GLOBAL CALLS TO THE SERVERS TO POPULATE SELECTION LISTS
 
-	Const STR_01 As String = "01" : Const STR_02 As String = "02" : Const STR_03 As String = "03" : Const STR_10 As String = "10" : Const STR_04 As String = "04" : Const STR_05 As String = "05"
 	Public Shared Function GetPayScheduleCodes(ByRef HRSearchSocket As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy, ByVal FY As String) As PayScheduleCode()
 
 		If _IsProcessing Or _IsSearching Then ' From another call

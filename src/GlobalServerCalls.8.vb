@@ -21,10 +21,6 @@ Partial Public NotInheritable Class GlobalServerCalls
     '========================================================================
     ' Warrants Search and Update calls to the AS400 GLD/WARR
     '========================================================================
-    Private Const STR_01 As String = "01"
-    Private Const STR_02 As String = "02"
-    Private Const STR_03 As String = "03"
-    Private Const STR_04 As String = "04"
 
 #Region "GetM_ACCOUNT calls"
 

@@ -1,0 +1,148 @@
+Imports TELTANORSystem.TELTANORNetBase
+
+''' <summary>
+''' The main window: a tree of screens on the left, the selected screen's search panel on the right.
+''' Created before main runs, so the constructor touches no settings or sockets.
+''' </summary>
+Public Class frmMain
+    Implements ITerminator
+
+    Private ReadOnly _openers As New Dictionary(Of String, Action(Of LinkNode))(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly _openForms As New Dictionary(Of String, Form)(StringComparer.OrdinalIgnoreCase)
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>The tree node of the screen now selected.</summary>
+    Public ReadOnly Property SelectedNode As LinkNode
+        Get
+            Return TryCast(tvMain.SelectedNode, LinkNode)
+        End Get
+    End Property
+
+    ''' <summary>Shows a message in the status bar; Nothing clears it.</summary>
+    Public Sub DisplayStatus(ByVal msg As String)
+        tslStatus.Text = If(msg, "")
+        stsMain.Refresh()
+    End Sub
+
+    ''' <summary>Adds a screen's node to the tree with the code that opens it.</summary>
+    Private Sub AddScreen(ByVal name As String, ByVal description As String, ByVal opener As Action(Of LinkNode))
+        Dim node As New LinkNode(name, description)
+        node.ForeColor = SettingsTreeForeColor
+        If SettingsTreeBold Then node.NodeFont = New Font(tvMain.Font, FontStyle.Bold)
+        tvMain.Nodes.Add(node)
+        _openers(name) = opener
+    End Sub
+
+    Private Sub AddScreens()
+    End Sub
+
+    ''' <summary>Shows a search panel on the right, alone.</summary>
+    Private Sub ShowSearchPanel(ByVal ctrl As Control)
+        If pnlRight.Controls.Contains(ctrl) AndAlso pnlRight.Controls.Count = 1 Then Return
+        pnlRight.Controls.Clear()
+        ctrl.Dock = DockStyle.Fill
+        pnlRight.Controls.Add(ctrl)
+    End Sub
+
+    ''' <summary>Shows a node's form modeless, created once and brought to front when chosen again.</summary>
+    Private Sub ShowNodeForm(ByVal node As LinkNode, ByVal create As Func(Of Form))
+        Dim f As Form = Nothing
+        If Not _openForms.TryGetValue(node.Name, f) OrElse f.IsDisposed Then
+            f = create()
+            _openForms(node.Name) = f
+            f.Show()
+        End If
+        If f.WindowState = FormWindowState.Minimized Then f.WindowState = FormWindowState.Normal
+        f.BringToFront()
+        f.Activate()
+    End Sub
+
+    ''' <summary>Opens the screen of a node (or of a screen code).</summary>
+    Friend Sub OpenScreen(ByVal name As String)
+        For Each node As TreeNode In tvMain.Nodes
+            If String.Equals(node.Name, name, StringComparison.OrdinalIgnoreCase) Then
+                tvMain.SelectedNode = node
+                OpenNode(CType(node, LinkNode))
+                Return
+            End If
+        Next
+    End Sub
+
+    Private Sub OpenNode(ByVal node As LinkNode)
+        If node Is Nothing Then Return
+        Dim opener As Action(Of LinkNode) = Nothing
+        If _openers.TryGetValue(node.Name, opener) Then opener(node)
+    End Sub
+
+    Private Sub tvMain_NodeMouseClick(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles tvMain.NodeMouseClick
+        If __SingleClick AndAlso e.Button = MouseButtons.Left Then
+            tvMain.SelectedNode = e.Node
+            OpenNode(TryCast(e.Node, LinkNode))
+        End If
+    End Sub
+
+    Private Sub tvMain_NodeMouseDoubleClick(ByVal sender As Object, ByVal e As TreeNodeMouseClickEventArgs) Handles tvMain.NodeMouseDoubleClick
+        If Not __SingleClick Then OpenNode(TryCast(e.Node, LinkNode))
+    End Sub
+
+    Private Sub tvMain_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tvMain.KeyDown
+        If e.KeyCode = Keys.Enter Then OpenNode(SelectedNode)
+    End Sub
+
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Me.Text = TELTANORGlobal.ApplicationFriendlyName & " - " & TELTANORClass.UserName & " - " & TELTANORClass.UserDiNo & "/" & TELTANORClass.UserYear
+        tvMain.BackColor = SettingsTreeBackColor
+        tvMain.ForeColor = SettingsTreeForeColor
+        ApplyPanelColors()
+        Dim p() As String = Split(__frmMainLocSize, ",")
+        If p.Length = 4 AndAlso p.All(Function(x) IsNumeric(x)) Then
+            Me.StartPosition = FormStartPosition.Manual
+            Me.Bounds = New Rectangle(CInt(p(0)), CInt(p(1)), CInt(p(2)), CInt(p(3)))
+        End If
+        If IsNumeric(__frmMainSplitDist) Then splMain.SplitterDistance = CInt(__frmMainSplitDist)
+        AddScreens()
+        DisplayStatus("District " & TELTANORClass.UserDiNo & " year " & TELTANORClass.UserYear)
+    End Sub
+
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
+        If frmWait.Visible Then frmWait.Close()
+        If Not String.IsNullOrEmpty(__CommandlineStartMFName) Then OpenScreen(__CommandlineStartMFName)
+    End Sub
+
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+        If Me.WindowState = FormWindowState.Normal Then
+            __frmMainLocSize = Me.Left & "," & Me.Top & "," & Me.Width & "," & Me.Height
+        End If
+        __frmMainSplitDist = splMain.SplitterDistance.ToString
+        QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMainLocSize", __frmMainLocSize, "frmMainLocSize", False)
+        QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMainSplitDist", __frmMainSplitDist, "frmMainSplitDist", False)
+    End Sub
+
+    Private Sub ApplyPanelColors()
+        pnlRight.BackColor = frmSettings.BackColor1
+        pnlRight.BackColor2 = frmSettings.BackColor2
+        pnlRight.GradientMode = frmSettings.GradientMode
+    End Sub
+
+    ''' <summary>Opens the settings dialog, then keeps what it holds in the settings and repaints.</summary>
+    Private Sub mnuSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSettings.Click
+        Using dlg As New frmSettings
+            dlg.ShowDialog(Me)
+        End Using
+        QSSXDSProxy.AddSettingsUpdate("GENERAL", "GradientMode", frmSettings.GetGradientMode, "GradientMode", False)
+        QSSXDSProxy.AddSettingsUpdate("GENERAL", "BackColor1", frmSettings.GetColor1, "BackColor1", False)
+        QSSXDSProxy.AddSettingsUpdate("GENERAL", "BackColor2", frmSettings.GetColor2, "BackColor2", False)
+        ApplyPanelColors()
+    End Sub
+
+    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuAbout.Click
+        ShowAbout()
+    End Sub
+
+    Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
+        Me.Close()
+    End Sub
+End Class

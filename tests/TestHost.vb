@@ -1,0 +1,78 @@
+Imports System.IO
+Imports System.Globalization
+Imports System.Threading
+Imports TELTANORSystem.StandIn
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helpers: a fresh copy of the stand-in server's tables for each test, a culture fixed to en-US,
+''' a wait that pumps the message loop, a watcher that answers the program's message boxes, and the
+''' program's own start.
+''' </summary>
+Public Module TestHost
+    Public ReadOnly Messages As New List(Of String)
+    Public AnswerWith As DialogResult = DialogResult.OK
+    <ThreadStatic> Private _watcher As System.Windows.Forms.Timer
+
+    ''' <summary>Points the stand-in server at a fresh copy of its data and fixes the culture.</summary>
+    Public Function FreshServer() As Server
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Thread.CurrentThread.CurrentUICulture = New CultureInfo("en-US")
+        Dim source As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data")
+        Dim target As String = Path.Combine(Path.GetTempPath(), "norvator-tests", Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(target)
+        For Each f In Directory.GetFiles(source)
+            File.Copy(f, Path.Combine(target, Path.GetFileName(f)))
+        Next
+        Server.Current = New Server(target)
+        Messages.Clear()
+        AnswerWith = DialogResult.OK
+        WatchMessageBoxes()
+        Return Server.Current
+    End Function
+
+    ''' <summary>Runs the program's start (EntryPoint.main) with these arguments on a fresh main form,
+    ''' then runs whenShown once the main window is up and closes it.</summary>
+    Public Sub StartProgram(ByVal args() As String, Optional ByVal whenShown As Action(Of frmMain) = Nothing)
+        FreshServer()
+        Dim main As New frmMain
+        EntryPoint._mainForm = main
+        AddHandler main.Shown, Sub()
+                                   Try
+                                       If whenShown IsNot Nothing Then whenShown(main)
+                                   Finally
+                                       main.Close()
+                                   End Try
+                               End Sub
+        EntryPoint.main(args)
+    End Sub
+
+    ''' <summary>Pumps the message loop until test is true (or 20 seconds pass).</summary>
+    Public Function WaitFor(ByVal test As Func(Of Boolean), Optional ByVal seconds As Integer = 20) As Boolean
+        Dim until As Date = Now.AddSeconds(seconds)
+        Do Until test()
+            If Now > until Then Return False
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>Closes every message box the program shows, noting its text, with AnswerWith.</summary>
+    Public Sub WatchMessageBoxes()
+        If _watcher IsNot Nothing Then Return
+        _watcher = New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler _watcher.Tick, Sub()
+                                      For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                          If f.GetType().Name = "MessageBoxForm" Then
+                                              Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                              Messages.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
+                                              f.DialogResult = AnswerWith
+                                              f.Close()
+                                          End If
+                                      Next
+                                  End Sub
+        _watcher.Start()
+    End Sub
+End Module
