@@ -159,6 +159,11 @@ Public Class frmSettings
         _BackColor1 = BackColor1
         _BackColor2 = BackColor2
         _GradientMode = GradientMode
+        ' The stored gradient's button is shown checked.
+        rdoHorizontal.Checked = (_GradientMode = TELTANORSystem.GUI.Controls.LinearGradientMode.Horizontal)
+        rdoVertical.Checked = (_GradientMode = TELTANORSystem.GUI.Controls.LinearGradientMode.Vertical)
+        rdoForwardDiagonal.Checked = (_GradientMode = TELTANORSystem.GUI.Controls.LinearGradientMode.ForwardDiagonal)
+        rdoBackwardDiagonal.Checked = (_GradientMode = TELTANORSystem.GUI.Controls.LinearGradientMode.BackwardDiagonal)
         Call DisplayColors()
 
     End Sub

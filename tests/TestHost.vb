@@ -14,6 +14,12 @@ Public Module TestHost
     Public ReadOnly Messages As New List(Of String)
     Public AnswerWith As DialogResult = DialogResult.OK
     <ThreadStatic> Private _watcher As System.Windows.Forms.Timer
+    Private ReadOnly _pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+
+    ''' <summary>Runs action on the next form of type T that is shown (e.g. a modal dialog).</summary>
+    Public Sub WhenOpen(Of T As Form)(ByVal action As Action(Of T))
+        _pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
+    End Sub
 
     ''' <summary>Points the stand-in server at a fresh copy of its data and fixes the culture.</summary>
     Public Function FreshServer() As Server
@@ -27,6 +33,7 @@ Public Module TestHost
         Next
         Server.Current = New Server(target)
         Messages.Clear()
+        _pending.Clear()
         AnswerWith = DialogResult.OK
         WatchMessageBoxes()
         Return Server.Current
@@ -65,7 +72,11 @@ Public Module TestHost
         _watcher = New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler _watcher.Tick, Sub()
                                       For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                          If f.GetType().Name = "MessageBoxForm" Then
+                                          Dim p = _pending.FirstOrDefault(Function(x) x.Key Is f.GetType())
+                                          If p.Key IsNot Nothing AndAlso f.Visible Then
+                                              _pending.Remove(p)
+                                              p.Value.Invoke(f)
+                                          ElseIf f.GetType().Name = "MessageBoxForm" Then
                                               Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                               Messages.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
                                               f.DialogResult = AnswerWith
