@@ -21,6 +21,9 @@ Partial Class frmMain
         Me.mnuFile = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuTools = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSearchMenu = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuSearch = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuClear = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuSettings = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem
@@ -38,7 +41,7 @@ Partial Class frmMain
         '
         'mnuMain
         '
-        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuTools, Me.mnuHelp})
+        Me.mnuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuSearchMenu, Me.mnuTools, Me.mnuHelp})
         Me.mnuMain.Name = "mnuMain"
         '
         Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuExit})
@@ -46,6 +49,14 @@ Partial Class frmMain
         Me.mnuFile.Text = "&File"
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "E&xit"
+        Me.mnuSearchMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSearch, Me.mnuClear})
+        Me.mnuSearchMenu.Name = "mnuSearchMenu"
+        Me.mnuSearchMenu.Text = "&Search"
+        Me.mnuSearch.Name = "mnuSearch"
+        Me.mnuSearch.ShortcutKeys = System.Windows.Forms.Keys.F5
+        Me.mnuSearch.Text = "&Search"
+        Me.mnuClear.Name = "mnuClear"
+        Me.mnuClear.Text = "&Clear"
         Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSettings})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
@@ -110,6 +121,9 @@ Partial Class frmMain
     Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSearchMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClear As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem

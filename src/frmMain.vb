@@ -37,6 +37,49 @@ Public Class frmMain
     End Sub
 
     Private Sub AddScreens()
+        AddScreen("WARAPC", "AP Warrants", Sub(n) ShowSearchPanel(CtrlWarrantSearch))
+        AddScreen("WARUCA", "AP Warrant Uncancel", Sub(n) ShowSearchPanel(CtrlWarrantUncancelSearch))
+    End Sub
+
+    Private WithEvents _ctrlWarrantSearch As ucWarrantSearch
+    ''' <summary>The AP warrant search panel (WARAPC).</summary>
+    Friend ReadOnly Property CtrlWarrantSearch As ucWarrantSearch
+        Get
+            If _ctrlWarrantSearch Is Nothing OrElse _ctrlWarrantSearch.IsDisposed Then _ctrlWarrantSearch = New ucWarrantSearch
+            Return _ctrlWarrantSearch
+        End Get
+    End Property
+
+    Private WithEvents _ctrlWarrantUncancelSearch As ucWarrantUncancelSearch
+    ''' <summary>The AP warrant uncancel search panel (WARUCA).</summary>
+    Friend ReadOnly Property CtrlWarrantUncancelSearch As ucWarrantUncancelSearch
+        Get
+            If _ctrlWarrantUncancelSearch Is Nothing OrElse _ctrlWarrantUncancelSearch.IsDisposed Then _ctrlWarrantUncancelSearch = New ucWarrantUncancelSearch
+            Return _ctrlWarrantUncancelSearch
+        End Get
+    End Property
+
+    Private Sub SearchRangeTooWide(ByVal count As Integer) Handles _ctrlWarrantSearch.SearchRangeTooWide, _ctrlWarrantUncancelSearch.SearchRangeTooWide
+        DisplayStatus("The warrant number range spans " & count & " warrants; search 100 or fewer at a time")
+    End Sub
+
+    ''' <summary>The search panel shown on the right, if any.</summary>
+    Private ReadOnly Property CurrentSearchPanel As Control
+        Get
+            Return If(pnlRight.Controls.Count = 1, pnlRight.Controls(0), Nothing)
+        End Get
+    End Property
+
+    ''' <summary>Runs the search of the panel shown.</summary>
+    Private Sub mnuSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSearch.Click
+        Dim panel As Control = CurrentSearchPanel
+        If TypeOf panel Is ucWarrantUncancelSearch Then CType(panel, ucWarrantUncancelSearch).PerformSearch()
+    End Sub
+
+    ''' <summary>Clears the criteria and results of the panel shown.</summary>
+    Private Sub mnuClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuClear.Click
+        Dim panel As Control = CurrentSearchPanel
+        If TypeOf panel Is ucWarrantUncancelSearch Then CType(panel, ucWarrantUncancelSearch).ClearAll()
     End Sub
 
     ''' <summary>Shows a search panel on the right, alone.</summary>
@@ -119,6 +162,7 @@ Public Class frmMain
         __frmMainSplitDist = splMain.SplitterDistance.ToString
         QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMainLocSize", __frmMainLocSize, "frmMainLocSize", False)
         QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMainSplitDist", __frmMainSplitDist, "frmMainSplitDist", False)
+        WarrantPresets.DefaultWarrantPresets.SavePresets()
     End Sub
 
     Private Sub ApplyPanelColors()

@@ -1,5 +1,7 @@
 Imports TELTANORSystem.TELTANORNetBase
 Imports TELTANORSystem.Databases
+Imports TELTANORSystem.GUI.Controls
+Imports TELTANORSystem.ConstantsAndStructures
 
 ''' <summary>
 ''' Program-wide values and helpers. A class of Shared members (imported project-wide) rather than a
@@ -146,5 +148,197 @@ Public NotInheritable Class modGlobal
         If _GLDSYSDistrictDictionary IsNot Nothing Then _GLDSYSDistrictDictionary(dist & fy) = result
         Return result
     End Function
+
+    ''' <summary>A date as MM/dd/yyyy; the zero date as "".</summary>
+    Public Shared Function GetDateInStandardTELTANORFomat(ByVal d As Date) As String
+        If isZeroDate(d) Then Return ""
+        Return d.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>The two-digit fiscal year of a date: July to June, named by the year it ends.</summary>
+    Public Shared Function GetFiscalYear(ByVal d As Date) As String
+        Return (If(d.Month >= 7, d.Year + 1, d.Year) Mod 100).ToString("00")
+    End Function
+
+    ''' <summary>Whether the date falls in the fiscal year (two or four digits).</summary>
+    Public Shared Function IsDateInFiscalYear(ByVal fy As String, ByVal d As Date) As Boolean
+        Return Not isZeroDate(d) AndAlso getFullYear(fy) = getFullYear(GetFiscalYear(d))
+    End Function
+
+    Public Shared Function FormatNumericString(ByVal value As Double, ByVal fmt As String) As String
+        Return value.ToString(fmt, Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>A whole number right-justified and zero-filled to length; other text unchanged.</summary>
+    Public Shared Function GetFormattedNumericValue(ByVal text As String, ByVal decimals As Integer, ByVal length As Integer) As String
+        Dim d As Decimal
+        If Not Decimal.TryParse(Trim(text), Globalization.NumberStyles.Number, Globalization.CultureInfo.InvariantCulture, d) Then Return text
+        Return Math.Round(d, decimals).ToString(If(decimals > 0, "0." & New String("0"c, decimals), "0"), Globalization.CultureInfo.InvariantCulture).PadLeft(length, "0"c)
+    End Function
+
+    ''' <summary>The name of a district in the logon year.</summary>
+    Public Shared Function GetDistrictName(ByVal dist As String) As String
+        Dim d As GLDSYS.DISTRICT = DistrictRecords.GLDistrictRecord(GetFixedLengthString(Trim(dist), 2, "0"c, False), UserYear)
+        Return If(d.Name, "").Trim
+    End Function
+
+    ''' <summary>The logon district as "NN - Name".</summary>
+    Public Shared Function GetDistrictString() As String
+        Return DistrictRecords.DisplayDistrict(UserDiNo, UserYear)
+    End Function
+
+#Region " Combo boxes "
+
+    ''' <summary>Fills a combo with the districts of the logon year (tag: district number).</summary>
+    Public Shared Sub LoadDistrictDropdown(ByVal cmb As TELTANORComboBox, Optional ByVal includeBlank As Boolean = True, Optional ByVal enforceChgDis As Boolean = False,
+                                           Optional ByVal blankTag As String = "  ", Optional ByVal unused As Boolean = False, Optional ByVal selectBlank As Boolean = False)
+        cmb.Items.Clear()
+        If includeBlank Then cmb.AddItem("", blankTag)
+        For Each row As DataRowView In DistrictRecords.DistrictDropdown(UserYear, False, enforceChgDis).DefaultView
+            cmb.AddItem(CStr(row("Display")), CStr(row("No")))
+        Next
+        If selectBlank AndAlso includeBlank Then
+            SelectItemByTag(cmb, blankTag)
+        Else
+            SelectItemByTag(cmb, GetFixedLengthString(Trim(UserDiNo), 2, "0"c, False))
+        End If
+    End Sub
+
+    Private Shared Function ItemTag(ByVal item As Object) As String
+        Dim li = TryCast(item, ListItem)
+        Return If(li Is Nothing, Convert.ToString(item), Convert.ToString(li.Tag))
+    End Function
+
+    ''' <summary>Selects the item whose tag or text is s (or whose text starts with "s - "); else defaultIndex.</summary>
+    Public Shared Sub SelectItemByString(ByVal cmb As ComboBox, ByVal s As String, ByVal b1 As Boolean, ByVal b2 As Boolean, ByVal defaultIndex As Integer)
+        s = If(s, "")
+        For i As Integer = 0 To cmb.Items.Count - 1
+            Dim text As String = cmb.Items(i).ToString
+            If ItemTag(cmb.Items(i)) = s OrElse text = s OrElse (s.Trim <> "" AndAlso text.StartsWith(s.Trim & " - ")) Then
+                cmb.SelectedIndex = i
+                Return
+            End If
+        Next
+        If defaultIndex < cmb.Items.Count Then cmb.SelectedIndex = defaultIndex
+    End Sub
+
+    Public Shared Sub SelectItemByTag(ByVal cmb As ComboBox, ByVal tag As String)
+        For i As Integer = 0 To cmb.Items.Count - 1
+            If ItemTag(cmb.Items(i)) = tag Then
+                cmb.SelectedIndex = i
+                Return
+            End If
+        Next
+    End Sub
+
+    Public Shared Function GetSelectedListItemTag(ByVal cmb As ComboBox) As Object
+        If cmb.SelectedIndex < 0 Then Return ""
+        Dim li = TryCast(cmb.SelectedItem, ListItem)
+        Return If(li Is Nothing, cmb.SelectedItem, li.Tag)
+    End Function
+
+    Public Shared Function GetSelectedListItemTagString(ByVal cmb As ComboBox) As String
+        Return Convert.ToString(GetSelectedListItemTag(cmb))
+    End Function
+
+    ''' <summary>Widens the drop-down list to its widest item.</summary>
+    Public Shared Sub SetDroppedWidth(ByVal cmb As ComboBox, ByVal b As Object, ByVal other As Object)
+        Dim widest As Integer = cmb.Width
+        For Each item In cmb.Items
+            widest = Math.Max(widest, TextRenderer.MeasureText(item.ToString, cmb.Font).Width + 20)
+        Next
+        cmb.DropDownWidth = widest
+    End Sub
+
+#End Region
+
+#Region " Forms and grids "
+
+    Private Shared Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each child In AllControls(c)
+                Yield child
+            Next
+        Next
+    End Function
+
+    Public Shared Sub ChangeDatePickerStyle(ByVal f As Control, ByVal style As TELTANOREnumerations.TELTANORDatePickerStyle)
+        For Each dp In AllControls(f).OfType(Of TELTANORDateTimePicker2)()
+            dp.Style = style
+        Next
+    End Sub
+
+    Public Shared Sub ClearDatesOnForm(ByVal f As Control)
+        For Each dp In AllControls(f).OfType(Of TELTANORDateTimePicker2)()
+            dp.ClearDate()
+        Next
+    End Sub
+
+    Public Shared Sub SetupGridColumnHeaders(ByVal grid As DataGridView)
+        grid.EnableHeadersVisualStyles = False
+        grid.ColumnHeadersDefaultCellStyle.Font = New Font(grid.Font, FontStyle.Bold)
+    End Sub
+
+    ''' <summary>Configures an account box with the district's account-class layout.</summary>
+    Public Shared Sub SetUpAccountClass(ByVal acct As TELTANORAccountClass, ByVal dist As GLDSYS.DISTRICT, ByVal allowLookUp As Boolean)
+        acct.ClearAcctInfo()
+        acct.FldCount = dist.AcNoFields
+        For j As Integer = 0 To dist.AcNoFields - 1
+            acct.FldLen(j) = dist.AcFieldLen(j)
+            If Trim(dist.AcFieldDelim(j)) <> "" Then acct.FldDelimiter(j) = CChar(dist.AcFieldDelim(j))
+            acct.FldNumeric(j) = UCase(dist.AcFieldType(j)) <> "A"
+        Next
+        acct.AllowLookUp = allowLookUp
+        acct.Setup()
+    End Sub
+
+    ''' <summary>A form's place and size as "left,top,width,height".</summary>
+    Public Shared Sub SaveFormLocSize(ByVal f As Form, ByRef locSize As String)
+        If f.WindowState = FormWindowState.Normal Then locSize = f.Left & "," & f.Top & "," & f.Width & "," & f.Height
+    End Sub
+
+    ''' <summary>Puts a form back where locSize says; withSize also restores its size.</summary>
+    Public Shared Sub SetupFormLocSize(ByVal f As Form, ByVal locSize As String, Optional ByVal withSize As Boolean = True)
+        Dim p() As String = Split(If(locSize, ""), ",")
+        If p.Length <> 4 OrElse Not p.All(Function(x) IsNumeric(x)) Then Return
+        f.StartPosition = FormStartPosition.Manual
+        f.Location = New Point(CInt(p(0)), CInt(p(1)))
+        If withSize Then f.Size = New Size(CInt(p(2)), CInt(p(3)))
+    End Sub
+
+    Private Shared Function ColumnWidths(ByVal grid As DataGridView) As String
+        Return String.Join(",", grid.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Width.ToString))
+    End Function
+
+    Private Shared Sub ApplyColumnWidths(ByVal grid As DataGridView, ByVal widths As String)
+        Dim w() As String = Split(If(widths, ""), ",")
+        For i As Integer = 0 To Math.Min(w.Length, grid.Columns.Count) - 1
+            If IsNumeric(w(i)) AndAlso CInt(w(i)) > 0 Then grid.Columns(i).Width = CInt(w(i))
+        Next
+    End Sub
+
+    ''' <summary>Keeps a form's column widths and place in the layout strings.</summary>
+    Public Shared Sub SaveColumnWidthsLocSize(ByVal f As Form, ByVal grid As DataGridView, ByRef colWidths As String, ByRef locSize As String,
+                                              Optional ByVal grid2 As DataGridView = Nothing, Optional ByRef colWidths2 As String = "")
+        If grid IsNot Nothing Then colWidths = ColumnWidths(grid)
+        If grid2 IsNot Nothing Then colWidths2 = ColumnWidths(grid2)
+        SaveFormLocSize(f, locSize)
+    End Sub
+
+    ''' <summary>Restores a form's column widths and place from the layout strings.</summary>
+    Public Shared Sub SetupColumnsLocSize(ByVal f As Form, ByVal grid As DataGridView, ByVal colWidths As String, ByVal locSize As String,
+                                          Optional ByVal grid2 As DataGridView = Nothing, Optional ByVal colWidths2 As String = "")
+        If grid IsNot Nothing Then ApplyColumnWidths(grid, colWidths)
+        If grid2 IsNot Nothing Then ApplyColumnWidths(grid2, colWidths2)
+        SetupFormLocSize(f, locSize, True)
+    End Sub
+
+    ''' <summary>Prints the screen (printing is a device: the form is drawn into an image file).</summary>
+    Public Shared Sub PrintForm(ByVal f As Form)
+        TELTANORFormPrinter.PrintForm(f, True, True)
+    End Sub
+
+#End Region
 
 End Class

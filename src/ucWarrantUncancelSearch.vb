@@ -18,6 +18,7 @@ Public Class ucWarrantUncancelSearch
     Private _currDist As String = QSSsystem.qssnetbase.qssclass.UserDiNo
     Private _currFY As String = QSSsystem.qssnetbase.qssclass.UserYear
     Private ReadOnly _currPresets As WARUCAPresets = DefaultWarrantPresets.WARUCA
+    Private ReadOnly _searchStatus As String = "C"
     Private _currWarrant As WarrantRecord
     Private _frmWARUCA As frmWARUCA
     Private _selectBlank As Boolean
@@ -36,6 +37,13 @@ Public Class ucWarrantUncancelSearch
         Me.Dock = DockStyle.Fill
 
         PerformStartupChores()
+    End Sub
+
+    ''' <summary>For a search panel of the same criteria and grid: its own presets and status searched.</summary>
+    Protected Sub New(ByVal presets As WARUCAPresets, ByVal searchStatus As String)
+        Me.New()
+        _currPresets = presets
+        _searchStatus = searchStatus
     End Sub
 #End Region
 
@@ -90,7 +98,7 @@ Public Class ucWarrantUncancelSearch
 #Region "Private procedures"
 
 
-    Private Sub ShowSelectedWarrant()
+    Protected Overridable Sub ShowSelectedWarrant()
         Try
             ' If there is no current row, or its Tag is not a WarrantRecord, the method ends
             ' without a message.
@@ -267,7 +275,7 @@ Public Class ucWarrantUncancelSearch
                 ' spaces.
                 If Not IsNumeric(.WarrantTo) Then .warrantto = .warrantfrom
                 If isZeroDate(.DateTo) Then .DateTo = .DateFrom
-                .Status = "C"
+                .Status = _searchStatus
                 .ssn_empid = "0"
                 .HandWarrantFlag = " "
                 'Validate search range

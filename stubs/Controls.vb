@@ -1,6 +1,10 @@
 ' Stand-in for the vendor framework's WinForms controls (TELTANORSystem.GUI.Controls): thin subclasses
-' of the WinForms controls with the extra members the program sets or calls.
+' of the WinForms controls with the extra members the program calls. Designer-only settings are in
+' ControlSettings.vb.
 Imports System.Drawing.Drawing2D
+Imports System.Globalization
+Imports System.IO
+Imports TELTANORSystem.ConstantsAndStructures
 
 Namespace TELTANORSystem.GUI.Controls
 
@@ -17,7 +21,7 @@ Namespace TELTANORSystem.GUI.Controls
         NorthEastAndSouthWest
     End Enum
 
-    ''' <summary>A panel painted with a gradient from BackColor to BackColor2 and a rounded border.</summary>
+    ''' <summary>A panel painted with a gradient from BackColor to BackColor2, with a border.</summary>
     Public Class TELTANORPanel
         Inherits Panel
         Private _backColor2 As Color = Color.White
@@ -73,21 +77,657 @@ Namespace TELTANORSystem.GUI.Controls
         Public Property WillDrawBorder As Boolean
     End Class
 
-End Namespace
-
-Namespace TELTANORSystem
-    Public Class DataEntryManager
-        Public Enum DataEntryEditEnforcementType
-            NoChecking
-            Warning
-            HardError
-        End Enum
+    ''' <summary>The framework's older text box name; TELTANORTextBox is one.</summary>
+    Public Class QSSTextBox
+        Inherits TextBox
     End Class
-End Namespace
 
-Namespace TELTANORSystem.GUI.Controls
-    Public Class TELTANORDateTimePicker2
+    ''' <summary>A text box that can be made read-only with Editable.</summary>
+    Partial Public Class TELTANORTextBox
+        Inherits QSSTextBox
+        Public Property Editable As Boolean
+            Get
+                Return Not Me.ReadOnly
+            End Get
+            Set(ByVal value As Boolean)
+                Me.ReadOnly = Not value
+            End Set
+        End Property
+    End Class
+
+    Public Class TELTANORCheckBox
+        Inherits CheckBox
+        Public Property Editable As Boolean
+            Get
+                Return AutoCheck
+            End Get
+            Set(ByVal value As Boolean)
+                AutoCheck = value
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>An entry of a combo box: shown text and a tag.</summary>
+    Public Class ListItem
+        Public Property Text As String
+        Public Property Tag As Object
+        Public Sub New(ByVal text As String, ByVal tag As Object)
+            Me.Text = text
+            Me.Tag = tag
+        End Sub
+        Public Overrides Function ToString() As String
+            Return Text
+        End Function
+    End Class
+
+    ''' <summary>A combo box whose items carry a tag; Editable False locks it.</summary>
+    Partial Public Class TELTANORComboBox
+        Inherits ComboBox
+        Public Sub AddItem(ByVal text As String, ByVal tag As Object)
+            Items.Add(New ListItem(text, tag))
+        End Sub
+        Public Sub Clear()
+            Items.Clear()
+            Text = ""
+        End Sub
+        Public ReadOnly Property ListItemTag(ByVal index As Integer) As Object
+            Get
+                If index < 0 OrElse index >= Items.Count Then Return Nothing
+                Dim li = TryCast(Items(index), ListItem)
+                Return If(li Is Nothing, Items(index), li.Tag)
+            End Get
+        End Property
+        Public Property Editable As Boolean
+            Get
+                Return Enabled
+            End Get
+            Set(ByVal value As Boolean)
+                Enabled = value
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>Shared date reading for the date controls: MM/dd/yyyy and the usual short forms.</summary>
+    Friend Module DateText
+        Private ReadOnly Formats() As String = {"MM/dd/yyyy", "M/d/yyyy", "MMddyyyy", "MM/dd/yy", "M/d/yy", "MMddyy", "yyyyMMdd", "yyyy-MM-dd"}
+        Public Function TryRead(ByVal s As String, ByRef d As Date) As Boolean
+            s = If(s, "").Trim.Replace("_", "").Trim
+            If s = "" OrElse s.Replace("/", "").Trim = "" Then Return False
+            Return Date.TryParseExact(s, Formats, CultureInfo.InvariantCulture, DateTimeStyles.None, d)
+        End Function
+        Public Function Show(ByVal d As Date) As String
+            If d.Year <= 1900 Then Return ""
+            Return d.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture)
+        End Function
+    End Module
+
+    ''' <summary>A date box: the date typed (MM/dd/yyyy), or the zero date when it is blank.</summary>
+    Partial Public Class TELTANORDateTimePicker2
         Inherits UserControl
-        Public Shared ReadOnly ZERO_DATE As Date = TELTANORSystem.Databases.RecordCodec.ZERO_DATE
+        Public Shared ReadOnly ZERO_DATE As Date = Databases.RecordCodec.ZERO_DATE
+        Public ReadOnly MaskedTB As New MaskedTextBox With {.Dock = DockStyle.Fill}
+        Private _value As Date = ZERO_DATE
+        Public Event ValueChanged As EventHandler
+        Public Property Style As TELTANOREnumerations.TELTANORDatePickerStyle
+        Public Property CustomFormat As String = "MM/dd/yyyy"
+        Public Property Format As DateTimePickerFormat = DateTimePickerFormat.Custom
+
+        Public Sub New()
+            Controls.Add(MaskedTB)
+            Height = MaskedTB.Height
+            AddHandler MaskedTB.Validated, Sub() Value = DateOnScreen
+        End Sub
+
+        ''' <summary>The date as typed now; the zero date when blank or not a date.</summary>
+        Public Property DateOnScreen As Date
+            Get
+                Dim d As Date
+                If DateText.TryRead(MaskedTB.Text, d) Then Return d
+                Return ZERO_DATE
+            End Get
+            Set(ByVal value As Date)
+                MaskedTB.Text = DateText.Show(value)
+            End Set
+        End Property
+
+        Public ReadOnly Property ValueOnScreen As String
+            Get
+                Return MaskedTB.Text.Trim
+            End Get
+        End Property
+
+        Public Property Value As Date
+            Get
+                Return _value
+            End Get
+            Set(ByVal v As Date)
+                Dim changed As Boolean = v <> _value
+                _value = v
+                If DateOnScreen <> v Then MaskedTB.Text = DateText.Show(v)
+                If changed Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Overrides Property Text As String
+            Get
+                Return MaskedTB.Text
+            End Get
+            Set(ByVal v As String)
+                MaskedTB.Text = v
+            End Set
+        End Property
+
+        Public Sub ClearDate()
+            MaskedTB.Text = ""
+            _value = ZERO_DATE
+        End Sub
+
+        Public Property Editable As Boolean
+            Get
+                Return Not MaskedTB.ReadOnly
+            End Get
+            Set(ByVal v As Boolean)
+                MaskedTB.ReadOnly = Not v
+            End Set
+        End Property
+
+        Public Function IsDateExpressionParsable(ByVal s As String) As Boolean
+            Dim d As Date
+            Return DateText.TryRead(s, d)
+        End Function
+
+        ''' <summary>Reads s into value when it is a date; returns whether it was.</summary>
+        Public Shared Function ValidateAndFormatDateString(ByVal s As String, ByRef value As Date, ByVal fmt As String) As Boolean
+            Dim d As Date
+            If Not DateText.TryRead(s, d) Then Return False
+            value = d
+            Return True
+        End Function
+
+        Public Shadows Function Focus() As Boolean
+            Return MaskedTB.Focus()
+        End Function
     End Class
+
+    ''' <summary>A date picker that can also be blank (ClearDate); DateOnScreen is then the zero date.</summary>
+    Partial Public Class TELTANORDateTimePicker
+        Inherits DateTimePicker
+        Public Shared ReadOnly ZERO_DATE As Date = Databases.RecordCodec.ZERO_DATE
+        Private _blank As Boolean
+        Public Property Style As TELTANOREnumerations.TELTANORDatePickerStyle
+
+        Public Sub ClearDate()
+            _blank = True
+        End Sub
+
+        Public Property DateOnScreen As Date
+            Get
+                Return If(_blank, ZERO_DATE, Value.Date)
+            End Get
+            Set(ByVal v As Date)
+                _blank = v.Year <= 1900
+                If Not _blank Then Value = v
+            End Set
+        End Property
+
+        Public ReadOnly Property ValueOnScreen As String
+            Get
+                Return If(_blank, "", Value.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture))
+            End Get
+        End Property
+
+        Protected Overrides Sub OnValueChanged(ByVal e As EventArgs)
+            _blank = False
+            MyBase.OnValueChanged(e)
+        End Sub
+
+        Public Property Editable As Boolean
+            Get
+                Return Enabled
+            End Get
+            Set(ByVal v As Boolean)
+                Enabled = v
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A money box: Text is what is shown, FormattedValue the amount as plain text.</summary>
+    Partial Public Class TELTANORMoneyTextBoxControl
+        Inherits UserControl
+        Private ReadOnly _box As New TextBox With {.Dock = DockStyle.Fill, .TextAlign = HorizontalAlignment.Right}
+        Public Property MaxAmount As Double = 999999999.99
+        Public Property MinAmount As Double = -999999999.99
+        Public Property MoneyPrecision As Integer = 2
+        Public Property DisplayDollarSign As Boolean
+
+        Public Sub New()
+            Controls.Add(_box)
+            Height = _box.Height
+            AddHandler _box.TextChanged, Sub() OnTextChanged(EventArgs.Empty)
+        End Sub
+
+        Public Overrides Property Text As String
+            Get
+                Return _box.Text
+            End Get
+            Set(ByVal v As String)
+                _box.Text = v
+            End Set
+        End Property
+
+        Public Property MaxLength As Integer
+            Get
+                Return _box.MaxLength
+            End Get
+            Set(ByVal v As Integer)
+                _box.MaxLength = v
+            End Set
+        End Property
+
+        Public Sub Clear()
+            _box.Clear()
+        End Sub
+
+        ''' <summary>Sets the amount from plain text; shown formatted.</summary>
+        Public Property ClipText As String
+            Get
+                Return FormattedValue
+            End Get
+            Set(ByVal v As String)
+                Dim d As Decimal
+                If Decimal.TryParse(v, NumberStyles.Any, CultureInfo.InvariantCulture, d) Then
+                    _box.Text = d.ToString(If(DisplayCommas, "#,##0.", "0.") & New String("0"c, MoneyPrecision), CultureInfo.InvariantCulture)
+                Else
+                    _box.Text = v
+                End If
+            End Set
+        End Property
+
+        ''' <summary>The amount typed, without "$" and commas; "" when blank.</summary>
+        Public ReadOnly Property FormattedValue As String
+            Get
+                Return _box.Text.Replace("$", "").Replace(",", "").Trim
+            End Get
+        End Property
+
+        Public Property Editable As Boolean
+            Get
+                Return Not _box.ReadOnly
+            End Get
+            Set(ByVal v As Boolean)
+                _box.ReadOnly = Not v
+            End Set
+        End Property
+
+        Public Shadows Function Focus() As Boolean
+            Return _box.Focus()
+        End Function
+    End Class
+
+    ''' <summary>A grid with row and cell helpers addressed by column index (or name) and row index.</summary>
+    Partial Public Class TELTANORGridNET
+        Inherits DataGridView
+
+        Public Enum GridColumnType
+            None
+            RegularColumn
+            SearchResults
+            Text
+            Character
+            Code
+            ComboBox
+            DataBoundColumn
+            gcIsText
+            GCT_Text
+            GridTextBox
+            IsTextAvailable
+            NoControl
+            WarrantPayeeColumns
+            Accounting
+        End Enum
+
+        Public Property AutoTabInReadOnlyCell As Boolean
+        Public Property FileSaveLocation As String = ""
+        Public Property GlobalGLDSYSDistrict As Object
+        Public ReadOnly Property GlobalAccountClass As New TELTANORAccountClass
+        Public ReadOnly Property GlobalMoneyTextBox As New TELTANORMoneyTextBoxControl
+
+        Public Sub New()
+            AllowUserToAddRows = False
+        End Sub
+
+        Public Property Editable As Boolean
+            Get
+                Return Not Me.ReadOnly
+            End Get
+            Set(ByVal v As Boolean)
+                Me.ReadOnly = Not v
+            End Set
+        End Property
+
+        Public Property GridFont As Font
+            Get
+                Return DefaultCellStyle.Font
+            End Get
+            Set(ByVal v As Font)
+                DefaultCellStyle.Font = v
+            End Set
+        End Property
+
+        Public Property HeaderFont As Font
+            Get
+                Return ColumnHeadersDefaultCellStyle.Font
+            End Get
+            Set(ByVal v As Font)
+                ColumnHeadersDefaultCellStyle.Font = v
+            End Set
+        End Property
+
+        Private Function ColumnIndex(ByVal col As Object) As Integer
+            If TypeOf col Is String Then Return Columns(CStr(col)).Index
+            Return CInt(col)
+        End Function
+
+        ''' <summary>Adds one row (or count rows); returns the index of the last row added.</summary>
+        Public Function AddRow(Optional ByVal count As Integer = 1) As Integer
+            For i As Integer = 1 To count
+                Rows.Add()
+            Next
+            Return Rows.Count - 1
+        End Function
+
+        Public Sub ClearGrid()
+            Rows.Clear()
+        End Sub
+
+        Public Sub RemoveRow(ByVal row As Integer)
+            If row >= 0 AndAlso row < Rows.Count Then Rows.RemoveAt(row)
+        End Sub
+
+        Public Sub SetCellValue(ByVal col As Object, ByVal row As Integer, ByVal value As Object)
+            Rows(row).Cells(ColumnIndex(col)).Value = value
+        End Sub
+
+        Public Function GetCellValue(ByVal col As Object, ByVal row As Integer) As Object
+            Dim v = Rows(row).Cells(ColumnIndex(col)).Value
+            Return If(v Is Nothing, "", v)
+        End Function
+
+        ''' <summary>The current row's index, or -1.</summary>
+        Public Function GetCurrentRow() As Integer
+            If CurrentCell IsNot Nothing Then Return CurrentCell.RowIndex
+            If SelectedRows.Count > 0 Then Return SelectedRows(0).Index
+            Return -1
+        End Function
+
+        Public ReadOnly Property RowIndex As Integer
+            Get
+                Return GetCurrentRow()
+            End Get
+        End Property
+
+        Public ReadOnly Property ColIndex As Integer
+            Get
+                Return If(CurrentCell Is Nothing, -1, CurrentCell.ColumnIndex)
+            End Get
+        End Property
+
+        Public Sub GoToRow(ByVal row As Integer)
+            If row < 0 OrElse row >= Rows.Count Then Return
+            Dim col As Integer = If(CurrentCell Is Nothing, FirstVisibleColumn(), CurrentCell.ColumnIndex)
+            If col >= 0 Then CurrentCell = Rows(row).Cells(col)
+            Rows(row).Selected = True
+        End Sub
+
+        Public Sub GotoCell(ByVal row As Integer, ByVal col As Integer, ByVal beginEdit As Boolean)
+            If row < 0 OrElse row >= Rows.Count Then Return
+            CurrentCell = Rows(row).Cells(col)
+            If beginEdit Then Me.BeginEdit(True)
+        End Sub
+
+        Private Function FirstVisibleColumn() As Integer
+            For Each c As DataGridViewColumn In Columns
+                If c.Visible Then Return c.Index
+            Next
+            Return -1
+        End Function
+
+        Public Sub ChangeARowsBackColor(ByVal row As Integer, ByVal color As Color)
+            If row >= 0 AndAlso row < Rows.Count Then Rows(row).DefaultCellStyle.BackColor = color
+        End Sub
+
+        Public Sub SortByColumn(ByVal col As Integer, ByVal order As SortOrder)
+            If order = SortOrder.None Then Return
+            Sort(Columns(col), If(order = SortOrder.Descending, System.ComponentModel.ListSortDirection.Descending, System.ComponentModel.ListSortDirection.Ascending))
+        End Sub
+
+        ''' <summary>Writes the grid as tab-separated text to a file in FileSaveLocation (or the temp folder).</summary>
+        Public Function OutputGrid() As String
+            Dim folder As String = If(String.IsNullOrEmpty(FileSaveLocation), Path.GetTempPath(), FileSaveLocation.Replace("\", "/"))
+            Directory.CreateDirectory(folder)
+            Dim file As String = Path.Combine(folder, If(Name, "grid") & ".txt")
+            Dim lines As New List(Of String) From {String.Join(vbTab, Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText))}
+            For Each r As DataGridViewRow In Rows
+                lines.Add(String.Join(vbTab, Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) Convert.ToString(r.Cells(c.Index).Value))))
+            Next
+            IO.File.WriteAllLines(file, lines)
+            Return file
+        End Function
+    End Class
+
+    Public Class TELTANORTextBoxColumn
+        Inherits DataGridViewTextBoxColumn
+    End Class
+
+    Partial Public Class TELTANORDataGridViewMaskedTextColumn
+        Inherits DataGridViewTextBoxColumn
+    End Class
+
+    Public Class TELTANORDataGridViewMaskedTextEditingControl
+        Inherits MaskedTextBox
+    End Class
+
+    Public Class TELTANORAccountClassColumn
+        Inherits DataGridViewTextBoxColumn
+    End Class
+
+    ''' <summary>The grid's account editing control.</summary>
+    Public Class TELTANORAccountClassEditingControl
+        Inherits TELTANORAccountClass
+        Public Property EditingControlRowIndex As Integer
+    End Class
+
+    ''' <summary>
+    ''' An account-class box: the account is FldCount fields of FldLen(j) characters joined by
+    ''' FldDelimiter(j). ClipText is the account without delimiters, FormattedText with them.
+    ''' </summary>
+    Partial Public Class TELTANORAccountClass
+        Inherits UserControl
+
+        Public Enum AcctLayout
+            Formatted
+            Unformatted
+        End Enum
+
+        Private Const MaxFields As Integer = 16
+        Private ReadOnly _box As New TextBox With {.Dock = DockStyle.Fill}
+        Public Property FldCount As Integer
+        Public ReadOnly Property FldLen As Integer() = New Integer(MaxFields - 1) {}
+        Public ReadOnly Property FldDelimiter As Char() = New Char(MaxFields - 1) {}
+        Public ReadOnly Property FldDefaultFillChar As Char() = New Char(MaxFields - 1) {}
+        Public ReadOnly Property FldNumeric As Boolean() = New Boolean(MaxFields - 1) {}
+        Public Property AllowLookUp As Boolean
+        Public Property PseudoMode As Boolean
+        Private _list As New List(Of String)
+
+        Public Sub New()
+            Controls.Add(_box)
+            Height = _box.Height
+            ClearAcctInfo()
+        End Sub
+
+        Public Sub ClearAcctInfo()
+            FldCount = 0
+            For j As Integer = 0 To MaxFields - 1
+                FldLen(j) = 0 : FldDelimiter(j) = "."c : FldDefaultFillChar(j) = " "c : FldNumeric(j) = False
+            Next
+        End Sub
+
+        Public Sub Setup()
+            _box.MaxLength = Enumerable.Range(0, Math.Min(FldCount, MaxFields)).Sum(Function(j) FldLen(j) + 1)
+        End Sub
+
+        Public Property Editable As Boolean
+            Get
+                Return Not _box.ReadOnly
+            End Get
+            Set(ByVal v As Boolean)
+                _box.ReadOnly = Not v
+            End Set
+        End Property
+
+        ''' <summary>The account with the delimiters put in.</summary>
+        Public Function FormatAcct(ByVal clip As String) As String
+            clip = If(clip, "")
+            If FldCount <= 0 Then Return clip
+            Dim sb As New System.Text.StringBuilder
+            Dim pos As Integer = 0
+            For j As Integer = 0 To Math.Min(FldCount, MaxFields) - 1
+                Dim part As String = If(pos < clip.Length, clip.Substring(pos, Math.Min(FldLen(j), clip.Length - pos)), "")
+                pos += FldLen(j)
+                If j > 0 Then sb.Append(FldDelimiter(j - 1))
+                sb.Append(part.PadRight(FldLen(j), FldDefaultFillChar(j)))
+            Next
+            Return sb.ToString
+        End Function
+
+        ''' <summary>The account without delimiters.</summary>
+        Public Property ClipText As String
+            Get
+                If FldCount <= 0 Then Return _box.Text
+                Dim parts = SplitFields(_box.Text)
+                Return String.Concat(Enumerable.Range(0, parts.Length).Select(Function(j) parts(j).PadRight(FldLen(j)).Substring(0, FldLen(j))))
+            End Get
+            Set(ByVal v As String)
+                _box.Text = FormatAcct(v)
+            End Set
+        End Property
+
+        Private Function SplitFields(ByVal s As String) As String()
+            Dim n As Integer = Math.Min(FldCount, MaxFields)
+            Dim parts(n - 1) As String
+            Dim rest As String = If(s, "")
+            For j As Integer = 0 To n - 1
+                If j < n - 1 AndAlso rest.IndexOf(FldDelimiter(j)) >= 0 Then
+                    parts(j) = rest.Substring(0, rest.IndexOf(FldDelimiter(j)))
+                    rest = rest.Substring(rest.IndexOf(FldDelimiter(j)) + 1)
+                ElseIf j < n - 1 Then
+                    parts(j) = If(rest.Length > FldLen(j), rest.Substring(0, FldLen(j)), rest)
+                    rest = If(rest.Length > FldLen(j), rest.Substring(FldLen(j)), "")
+                Else
+                    parts(j) = rest
+                End If
+            Next
+            Return parts
+        End Function
+
+        Public Property FormattedText As String
+            Get
+                Return FormatAcct(ClipText)
+            End Get
+            Set(ByVal v As String)
+                _box.Text = v
+            End Set
+        End Property
+
+        Public Function GetAccountText(ByVal layout As AcctLayout) As String
+            Return If(layout = AcctLayout.Unformatted, ClipText, FormattedText)
+        End Function
+
+        Public Overrides Property Text As String
+            Get
+                Return _box.Text
+            End Get
+            Set(ByVal v As String)
+                _box.Text = v
+            End Set
+        End Property
+
+        ''' <summary>Switches between account entry and pseudo-code entry.</summary>
+        Public Sub ToggleAccountMode()
+            PseudoMode = Not PseudoMode
+            _box.Clear()
+        End Sub
+
+        Public Sub ClearPseudoText()
+            If PseudoMode Then _box.Clear()
+        End Sub
+
+        ''' <summary>Recently used accounts offered while typing.</summary>
+        Public Sub LoadList(ByVal accounts() As String)
+            _list = New List(Of String)(If(accounts, New String() {}))
+            _box.AutoCompleteCustomSource.Clear()
+            _box.AutoCompleteCustomSource.AddRange(_list.Select(Function(a) FormatAcct(a)).ToArray)
+            _box.AutoCompleteSource = AutoCompleteSource.CustomSource
+            _box.AutoCompleteMode = AutoCompleteMode.Suggest
+        End Sub
+    End Class
+
+    ''' <summary>A code box with a list of allowed codes ("code~description" items).</summary>
+    Partial Public Class TELTANORTextBoxList
+        Inherits UserControl
+        Private ReadOnly _box As New TextBox With {.Dock = DockStyle.Fill}
+        Public Enum DisplayOptions
+            CodeOnly
+            CodeAndDescription
+        End Enum
+        Public Property Items As String() = New String() {}
+
+        Public Sub New()
+            Controls.Add(_box)
+            Height = _box.Height
+            AddHandler _box.TextChanged, Sub() OnTextChanged(EventArgs.Empty)
+        End Sub
+
+        Public Overrides Property Text As String
+            Get
+                Return _box.Text
+            End Get
+            Set(ByVal v As String)
+                _box.Text = v
+            End Set
+        End Property
+
+        Public Property MaxLength As Integer
+            Get
+                Return _box.MaxLength
+            End Get
+            Set(ByVal v As Integer)
+                _box.MaxLength = v
+            End Set
+        End Property
+
+        Public Property Editable As Boolean
+            Get
+                Return Not _box.ReadOnly
+            End Get
+            Set(ByVal v As Boolean)
+                _box.ReadOnly = Not v
+            End Set
+        End Property
+
+        ''' <summary>The index of the item whose code is the text, or -1.</summary>
+        Public Property SelectedIndex As Integer
+            Get
+                For i As Integer = 0 To Items.Length - 1
+                    If Items(i).Split("~"c)(0).Trim = _box.Text.Trim Then Return i
+                Next
+                Return -1
+            End Get
+            Set(ByVal v As Integer)
+                If v >= 0 AndAlso v < Items.Length Then _box.Text = Items(v).Split("~"c)(0).Trim
+            End Set
+        End Property
+    End Class
+
 End Namespace

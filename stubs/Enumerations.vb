@@ -43,7 +43,7 @@ Namespace TELTANORSystem.ConstantsAndStructures
         End Enum
 
         Public Enum TELTANORTextSpec
-            None = 0 : All = 0 : AllCharacters = 0 : Any = 0 : Anything = 0 : Unrestricted = 0 : qtsALL = 0 : csIsString = 0 : csIsReadOnly = 0
+            None = 0 : [Default] = 0 : All = 0 : AllCharacters = 0 : Any = 0 : Anything = 0 : Unrestricted = 0 : qtsALL = 0 : csIsString = 0 : csIsReadOnly = 0
             AlphaNumeric = 1 : QTS_AlphaNumeric = 1 : tsAlpha = 1 : CapDigit = 1 : UpperA = 1
             Numeric = 2 : Number_Only = 2 : qtsNUMERIC = 2 : tsNumber = 2
             [Integer] = 3 : PositiveInteger = 3 : tsInteger = 3 : TELTANORWarrantNumber = 3

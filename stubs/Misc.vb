@@ -26,18 +26,9 @@ Namespace TELTANORSystem.QSSNETBase
     End Class
 End Namespace
 
-Namespace TELTANORSystem.QSSNetBase
+Namespace TELTANORSystem.QSSNETBase
     Public Class QSSClass
-        Public Shared ReadOnly Property UserDiNo As String
-            Get
-                Return TELTANORNetBase.TELTANORClass.UserDiNo
-            End Get
-        End Property
-        Public Shared ReadOnly Property UserYear As String
-            Get
-                Return TELTANORNetBase.TELTANORClass.UserYear
-            End Get
-        End Property
+        Inherits TELTANORClass
     End Class
 End Namespace
 
@@ -64,7 +55,49 @@ Namespace TELTANORSystem
     End Class
 End Namespace
 
-Namespace TELTANORSystem.QSSNETControls.WinForm
+Namespace TELTANORSystem.TELTANORNetBase
+    ''' <summary>A data form of the framework: a screen that shows, checks and saves one data object.</summary>
     Public Interface IDataForm
+        Delegate Sub DataFormClosedEventHandler(ByVal obj As IDataForm)
+        Delegate Sub DataFormClosingEventHandler(ByVal obj As IDataForm)
+        Delegate Sub DataFormShownEventHandler(ByVal obj As IDataForm)
+        Delegate Sub DataObjectChangedEventHandler(ByVal obj As IDataForm, ByVal theData As Object)
+        Event DataFormClosed As DataFormClosedEventHandler
+        Event DataFormClosing As DataFormClosingEventHandler
+        Event DataFormShown As DataFormShownEventHandler
+        Event DataObjectChanged As DataObjectChangedEventHandler
+        Sub ClearDirtyFlag()
+        Sub ClearForm()
+        Sub CloseForm()
+        Sub CloseForm(ByVal caller As Object)
+        ReadOnly Property CurrDataObject() As Object
+        Function DeleteData() As Boolean
+        Function DeleteData(ByVal data As Object) As Boolean
+        Sub DisplayData()
+        Sub DisplayData(ByVal data As Object)
+        Sub DisplayData(ByVal data As Object, ByVal mode As ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE)
+        Sub DisplayStatus(ByVal msg As String)
+        Sub GetData()
+        Sub GetData(ByVal parms As Object)
+        Property HatchColor() As Color
+        ReadOnly Property ID() As String
+        Property IsDirty() As Boolean
+        Property Mode() As ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE
+        Function SaveData() As Boolean
+        Function SaveData(ByVal data As Object) As Boolean
+        Sub SetDirtyFlag()
+        Sub SetFormMode()
+        Sub SetFormMode(ByVal theMode As ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE)
+        Sub ShowForm(ByVal caller As Object)
+        Sub ShowForm(ByVal caller As Object, ByVal mode As ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE)
+        Function ValidateData() As Boolean
+        Function ValidateData(ByVal data As Object) As Boolean
     End Interface
+End Namespace
+
+Namespace QSSSystem.QSSNetBase
+    ''' <summary>The framework's older (QSS) name of the sign-on values.</summary>
+    Public Class QSSClass
+        Inherits TELTANORSystem.QSSNETBase.TELTANORClass
+    End Class
 End Namespace

@@ -284,10 +284,10 @@ Namespace TELTANORSystem.TELTANORNetBase
     Public Class ReportLauncher
         ''' <summary>The report form of that name in the caller's assembly (a Form implementing IDataForm with
         ''' a parameterless constructor), or Nothing.</summary>
-        Public Shared Function GetReportForm(ByVal caller As Type, ByVal owner As Object, ByVal req As ReportRequest) As QSSNETControls.WinForm.IDataForm
+        Public Shared Function GetReportForm(ByVal caller As Type, ByVal owner As Object, ByVal req As ReportRequest) As IDataForm
             For Each t As Type In caller.Assembly.GetTypes()
-                If String.Equals(t.Name, "rpt" & req.RepName, StringComparison.OrdinalIgnoreCase) AndAlso GetType(QSSNETControls.WinForm.IDataForm).IsAssignableFrom(t) AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing Then
-                    Return CType(Activator.CreateInstance(t), QSSNETControls.WinForm.IDataForm)
+                If String.Equals(t.Name, "rpt" & req.RepName, StringComparison.OrdinalIgnoreCase) AndAlso GetType(IDataForm).IsAssignableFrom(t) AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing Then
+                    Return CType(Activator.CreateInstance(t), IDataForm)
                 End If
             Next
             Return Nothing

@@ -19,23 +19,23 @@ Namespace TELTANORSystem.Databases
         End Sub
     End Class
 
-    Public Module RecordCodec
-        Public ReadOnly ZERO_DATE As Date = Date.MinValue
+    Public NotInheritable Class RecordCodec
+        Public Shared ReadOnly ZERO_DATE As Date = Date.MinValue
 
-        Private Function Fields(ByVal t As Type) As IEnumerable(Of FieldInfo)
+        Private Shared Function Fields(ByVal t As Type) As IEnumerable(Of FieldInfo)
             Return t.GetFields(BindingFlags.Public Or BindingFlags.Instance).Where(Function(f) f.GetCustomAttribute(Of FldAttribute)() IsNot Nothing).OrderBy(Function(f) f.MetadataToken)
         End Function
 
-        Public Function Size(ByVal t As Type) As Integer
+        Public Shared Function Size(ByVal t As Type) As Integer
             Return Fields(t).Sum(Function(f) f.GetCustomAttribute(Of FldAttribute)().Width * f.GetCustomAttribute(Of FldAttribute)().Count)
         End Function
 
         ''' <summary>A record with every array allocated and every text field blank.</summary>
-        Public Function Blank(ByVal t As Type) As Object
+        Public Shared Function Blank(ByVal t As Type) As Object
             Return Parse(t, "")
         End Function
 
-        Public Function Parse(ByVal t As Type, ByVal s As String) As Object
+        Public Shared Function Parse(ByVal t As Type, ByVal s As String) As Object
             Dim rec As ValueType = CType(Activator.CreateInstance(t), ValueType)
             s = If(s, "").PadRight(Size(t))
             Dim pos As Integer = 0
@@ -57,7 +57,7 @@ Namespace TELTANORSystem.Databases
             Return rec
         End Function
 
-        Public Function Format(ByVal rec As Object) As String
+        Public Shared Function FormatRecord(ByVal rec As Object) As String
             Dim sb As New System.Text.StringBuilder
             For Each f In Fields(rec.GetType())
                 Dim a = f.GetCustomAttribute(Of FldAttribute)()
@@ -75,7 +75,7 @@ Namespace TELTANORSystem.Databases
         End Function
 
         ''' <summary>A record from a stand-in table row: each field takes the column of its own name.</summary>
-        Public Function FromRow(ByVal t As Type, ByVal row As IDictionary(Of String, String)) As Object
+        Public Shared Function FromRow(ByVal t As Type, ByVal row As IDictionary(Of String, String)) As Object
             Dim rec As ValueType = CType(Blank(t), ValueType)
             For Each f In Fields(t)
                 Dim a = f.GetCustomAttribute(Of FldAttribute)()
@@ -95,7 +95,7 @@ Namespace TELTANORSystem.Databases
         End Function
 
         ''' <summary>Writes a record's fields back into a table row, one column a field.</summary>
-        Public Sub ToRow(ByVal rec As Object, ByVal row As IDictionary(Of String, String))
+        Public Shared Sub ToRow(ByVal rec As Object, ByVal row As IDictionary(Of String, String))
             For Each f In Fields(rec.GetType())
                 Dim v As Object = f.GetValue(rec)
                 If f.FieldType.IsArray Then
@@ -110,7 +110,7 @@ Namespace TELTANORSystem.Databases
             Next
         End Sub
 
-        Private Function FromValue(ByVal t As Type, ByVal v As String) As Object
+        Private Shared Function FromValue(ByVal t As Type, ByVal v As String) As Object
             v = If(v, "")
             If t Is GetType(String) Then Return v
             If t Is GetType(Date) Then Return If(v.Trim = "" OrElse v.Trim.Trim("0"c) = "", ZERO_DATE, Date.ParseExact(v.Trim, "yyyyMMdd", CultureInfo.InvariantCulture))
@@ -119,19 +119,19 @@ Namespace TELTANORSystem.Databases
             Return Convert.ChangeType(Decimal.Parse(v.Trim, CultureInfo.InvariantCulture), t)
         End Function
 
-        Private Function ToValue(ByVal v As Object) As String
+        Private Shared Function ToValue(ByVal v As Object) As String
             If v Is Nothing Then Return ""
             If TypeOf v Is Date Then Return If(CDate(v) = ZERO_DATE, "", CDate(v).ToString("yyyyMMdd"))
             If TypeOf v Is Boolean Then Return If(CBool(v), "Y", "N")
             Return Convert.ToString(v, CultureInfo.InvariantCulture)
         End Function
 
-        Private Function FromText(ByVal t As Type, ByVal s As String, ByVal decimals As Integer) As Object
+        Private Shared Function FromText(ByVal t As Type, ByVal s As String, ByVal decimals As Integer) As Object
             If t Is GetType(String) Then Return s.TrimEnd()
             Return FromValue(t, s)
         End Function
 
-        Private Function ToText(ByVal v As Object, ByVal t As Type, ByVal a As FldAttribute) As String
+        Private Shared Function ToText(ByVal v As Object, ByVal t As Type, ByVal a As FldAttribute) As String
             Dim s As String
             If t Is GetType(String) Then
                 s = If(CStr(v), "")
@@ -147,5 +147,5 @@ Namespace TELTANORSystem.Databases
             End If
             Return s.PadLeft(a.Width)
         End Function
-    End Module
+    End Class
 End Namespace

@@ -1,0 +1,268 @@
+Imports TELTANORSystem.TELTANORNetBase
+Imports TELTANORSystem.Databases
+Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
+
+''' <summary>
+''' Warrant requests on the main socket (GLD/WARR/GENERAL): searches, warrant addresses and account
+''' lines, cancel and uncancel. Each call sends its request, waits with DoEvents for the reply whose
+''' task key matches, and returns what the reply held.
+''' </summary>
+Partial Public NotInheritable Class WarrantManager
+    Private Const CMD_READ As String = "16"
+    Private Const CMD_CHANGE As String = "17"
+    Private Const STR_03 As String = "03"
+
+    Private Shared _IsProcessing As Boolean = False
+    Private Shared _replyKey As String
+    Private Shared _replyStatus As String
+    Private Shared _replyInfo As String
+    Private Shared _replyRecords() As String
+
+#Region " Request and reply "
+
+    ''' <summary>Sends one request and waits for its reply; returns the reply status.</summary>
+    Private Shared Function SendRequest(ByRef SearchSocket As TELTANORSocketProxy, ByVal cmd As String, ByVal opt As String, ByVal data As String) As String
+        If _IsProcessing Then Return ""
+        _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
+        _SCB.ResetRecords()
+        _SCB.SuppressStatus = True
+        AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessReply
+        _replyKey = "GLD.WARR.GENERAL." & cmd & "." & opt
+        _replyStatus = ""
+        _replyInfo = ""
+        _replyRecords = New String() {}
+        _IsProcessing = True
+
+        Dim taskInfo As New ServerTaskInfo("GLD", "WARR", "GENERAL")
+        SearchSocket.SendCommand(taskInfo, New ServerCommandInfo(taskInfo, cmd, opt, "00", "N", data))
+
+        Do While _IsProcessing
+            System.Windows.Forms.Application.DoEvents()
+        Loop
+        Return _replyStatus
+    End Function
+
+    Private Shared Sub ProcessReply(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
+        If Trim(MH.strTask_App) & "." & Trim(MH.strTask_Module) & "." & Trim(MH.strTask_Task) & "." & MH.strCmd & "." & MH.strOption <> _replyKey Then Exit Sub
+        RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessReply
+        Try
+            _replyStatus = MH.strStatus
+            _replyInfo = Trim(strInfo)
+            Dim records() As String = _SCB.Records
+            If records IsNot Nothing AndAlso records(LBound(records)) IsNot Nothing AndAlso CInt(MH.strRec_Size) > 0 Then
+                _replyRecords = modGlobal.SplitRecords(records, CInt(MH.strRec_Size))
+            End If
+        Catch ex As Exception
+        Finally
+            _IsProcessing = False
+        End Try
+    End Sub
+
+    ''' <summary>District, fiscal year and warrant number as the server keys a warrant: 3 + 4 + 8.</summary>
+    Private Shared Function WarrantKey(ByVal dist As String, ByVal fy As String, ByVal warrantNo As String) As String
+        Return GetFixedLengthString(Trim(dist), 3, "0"c, False) & getFullYear(fy) & GetFixedLengthString(Trim(warrantNo), 8, "0"c, False)
+    End Function
+
+    Private Shared Function CCYYMMDD(ByVal d As Date) As String
+        Return If(isZeroDate(d), "00000000", d.ToString("yyyyMMdd"))
+    End Function
+
+#End Region
+
+#Region " Warrant records and search "
+
+    Public Class WarrantRecord
+        Public Property Value As GLDSYS.WARRANT
+        Public Property PeriodEnd As Date
+        Public Property CancelPending As Boolean
+        Public Property ReissuePending As Boolean
+        Public Property Comment As String = ""
+
+        ''' <summary>A search reply record: the WARRANT record, then period end (CCYYMMDD), cancel and
+        ''' reissue pending flags (Y/N) and a 30-character comment.</summary>
+        Friend Shared Function Parse(ByVal s As String) As WarrantRecord
+            Dim size As Integer = GLDSYS.WARRANT.GetSize(_MySocketProxy.ServerDataType)
+            s = s.PadRight(size + 40)
+            Dim r As New WarrantRecord
+            r.Value = New GLDSYS.WARRANT(Nothing).FromString(s.Substring(0, size), _MySocketProxy.ServerDataType)
+            r.PeriodEnd = getDateFromCCYYMMDDString(s.Substring(size, 8))
+            r.CancelPending = s.Substring(size + 8, 1) = "Y"
+            r.ReissuePending = s.Substring(size + 9, 1) = "Y"
+            r.Comment = s.Substring(size + 10, 30).Trim
+            Return r
+        End Function
+    End Class
+
+    Public Class WarrantRecords
+        Public Property Warrants As WarrantRecord()
+    End Class
+
+    Public Class WarrantSearchParms
+        Public WarrantType As String = "APY"
+        Public Dist As String = ""
+        Public FY As String = ""
+        Public WarrantFrom As String = ""
+        Public WarrantTo As String = ""
+        Public DateFrom As Date = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+        Public DateTo As Date = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+        Public Status As String = "A"
+        Public ssn_empid As String = "0"
+        Public HandWarrantFlag As String = " "
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal warrantType As String, ByVal dist As String, ByVal fy As String, ByVal warrantFrom As String, ByVal warrantTo As String,
+                       ByVal dateFrom As Date, ByVal dateTo As Date, ByVal status As String, ByVal ssn_empid As String, ByVal handWarrantFlag As String)
+            Me.WarrantType = warrantType : Me.Dist = dist : Me.FY = fy : Me.WarrantFrom = warrantFrom : Me.WarrantTo = warrantTo
+            Me.DateFrom = dateFrom : Me.DateTo = dateTo : Me.Status = status : Me.ssn_empid = ssn_empid : Me.HandWarrantFlag = handWarrantFlag
+        End Sub
+
+        ''' <summary>type 3, district 3 (spaces: all), year 4 (spaces: all), from 8, to 8 (spaces: any),
+        ''' date from/to CCYYMMDD (zeros: none), status 1 ("A" all), SSN or employee id 9, hand flag 1.</summary>
+        Public Function AsString() As String
+            Dim numberOrBlank = Function(v As String, n As Integer) If(IsNumeric(v), GetFixedLengthString(Trim(v), n, "0"c, False), Space(n))
+            Return GetFixedLengthString(WarrantType, 3) & numberOrBlank(Dist, 3) & If(IsNumeric(FY), getFullYear(FY), Space(4)) &
+                   numberOrBlank(WarrantFrom, 8) & numberOrBlank(WarrantTo, 8) & CCYYMMDD(DateFrom) & CCYYMMDD(DateTo) &
+                   GetFixedLengthString(Status, 1) & GetFixedLengthString(If(Trim(ssn_empid) = "0", "", Trim(ssn_empid)), 9) & GetFixedLengthString(HandWarrantFlag, 1)
+        End Function
+    End Class
+
+    Private Shared Function ToWarrantRecords(ByVal status As String) As WarrantRecords
+        If status <> STR_03 OrElse _replyRecords.Length = 0 Then Return Nothing
+        Return New WarrantRecords With {.Warrants = _replyRecords.Select(Function(r) WarrantRecord.Parse(r)).ToArray}
+    End Function
+
+    ''' <summary>Warrants of a type by district, year, number range, date-paid range and status.</summary>
+    Public Shared Function SearchWarrants(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantSearchParms) As WarrantRecords
+        Return ToWarrantRecords(SendRequest(SearchSocket, CMD_READ, "01", parms.AsString))
+    End Function
+
+#End Region
+
+#Region " Warrant address and account lines "
+
+    Public Class D_WARRANT_ADDRESSSearchParms
+        Public ReadOnly Dist, FY, WarrantNo As String
+        Public Sub New(ByVal dist As String, ByVal fy As String, ByVal warrantNo As String)
+            Me.Dist = dist : Me.FY = fy : Me.WarrantNo = warrantNo
+        End Sub
+    End Class
+
+    Public Class D_WARRANT_ADDRRecord
+        Public Property Value As GLDSYS.D_WARRANT_ADDR
+    End Class
+
+    ''' <summary>The warrant's remit address, or Nothing.</summary>
+    Public Shared Function GetD_WARRANT_ADDR(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As D_WARRANT_ADDRESSSearchParms) As D_WARRANT_ADDRRecord
+        If SendRequest(SearchSocket, CMD_READ, "03", WarrantKey(parms.Dist, parms.FY, parms.WarrantNo)) <> STR_03 OrElse _replyRecords.Length = 0 Then Return Nothing
+        Return New D_WARRANT_ADDRRecord With {.Value = New GLDSYS.D_WARRANT_ADDR(Nothing).FromString(_replyRecords(0), _MySocketProxy.ServerDataType)}
+    End Function
+
+    Public Class APYAccountsSearchParms
+        Public ReadOnly Dist, FY, WarrantNo As String
+        Public Sub New(ByVal dist As String, ByVal fy As String, ByVal warrantNo As String)
+            Me.Dist = dist : Me.FY = fy : Me.WarrantNo = warrantNo
+        End Sub
+    End Class
+
+    Public Class APYAccountsRecord
+        Public Property Value As GLDSYS.D_APY_ACCOUNT
+    End Class
+
+    Public Class APYAccountsRecords
+        Public Property APYAccounts As APYAccountsRecord()
+    End Class
+
+    ''' <summary>The AP warrant's account lines, in server order (none: an empty list).</summary>
+    Public Shared Function GetAPYAccounts(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As APYAccountsSearchParms) As APYAccountsRecords
+        Dim status As String = SendRequest(SearchSocket, CMD_READ, "04", WarrantKey(parms.Dist, parms.FY, parms.WarrantNo))
+        Dim lines = If(status = STR_03, _replyRecords, New String() {})
+        Return New APYAccountsRecords With {.APYAccounts = lines.Select(Function(r) New APYAccountsRecord With {.Value = New GLDSYS.D_APY_ACCOUNT(Nothing).FromString(r, _MySocketProxy.ServerDataType)}).ToArray}
+    End Function
+
+#End Region
+
+#Region " Cancel and uncancel "
+
+    Public Class CancelWarrantParms
+        Public Dist As String = ""
+        Public FY As String = ""
+        Public WarrantNo As String = ""
+        Public CancelDesc As String = ""
+        Public LogonDist As String = ""
+        Public LogonYear As String = ""
+        Public WarrantDate As Date = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+        Public CancelDate As Date = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+        Public CashTransferFlag As Boolean
+
+        ''' <summary>warrant key 15, cancel date 8, reason 30, cash transfer Y/N, warrant date 8,
+        ''' logon year 4, logon district 3.</summary>
+        Public Function AsString() As String
+            Return WarrantKey(Dist, FY, WarrantNo) & CCYYMMDD(CancelDate) & GetFixedLengthString(CancelDesc, 30) & If(CashTransferFlag, "Y", "N") &
+                   CCYYMMDD(WarrantDate) & getFullYear(LogonYear) & GetFixedLengthString(Trim(LogonDist), 3, "0"c, False)
+        End Function
+    End Class
+
+    ''' <summary>The outcome of a change request: OK on status 03; the server's message either way.</summary>
+    Public Class ChangeResponse
+        Public ReadOnly IsOK As Boolean
+        Private ReadOnly _message As String
+        Friend Sub New(ByVal ok As Boolean, ByVal message As String)
+            IsOK = ok
+            _message = message
+        End Sub
+        Public Overrides Function ToString() As String
+            Return _message
+        End Function
+    End Class
+
+    Public Class CancelWarrantResponse
+        Inherits ChangeResponse
+        Friend Sub New(ByVal ok As Boolean, ByVal message As String)
+            MyBase.New(ok, message)
+        End Sub
+    End Class
+
+    Public Class UncancelWarrantResponse
+        Inherits ChangeResponse
+        Friend Sub New(ByVal ok As Boolean, ByVal message As String)
+            MyBase.New(ok, message)
+        End Sub
+    End Class
+
+    Public Shared Function CancelWarrant(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As CancelWarrantParms) As CancelWarrantResponse
+        Dim status As String = SendRequest(SearchSocket, CMD_CHANGE, "01", parms.AsString)
+        Return New CancelWarrantResponse(status = STR_03, _replyInfo)
+    End Function
+
+    Public Class UncancelWarrantParms
+        Public LogonDist As String = ""
+        Public LogonYear As String = ""
+        Public WarrantNo As String = ""
+    End Class
+
+    ''' <summary>Uncancels the warrant of that district, year and number.</summary>
+    Public Shared Function UncancelWarrant(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As UncancelWarrantParms) As UncancelWarrantResponse
+        Dim status As String = SendRequest(SearchSocket, CMD_CHANGE, "02", WarrantKey(parms.LogonDist, parms.LogonYear, parms.WarrantNo))
+        Return New UncancelWarrantResponse(status = STR_03, _replyInfo)
+    End Function
+
+#End Region
+
+#Region " Online warrant images "
+
+    ''' <summary>Online warrant images are not offered (the view items stay hidden); nothing is found.</summary>
+    Public Shared Function DoesAPYWarrantOnlineImageExist(ByVal diNo As String, ByVal warrantNo As String, ByRef fileName As String) As Boolean
+        fileName = ""
+        Return False
+    End Function
+
+    Public Shared Function ViewAPYWarrant(ByVal diNo As String, ByVal veNo As String, ByVal warrantNo As String, ByVal owner As IntPtr, ByRef message As String) As Boolean
+        message = "No online image of warrant " & Trim(warrantNo)
+        Return False
+    End Function
+
+#End Region
+
+End Class
