@@ -55,6 +55,19 @@ Public Module TestHost
         EntryPoint.main(args)
     End Sub
 
+    ''' <summary>The text of a form's status strip message (the status strip manager's lower strip).</summary>
+    Public Function StatusText(ByVal f As Control) As String
+        For Each strip In f.Controls.OfType(Of StatusStrip)()
+            If strip.Items.ContainsKey("MessagePanel") Then Return strip.Items("MessagePanel").Text
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>A row of a stand-in table, by its column values.</summary>
+    Public Function Row(ByVal table As String, ByVal ParamArray keyValues() As String) As Dictionary(Of String, String)
+        Return Server.Current.Table(table).Rows.FirstOrDefault(Function(r) Enumerable.Range(0, keyValues.Length \ 2).All(Function(i) r(keyValues(2 * i)) = keyValues(2 * i + 1)))
+    End Function
+
     ''' <summary>Pumps the message loop until test is true (or 20 seconds pass).</summary>
     Public Function WaitFor(ByVal test As Func(Of Boolean), Optional ByVal seconds As Integer = 20) As Boolean
         Dim until As Date = Now.AddSeconds(seconds)
@@ -75,7 +88,9 @@ Public Module TestHost
                                           Dim p = _pending.FirstOrDefault(Function(x) x.Key Is f.GetType())
                                           If p.Key IsNot Nothing AndAlso f.Visible Then
                                               _pending.Remove(p)
-                                              p.Value.Invoke(f)
+                                              ' Run outside the tick, so a dialog the action opens gets its own ticks.
+                                              Dim action = p.Value
+                                              f.BeginInvoke(New MethodInvoker(Sub() action.Invoke(f)))
                                           ElseIf f.GetType().Name = "MessageBoxForm" Then
                                               Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                               Messages.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
