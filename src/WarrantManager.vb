@@ -265,4 +265,88 @@ Partial Public NotInheritable Class WarrantManager
 
 #End Region
 
+#Region " PAY warrants "
+
+    Public Class PAYAccountsSearchParms
+        Public ReadOnly Dist, FY, WarrantNo As String
+        Public Sub New(ByVal dist As String, ByVal fy As String, ByVal warrantNo As String)
+            Me.Dist = dist : Me.FY = fy : Me.WarrantNo = warrantNo
+        End Sub
+    End Class
+
+    Public Class PAYAccountsRecord
+        Public Property Value As GLDSYS.D_PAY_ACCOUNT
+    End Class
+
+    Public Class PAYAccountsRecords
+        Public Property PAYAccounts As PAYAccountsRecord()
+    End Class
+
+    ''' <summary>The PAY warrant's account lines, in server order (none: an empty list).</summary>
+    Public Shared Function GetPAYAccounts(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As PAYAccountsSearchParms) As PAYAccountsRecords
+        Dim status As String = SendRequest(SearchSocket, CMD_READ, "05", WarrantKey(parms.Dist, parms.FY, parms.WarrantNo))
+        Dim lines = If(status = STR_03, _replyRecords, New String() {})
+        Return New PAYAccountsRecords With {.PAYAccounts = lines.Select(Function(r) New PAYAccountsRecord With {.Value = New GLDSYS.D_PAY_ACCOUNT(Nothing).FromString(r, _MySocketProxy.ServerDataType)}).ToArray}
+    End Function
+
+    Public Class CancelPAYWarrantParms
+        Public PAYWarrantDate As Date = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+        Public CancelDateDate As Date = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+        Public WarrantYear As String = ""
+        Public FiscalYear As String = ""
+        Public EffectiveYear As String = ""
+        Public EffectiveQuarter As String = ""
+        Public Description As String = ""
+        Public WarrantDistrict As String = ""
+        Public WarrantNo As String = ""
+        Public LogonDistrict As String = ""
+        Public LogonYear As String = ""
+        Public CancelFlag As String = ""
+
+        ''' <summary>warrant key 15, cancel date 8, reason 30, cancel FY 4, effective year 4, quarter 1,
+        ''' logon year 4, logon district 3, cancel flag 1.</summary>
+        Public Function AsString() As String
+            Return WarrantKey(WarrantDistrict, WarrantYear, WarrantNo) & CCYYMMDD(CancelDateDate) & GetFixedLengthString(Description, 30) &
+                   GetFixedLengthString(FiscalYear, 4) & GetFixedLengthString(EffectiveYear, 4) & GetFixedLengthString(EffectiveQuarter, 1) &
+                   getFullYear(LogonYear) & GetFixedLengthString(Trim(LogonDistrict), 3, "0"c, False) & GetFixedLengthString(CancelFlag, 1)
+        End Function
+    End Class
+
+    Public Class CancelPAYWarrantResponse
+        Inherits ChangeResponse
+        Friend Sub New(ByVal ok As Boolean, ByVal message As String)
+            MyBase.New(ok, message)
+        End Sub
+    End Class
+
+    Public Shared Function CancelPAYWarrant(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As CancelPAYWarrantParms) As CancelPAYWarrantResponse
+        Dim status As String = SendRequest(SearchSocket, CMD_CHANGE, "03", parms.AsString)
+        Return New CancelPAYWarrantResponse(status = STR_03, _replyInfo)
+    End Function
+
+    Public Class UncancelPayWarrantParms
+        Public District As String = ""
+        Public Year As String = ""
+        Public WarrNumber As String = ""
+        Public ErrorMessage As String = ""
+    End Class
+
+    ''' <summary>Uncancels a PAY warrant (13/02, as frmWARUCP sends it); the server's message, on success
+    ''' followed by its record, goes to ErrorMessage.</summary>
+    Public Shared Function UncancelPAYWarrant(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As UncancelPayWarrantParms) As Boolean
+        Dim status As String = SendRequest(SearchSocket, "13", "02", Trim(parms.District).PadLeft(3, "0"c) & getFullYear(parms.Year) & parms.WarrNumber)
+        parms.ErrorMessage = _replyInfo & If(status = STR_03 AndAlso _replyRecords.Length > 0, vbCrLf & Trim(_replyRecords(0)), "")
+        Return status = STR_03
+    End Function
+
+    Public Shared Function DoesPAYWarrantOnlineImageExist(ByVal diNo As String, ByVal warrantNo As String, ByRef fileName As String) As Boolean
+        Return DoesAPYWarrantOnlineImageExist(diNo, warrantNo, fileName)
+    End Function
+
+    Public Shared Function ViewPAYWarrant(ByVal diNo As String, ByVal veNo As String, ByVal warrantNo As String, ByVal owner As IntPtr, ByRef message As String) As Boolean
+        Return ViewAPYWarrant(diNo, veNo, warrantNo, owner, message)
+    End Function
+
+#End Region
+
 End Class

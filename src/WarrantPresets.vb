@@ -31,12 +31,44 @@ Public Class WarrantPresets
         End Sub
     End Class
 
+    ''' <summary>Criteria of the PAY warrant searches (WARUCP, WARPYC): the AP ones plus paid dates and status.</summary>
+    Public Class WARUCPPresets
+        Inherits WARUCAPresets
+        Public DateFrom As Date = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+        Public DateTo As Date = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+        Public status As String = ""
+
+        Public Sub New(ByVal key As String)
+            MyBase.New(key)
+        End Sub
+
+        Public Overrides Sub ClearPreset()
+            MyBase.ClearPreset()
+            DateFrom = TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2.ZERO_DATE
+            DateTo = DateFrom
+            status = ""
+        End Sub
+
+        Friend Overrides Function AsText() As String
+            Return String.Join("|", MyBase.AsText, getCCYYMMDDStringFromDate(DateFrom), getCCYYMMDDStringFromDate(DateTo), status)
+        End Function
+
+        Friend Overrides Sub FromText(ByVal p() As String)
+            MyBase.FromText(p)
+            DateFrom = getDateFromCCYYMMDDString(p(4))
+            DateTo = getDateFromCCYYMMDDString(p(5))
+            status = p(6)
+        End Sub
+    End Class
+
     Public Class DefaultWarrantPresets
         Public Shared ReadOnly Property WARUCA As New WARUCAPresets("WARUCAPresets")
         Public Shared ReadOnly Property WARAPC As New WARUCAPresets("WARAPCPresets")
+        Public Shared ReadOnly Property WARUCP As New WARUCPPresets("WARUCPPresets")
+        Public Shared ReadOnly Property WARPYC As New WARUCPPresets("WARPYCPresets")
 
         Private Shared Function All() As WARUCAPresets()
-            Return {WARUCA, WARAPC}
+            Return {WARUCA, WARAPC, WARUCP, WARPYC}
         End Function
 
         ''' <summary>Fills the existing preset objects from the settings (the panels may hold them already).</summary>

@@ -39,7 +39,27 @@ Public Class frmMain
     Private Sub AddScreens()
         AddScreen("WARAPC", "AP Warrants", Sub(n) ShowSearchPanel(CtrlWarrantSearch))
         AddScreen("WARUCA", "AP Warrant Uncancel", Sub(n) ShowSearchPanel(CtrlWarrantUncancelSearch))
+        AddScreen("WARPYC", "PAY Warrants", Sub(n) ShowSearchPanel(CtrlPAYWarrantSearch))
+        AddScreen("WARUCP", "PAY Warrant Uncancel", Sub(n) ShowSearchPanel(CtrlPAYWarrantUncancelSearch))
     End Sub
+
+    Private WithEvents _ctrlPAYWarrantSearch As ucPAYWarrantSearch
+    ''' <summary>The PAY warrant search panel (WARPYC).</summary>
+    Friend ReadOnly Property CtrlPAYWarrantSearch As ucPAYWarrantSearch
+        Get
+            If _ctrlPAYWarrantSearch Is Nothing OrElse _ctrlPAYWarrantSearch.IsDisposed Then _ctrlPAYWarrantSearch = New ucPAYWarrantSearch
+            Return _ctrlPAYWarrantSearch
+        End Get
+    End Property
+
+    Private WithEvents _ctrlPAYWarrantUncancelSearch As ucPAYWarrantUncancelSearch
+    ''' <summary>The PAY warrant uncancel search panel (WARUCP).</summary>
+    Friend ReadOnly Property CtrlPAYWarrantUncancelSearch As ucPAYWarrantUncancelSearch
+        Get
+            If _ctrlPAYWarrantUncancelSearch Is Nothing OrElse _ctrlPAYWarrantUncancelSearch.IsDisposed Then _ctrlPAYWarrantUncancelSearch = New ucPAYWarrantUncancelSearch
+            Return _ctrlPAYWarrantUncancelSearch
+        End Get
+    End Property
 
     Private WithEvents _ctrlWarrantSearch As ucWarrantSearch
     ''' <summary>The AP warrant search panel (WARAPC).</summary>
@@ -59,7 +79,8 @@ Public Class frmMain
         End Get
     End Property
 
-    Private Sub SearchRangeTooWide(ByVal count As Integer) Handles _ctrlWarrantSearch.SearchRangeTooWide, _ctrlWarrantUncancelSearch.SearchRangeTooWide
+    Private Sub SearchRangeTooWide(ByVal count As Integer) Handles _ctrlWarrantSearch.SearchRangeTooWide, _ctrlWarrantUncancelSearch.SearchRangeTooWide,
+                                                                 _ctrlPAYWarrantSearch.SearchRangeTooWide, _ctrlPAYWarrantUncancelSearch.SearchRangeTooWide
         DisplayStatus("The warrant number range spans " & count & " warrants; search 100 or fewer at a time")
     End Sub
 
@@ -74,12 +95,14 @@ Public Class frmMain
     Private Sub mnuSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSearch.Click
         Dim panel As Control = CurrentSearchPanel
         If TypeOf panel Is ucWarrantUncancelSearch Then CType(panel, ucWarrantUncancelSearch).PerformSearch()
+        If TypeOf panel Is ucPAYWarrantUncancelSearch Then CType(panel, ucPAYWarrantUncancelSearch).PerformSearch()
     End Sub
 
     ''' <summary>Clears the criteria and results of the panel shown.</summary>
     Private Sub mnuClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuClear.Click
         Dim panel As Control = CurrentSearchPanel
         If TypeOf panel Is ucWarrantUncancelSearch Then CType(panel, ucWarrantUncancelSearch).ClearAll()
+        If TypeOf panel Is ucPAYWarrantUncancelSearch Then CType(panel, ucPAYWarrantUncancelSearch).ClearAll()
     End Sub
 
     ''' <summary>Shows a search panel on the right, alone.</summary>

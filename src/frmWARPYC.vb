@@ -334,7 +334,7 @@ Public Class frmWARPYC : Implements IDataForm
 
         ' Only the last 9 characters of the stored SSN are sent, which matches the 10-character
         ' form handled in GetMaskedSSN.
-        Dim hrRec = GlobalServerCalls.GetPayrollMaster(EntryPoint._HRSocketProxy, CurrDist, Right(CurrWarrantRecord.Value.Ssn, 9))
+        Dim hrRec = GlobalServerCalls.GetPayrollMaster(EntryPoint._HRSocketProxy, CurrDist, Strings.Right(CurrWarrantRecord.Value.Ssn, 9))
         ' A PpmSsn of 0 means the lookup found nothing. The cancel still goes ahead, and the note
         ' is only prefixed to the message.
         If hrRec.PpmSsn = 0 Then

@@ -187,6 +187,21 @@ Public NotInheritable Class modGlobal
         Return DistrictRecords.DisplayDistrict(UserDiNo, UserYear)
     End Function
 
+    ''' <summary>A nine-digit SSN as 123-45-6789; other text unchanged.</summary>
+    Public Shared Function FormatSSN(ByVal ssn As String) As String
+        ssn = Trim(ssn)
+        If ssn.Length <> 9 Then Return ssn
+        Return ssn.Substring(0, 3) & "-" & ssn.Substring(3, 2) & "-" & ssn.Substring(5)
+    End Function
+
+    ''' <summary>A warrant's SSN (its last nine characters) with as many leading digits starred as the
+    ''' user's GETEMX security value says.</summary>
+    Public Shared Function GetMaskedSSN_GETEMX(ByVal w As WarrantManager.WarrantRecord) As String
+        Dim ssn As String = Strings.Right(If(w.Value.Ssn, ""), 9)
+        Dim stars As Integer = Math.Max(0, Math.Min(CInt(Val(UserSecurityManager.SecuritySettings(UserSecurityManager.GETEMX))), ssn.Length))
+        Return New String("*"c, stars) & ssn.Substring(stars)
+    End Function
+
 #Region " Combo boxes "
 
     ''' <summary>Fills a combo with the districts of the logon year (tag: district number).</summary>

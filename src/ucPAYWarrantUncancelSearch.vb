@@ -99,6 +99,7 @@ Public Class ucPAYWarrantUncancelSearch
     ''' ClearSearchPanel. Load reads them back.
     ''' </summary>
     Private ReadOnly _currPresets As WarrantPresets.WARUCPPresets = WarrantPresets.DefaultWarrantPresets.WARUCP
+    Private ReadOnly _searchStatus As String = "C"
 
     Friend ReadOnly Property CurrPresets() As WarrantPresets.WARUCPPresets
         Get
@@ -136,7 +137,14 @@ Public Class ucPAYWarrantUncancelSearch
         PerformStartupChores()
     End Sub
 
-    Private Sub ShowSelectedWarrant()
+    ''' <summary>For a search panel of the same criteria and grid: its own presets and status searched.</summary>
+    Protected Sub New(ByVal presets As WarrantPresets.WARUCPPresets, ByVal searchStatus As String)
+        Me.New()
+        _currPresets = presets
+        _searchStatus = searchStatus
+    End Sub
+
+    Protected Overridable Sub ShowSelectedWarrant()
         Try
             ' Each row's Tag holds the WarrantRecord set in DisplayWarrants or
             ' UpdateWarrantInGrid. With no usable current row, nothing is opened.
@@ -338,6 +346,13 @@ Public Class ucPAYWarrantUncancelSearch
         End With
     End Sub
 
+    ' The district and year checks read CurrDist and CurrFY, so they follow the combos.
+    Private Sub DistFYSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbDistrict.SelectedIndexChanged, cmbFY.SelectedIndexChanged
+        CurrDist = GetSelectedListItemTagString(cmbDistrict)
+        CurrFY = GetSelectedListItemTagString(cmbFY)
+        qlDistrictName.Text = If(IsNumeric(CurrDist), GetDistrictName(CurrDist), "all districts")
+    End Sub
+
     Private Sub SetDistFY()
         CurrFY = TELTANORClass.UserYear
 
@@ -471,8 +486,7 @@ Public Class ucPAYWarrantUncancelSearch
             .WarrantTo = txtWarrantTo.Text
             .DateFrom = qdtStartDate.DateOnScreen
             .DateTo = qdtEndDate.DateOnScreen
-            ' This screen only searches cancelled warrants.
-            .status = "C"
+            .status = _searchStatus
 
         End With
 
@@ -502,8 +516,7 @@ Public Class ucPAYWarrantUncancelSearch
                 isZeroDate(.DateTo) _
                 Then .DateTo = .DateFrom
 
-            ' "C" is the only status this search sends.
-            .Status = "C"
+            .Status = _searchStatus
             If IsNumeric(_ssn) Then
                 .ssn_empid = CoreRoutines.GetFixedLengthString(Trim(_ssn), 9, " "c, True)
             Else

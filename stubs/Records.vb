@@ -154,7 +154,7 @@ Namespace TELTANORSystem.Databases.GLDSYS
         <Fld(2)> Public DiNo As String
         <Fld(2)> Public YrNo As String
         <Fld(8)> Public VeNo As String
-        <Fld(9)> Public Ssn As String
+        <Fld(10)> Public Ssn As String
         <Fld(30)> Public Name As String
         <Fld(14)> Public Amount As Double
         <Fld(8)> Public DatePaid As Date
@@ -279,12 +279,18 @@ Namespace TELTANORSystem.Databases.GLDSYS
         <Fld(30)> Public Acctclass As String
         <Fld(14)> Public Amount As Double
         <Fld(1)> Public LiabFlag As String
+        <Fld(8)> Public DatePaid As Date
+        <Fld(8)> Public ActualDatePaid As Date
+        <Fld(8)> Public DateUsed As Date
         Public Sub New(ByVal init As Object)
             If init Is Nothing Then Return
             Dim b As D_PAY_ACCOUNT = CType(RecordCodec.Blank(GetType(D_PAY_ACCOUNT)), D_PAY_ACCOUNT)
             Acctclass = b.Acctclass
             Amount = b.Amount
             LiabFlag = b.LiabFlag
+            DatePaid = b.DatePaid
+            ActualDatePaid = b.ActualDatePaid
+            DateUsed = b.DateUsed
         End Sub
         Public Shared Function GetSize(ByVal dataType As String) As Integer
             Return RecordCodec.Size(GetType(D_PAY_ACCOUNT))

@@ -62,6 +62,30 @@ Namespace TELTANORSystem.StandIn
                        Table(WARRANTS).Save()
                        Return Reply.Done("Warrant " & w("No") & " canceled")
                    End Function)
+            ' 17.03 PAY cancel: warrant key 15, cancel date 8, reason 30, cancel FY 4, effective year 4, quarter 1, ...
+            Answer("GLD.WARR.GENERAL.17.03",
+                   Function(r)
+                       Dim w = FindWarrant(r.Field(1, 3), r.Field(4, 4), r.Field(8, 8), "PAY")
+                       If w Is Nothing Then Return Reply.Fail("PAY warrant " & r.Field(8, 8) & " not found")
+                       If w("Status") = "C" Then Return Reply.Fail("Warrant " & w("No") & " is already canceled")
+                       w("Status") = "C" : w("DateStamp") = r.Field(16, 8) : w("Desc") = r.Field(24, 30)
+                       Audit(w)
+                       Table(WARRANTS).Save()
+                       Return Reply.Done("PAY warrant " & w("No") & " canceled for FY " & r.Field(54, 4) & ", effective " & r.Field(58, 4) & " quarter " & r.Field(62, 1))
+                   End Function)
+            ' 13.02 PAY uncancel: district 3, year 4, warrant number
+            Answer("GLD.WARR.GENERAL.13.02",
+                   Function(r)
+                       Dim w = FindWarrant(r.Field(1, 3), r.Field(4, 4), Mid(r.Data, 8).Trim, "PAY")
+                       If w Is Nothing Then Return Reply.Fail("PAY warrant " & Mid(r.Data, 8).Trim & " not found")
+                       If w("Status") <> "C" Then Return Reply.Fail("Warrant " & w("No") & " is not canceled")
+                       w("Status") = "O" : w("DateStamp") = "" : w("Desc") = ""
+                       Audit(w)
+                       Table(WARRANTS).Save()
+                       Dim answer = Reply.Records({"Warrant " & w("No") & " " & w("Name") & " is outstanding again"})
+                       answer.Info = "PAY warrant " & w("No") & " uncanceled"
+                       Return answer
+                   End Function)
             ' 17.02 uncancel: warrant key 15
             Answer("GLD.WARR.GENERAL.17.02",
                    Function(r)

@@ -1,0 +1,134 @@
+''' <summary>PAY warrants (WARPYC) and PAY uncancel (WARUCP), opened from the main window's tree.</summary>
+Public Class PayWarrantTests
+    ''' <summary>Searches the panel of a screen for one warrant of district 05, year 2026; the single result opens.</summary>
+    Private Shared Sub SearchOne(ByVal main As frmMain, ByVal screen As String, ByVal warrantNo As String)
+        main.OpenScreen(screen)
+        Dim panel = CType(main.pnlRight.Controls(0), ucPAYWarrantUncancelSearch)
+        SelectItemByTag(panel.cmbDistrict, "05")
+        SelectItemByTag(panel.cmbFY, "2026")
+        panel.txtWarrantFrom.Text = warrantNo
+        panel.txtWarrantTo.Text = ""
+        main.mnuSearch.PerformClick()
+    End Sub
+
+    ''' <summary>Fills the PAY cancel dialog and presses OK; returns its status message.</summary>
+    Private Shared Function Fill(ByVal d As frmCancelPAYWarrantInfo, ByVal cancelDate As String, ByVal reason As String, ByVal fy As String, ByVal effYear As String, ByVal quarter As String) As String
+        d.qdtCancelDate.Text = cancelDate
+        d.qtbCancelReason.Text = reason
+        d.qtbFY.Text = fy
+        d.qtbEffYr.Text = effYear
+        d.qtbEffQtr.Text = quarter
+        d.btnOK.PerformClick()
+        Return StatusText(d)
+    End Function
+
+    <Fact>
+    Public Sub OpenAPayWarrantAndCancelIt()
+        Dim name, address, status As String
+        Dim lines As Integer
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            WhenOpen(Of frmWARPYC)(Sub(f)
+                                                                       name = f.txtName.Text
+                                                                       address = f.txtAddress.Text
+                                                                       lines = f.grdDetails.Rows.Count
+                                                                       WhenOpen(Of frmCancelPAYWarrantInfo)(Sub(d) Fill(d, "03/15/2026", "EMPLOYEE TERMINATED", "", "", ""))
+                                                                       f.tsbCancelWarrant.PerformClick()
+                                                                       status = f.txtStatus.Text
+                                                                       f.Close()
+                                                                   End Sub)
+                                            SearchOne(main, "WARPYC", "300001")
+                                            Assert.Equal("C", main.CtrlPAYWarrantSearch.grdSearchResults.Rows(0).Cells("colStatus").Value)
+                                        End Sub)
+        Assert.Equal("GARCIA, MARIA", Trim(name))
+        Assert.Contains("415 OAK AVENUE", address)
+        Assert.Equal(2, lines)
+        Assert.Equal("Canceled", status)
+        Assert.Contains(Messages, Function(m) m.StartsWith("PAY warrant 00300001 canceled for FY 2026, effective 2025 quarter 1"))
+        Dim w = Row("GLDSYS.WARRANT", "No", "00300001")
+        Assert.Equal("C", w("Status"))
+        Assert.Equal("EMPLOYEE TERMINATED", w("Desc"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelDialogChecksEachFieldAndSendsNothingOnCancel()
+        Dim messages As New List(Of String)
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            WhenOpen(Of frmWARPYC)(Sub(f)
+                                                                       WhenOpen(Of frmCancelPAYWarrantInfo)(Sub(d)
+                                                                                                                messages.Add(Fill(d, "", "X", "", "", ""))
+                                                                                                                messages.Add(Fill(d, "08/01/2026", "X", "", "", ""))
+                                                                                                                messages.Add(Fill(d, "03/15/2026", "", "", "", ""))
+                                                                                                                messages.Add(Fill(d, "03/15/2026", "X", "24", "", ""))
+                                                                                                                messages.Add(Fill(d, "03/15/2026", "X", "26", "22", ""))
+                                                                                                                messages.Add(Fill(d, "03/15/2026", "X", "26", "", "5"))
+                                                                                                                d.btnCancel.PerformClick()
+                                                                                                            End Sub)
+                                                                       f.tsbCancelWarrant.PerformClick()
+                                                                       f.Close()
+                                                                   End Sub)
+                                            SearchOne(main, "WARPYC", "300002")
+                                        End Sub)
+        Assert.Equal({"Please enter the Cancel Date", "cancel date must be in the current fiscal year", "Please enter the Reason",
+                      "Cancelation year cannot be before date paid year", "Effective year cannot be less than date paid year - 1",
+                      "Effective quarter must be from 1 to 4 or left blank"}, messages)
+        Assert.Equal("O", Row("GLDSYS.WARRANT", "No", "00300002")("Status"))
+    End Sub
+
+    <Fact>
+    Public Sub UncancelAFoundCanceledPayWarrant()
+        Dim status As String = Nothing
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            WhenOpen(Of frmWARUCP)(Sub(f)
+                                                                       f.tsbUncancelWarrant.PerformClick()
+                                                                       status = StatusText(f)
+                                                                       f.Close()
+                                                                   End Sub)
+                                            SearchOne(main, "WARUCP", "")
+                                        End Sub)
+        Assert.StartsWith("PAY warrant 00300003 uncanceled", status)
+        Assert.Equal("O", Row("GLDSYS.WARRANT", "No", "00300003")("Status"))
+    End Sub
+
+    <Fact>
+    Public Sub UncancelSearchChecksTheChosenDistrictYearAndRanges()
+        Dim statuses As New List(Of String)
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WARUCP")
+                                            Dim panel = main.CtrlPAYWarrantUncancelSearch
+                                            Dim search = Sub()
+                                                             main.mnuSearch.PerformClick()
+                                                             statuses.Add(main.tslStatus.Text)
+                                                         End Sub
+                                            SelectItemByTag(panel.cmbDistrict, "  ")
+                                            SelectItemByTag(panel.cmbFY, "2026")
+                                            search()
+                                            panel.txtWarrantFrom.Text = "300001"
+                                            panel.txtEmployeeID.Text = "123456789"
+                                            search()
+                                            SelectItemByTag(panel.cmbDistrict, "05")
+                                            panel.txtEmployeeID.Text = ""
+                                            panel.qdtStartDate.Text = "03/01/2026" : panel.qdtEndDate.Text = "02/01/2026"
+                                            search()
+                                        End Sub)
+        Assert.Equal({"A search in all districts or all years must be limited by warrant number (individual or range)",
+                      "To search by Employee ID or SSN, a District must be selected",
+                      "'Date from' value should be less/equal to 'Date to'"}, statuses)
+    End Sub
+
+    <Fact>
+    Public Sub CancelRefusedByTheServerShowsItsReason()
+        Dim status As String = Nothing
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            WhenOpen(Of frmWARPYC)(Sub(f)
+                                                                       Row("GLDSYS.WARRANT", "No", "00300002")("Status") = "C"
+                                                                       WhenOpen(Of frmCancelPAYWarrantInfo)(Sub(d) Fill(d, "03/15/2026", "DUPLICATE", "", "", ""))
+                                                                       f.tsbCancelWarrant.PerformClick()
+                                                                       status = f.txtStatus.Text
+                                                                       f.Close()
+                                                                   End Sub)
+                                            SearchOne(main, "WARPYC", "300002")
+                                        End Sub)
+        Assert.Contains("Warrant 00300002 is already canceled", Messages)
+        Assert.Equal("Outstanding", status)
+    End Sub
+End Class
