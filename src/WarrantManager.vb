@@ -349,4 +349,98 @@ Partial Public NotInheritable Class WarrantManager
 
 #End Region
 
+#Region " Hand warrants "
+
+    ''' <summary>Search criteria for hand warrants: a warrant search limited to hand warrants.</summary>
+    Public Class HANDWarrantSearchParms
+        Inherits WarrantSearchParms
+        Public Sub New()
+            HandWarrantFlag = "Y"
+        End Sub
+        Public Sub New(ByVal warrantType As String, ByVal dist As String, ByVal fy As String, ByVal warrantFrom As String, ByVal warrantTo As String,
+                       ByVal dateFrom As Date, ByVal dateTo As Date, ByVal status As String)
+            MyBase.New(warrantType, dist, fy, warrantFrom, warrantTo, dateFrom, dateTo, status, "0", "Y")
+        End Sub
+    End Class
+
+    Public Shared Function SearchHANDWarrants(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As HANDWarrantSearchParms) As WarrantRecords
+        Return SearchWarrants(SearchSocket, parms)
+    End Function
+
+    ''' <summary>One account line of a hand warrant, as the add sends it (90 characters).</summary>
+    Public Class AddHandWarrantAccount
+        Public AcctClass As String = ""
+        Public Description As String = ""
+        Public Payment As String = ""
+        Public LiabFlag As String = ""
+        Public UTFlag As String = ""
+        Public UTAmt As String = ""
+        Public Ten99Flag As String = ""
+        Public POLine As String = ""
+        Public PONumber As String = ""
+
+        Public Function AsString() As String
+            Return GetFixedLengthString(AcctClass, 30) & GetFixedLengthString(Description, 15) & GetFixedLengthString(Payment, 14) &
+                   GetFixedLengthString(LiabFlag, 1) & GetFixedLengthString(UTFlag, 1) & GetFixedLengthString(UTAmt, 14) &
+                   GetFixedLengthString(Ten99Flag, 1) & GetFixedLengthString(POLine, 4) & GetFixedLengthString(PONumber, 10)
+        End Function
+    End Class
+
+    ''' <summary>The remit name and address printed on a hand warrant (154 characters).</summary>
+    Public Class AddHANDWarrantAddressRecord
+        Public VendorAddressNo As String = ""
+        Public RemitName As String = ""
+        Public WrAddress1 As String = ""
+        Public WrAddress2 As String = ""
+        Public WrAddress3 As String = ""
+        Public WrCity As String = ""
+        Public WrState As String = ""
+        Public WrZip As String = ""
+
+        Public Function AsString() As String
+            Return GetFixedLengthString(VendorAddressNo, 2) & GetFixedLengthString(RemitName, 30) & GetFixedLengthString(WrAddress1, 30) &
+                   GetFixedLengthString(WrAddress2, 30) & GetFixedLengthString(WrAddress3, 30) & GetFixedLengthString(WrCity, 20) &
+                   GetFixedLengthString(WrState, 2) & GetFixedLengthString(WrZip, 10)
+        End Function
+    End Class
+
+    Public Shared _AddWarrantsResult As Boolean
+    Public Shared _AddWarrantsFailedReason As String = ""
+    Public Shared _AddWarrantAccountsResult As Boolean
+    Public Shared _AddWarrantAccountsFailedReason As String = ""
+
+    ''' <summary>Adds a hand warrant with its address (17.04), then its account lines (17.05).</summary>
+    Public Shared Function AddHANDWarrant(ByRef SearchSocket As TELTANORSocketProxy, ByVal warrantRec As WarrantRecord, ByVal accounts() As AddHandWarrantAccount, ByVal address As AddHANDWarrantAddressRecord) As Boolean
+        Dim warrant As GLDSYS.WARRANT = warrantRec.Value
+        _AddWarrantsResult = SendRequest(SearchSocket, CMD_CHANGE, "04", warrant.AsString(SearchSocket.ServerDataType) & If(address, New AddHANDWarrantAddressRecord).AsString) = STR_03
+        _AddWarrantsFailedReason = If(_AddWarrantsResult, "", _replyInfo)
+        _AddWarrantAccountsResult = False
+        _AddWarrantAccountsFailedReason = ""
+        If Not _AddWarrantsResult Then Return False
+        Dim lines As String = String.Concat(If(accounts, New AddHandWarrantAccount() {}).Where(Function(a) a IsNot Nothing).Select(Function(a) a.AsString))
+        _AddWarrantAccountsResult = SendRequest(SearchSocket, CMD_CHANGE, "05", WarrantKey(warrant.DiNo, warrant.YrNo, warrant.No) & lines) = STR_03
+        _AddWarrantAccountsFailedReason = If(_AddWarrantAccountsResult, "", _replyInfo)
+        Return _AddWarrantAccountsResult
+    End Function
+
+    Public Class DeleteHandWarrantParms
+        Public Year4 As String = ""
+        Public DiNo As String = ""
+        Public WarrantNo As String = ""
+    End Class
+
+    Public Class DeleteWarrantResponse
+        Inherits ChangeResponse
+        Friend Sub New(ByVal ok As Boolean, ByVal message As String)
+            MyBase.New(ok, message)
+        End Sub
+    End Class
+
+    Public Shared Function DeleteWarrant(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As DeleteHandWarrantParms) As DeleteWarrantResponse
+        Dim status As String = SendRequest(SearchSocket, CMD_CHANGE, "06", WarrantKey(parms.DiNo, parms.Year4, parms.WarrantNo))
+        Return New DeleteWarrantResponse(status = STR_03, _replyInfo)
+    End Function
+
+#End Region
+
 End Class

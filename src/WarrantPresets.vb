@@ -64,11 +64,12 @@ Public Class WarrantPresets
     Public Class DefaultWarrantPresets
         Public Shared ReadOnly Property WARUCA As New WARUCAPresets("WARUCAPresets")
         Public Shared ReadOnly Property WARAPC As New WARUCAPresets("WARAPCPresets")
+        Public Shared ReadOnly Property WARAPH As New WARUCAPresets("WARAPHPresets")
         Public Shared ReadOnly Property WARUCP As New WARUCPPresets("WARUCPPresets")
         Public Shared ReadOnly Property WARPYC As New WARUCPPresets("WARPYCPresets")
 
         Private Shared Function All() As WARUCAPresets()
-            Return {WARUCA, WARAPC, WARUCP, WARPYC}
+            Return {WARUCA, WARAPC, WARAPH, WARUCP, WARPYC}
         End Function
 
         ''' <summary>Fills the existing preset objects from the settings (the panels may hold them already).</summary>

@@ -24,6 +24,7 @@ Partial Class frmMain
         Me.mnuSearchMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuSearch = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuClear = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuNew = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuSettings = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem
@@ -49,7 +50,7 @@ Partial Class frmMain
         Me.mnuFile.Text = "&File"
         Me.mnuExit.Name = "mnuExit"
         Me.mnuExit.Text = "E&xit"
-        Me.mnuSearchMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSearch, Me.mnuClear})
+        Me.mnuSearchMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSearch, Me.mnuClear, Me.mnuNew})
         Me.mnuSearchMenu.Name = "mnuSearchMenu"
         Me.mnuSearchMenu.Text = "&Search"
         Me.mnuSearch.Name = "mnuSearch"
@@ -57,6 +58,9 @@ Partial Class frmMain
         Me.mnuSearch.Text = "&Search"
         Me.mnuClear.Name = "mnuClear"
         Me.mnuClear.Text = "&Clear"
+        Me.mnuNew.Name = "mnuNew"
+        Me.mnuNew.ShortcutKeys = System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N
+        Me.mnuNew.Text = "&New Warrant"
         Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSettings})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "&Tools"
@@ -124,6 +128,7 @@ Partial Class frmMain
     Friend WithEvents mnuSearchMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSearch As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuClear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNew As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem

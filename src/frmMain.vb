@@ -41,6 +41,30 @@ Public Class frmMain
         AddScreen("WARUCA", "AP Warrant Uncancel", Sub(n) ShowSearchPanel(CtrlWarrantUncancelSearch))
         AddScreen("WARPYC", "PAY Warrants", Sub(n) ShowSearchPanel(CtrlPAYWarrantSearch))
         AddScreen("WARUCP", "PAY Warrant Uncancel", Sub(n) ShowSearchPanel(CtrlPAYWarrantUncancelSearch))
+        AddScreen("WARAPH", "AP Hand Warrants", Sub(n) ShowSearchPanel(CtrlHandWarrantSearch))
+    End Sub
+
+    Private WithEvents _ctrlHandWarrantSearch As ucHandWarrantSearch
+    ''' <summary>The AP hand-warrant search panel (WARAPH).</summary>
+    Friend ReadOnly Property CtrlHandWarrantSearch As ucHandWarrantSearch
+        Get
+            If _ctrlHandWarrantSearch Is Nothing OrElse _ctrlHandWarrantSearch.IsDisposed Then _ctrlHandWarrantSearch = New ucHandWarrantSearch
+            Return _ctrlHandWarrantSearch
+        End Get
+    End Property
+
+    ''' <summary>Shows a saved hand warrant in the hand-warrant search results.</summary>
+    Public Sub UpdateSearchHandWarrantResults(ByVal parms As WarrantManager.HANDWarrantSearchParms)
+        CtrlHandWarrantSearch.ShowSearchResults(parms)
+    End Sub
+
+    ''' <summary>Drops a deleted hand warrant from the search results.</summary>
+    Public Sub UpdateSearchHandWarrantResultsDeleted(ByVal warrantNo As String)
+        CtrlHandWarrantSearch.RemoveWarrant(warrantNo)
+    End Sub
+
+    Private Sub mnuNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuNew.Click
+        If TypeOf CurrentSearchPanel Is ucHandWarrantSearch Then CType(CurrentSearchPanel, ucHandWarrantSearch).NewWarrant()
     End Sub
 
     Private WithEvents _ctrlPAYWarrantSearch As ucPAYWarrantSearch
@@ -80,7 +104,8 @@ Public Class frmMain
     End Property
 
     Private Sub SearchRangeTooWide(ByVal count As Integer) Handles _ctrlWarrantSearch.SearchRangeTooWide, _ctrlWarrantUncancelSearch.SearchRangeTooWide,
-                                                                 _ctrlPAYWarrantSearch.SearchRangeTooWide, _ctrlPAYWarrantUncancelSearch.SearchRangeTooWide
+                                                                 _ctrlPAYWarrantSearch.SearchRangeTooWide, _ctrlPAYWarrantUncancelSearch.SearchRangeTooWide,
+                                                                 _ctrlHandWarrantSearch.SearchRangeTooWide
         DisplayStatus("The warrant number range spans " & count & " warrants; search 100 or fewer at a time")
     End Sub
 

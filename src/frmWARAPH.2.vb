@@ -6,21 +6,19 @@ Imports TELTANORSystem.TELTANORExceptions
 Imports TELTANORSystem.TELTANORNetBase
 Imports TELTANORSystem.TELTANORNetBase.CoreStrings
 Imports TELTANORSystem.TELTANORNetBase.CoreRoutines
-Imports TELTANORSystem.QSSNETControls.WinForm
 Imports TELTANORSystem.GUI.Controls
 Imports System.ComponentModel
 
 
 Partial Public Class frmWARAPH
     Inherits System.Windows.Forms.Form
-    Implements TELTANORSystem.QSSNETControls.WinForm.IDataForm
 
     Private Const ACCTNUM As String = "colAcctNumber"
     Private _mode As TELTANOREnumerations.DATA_FORM_MODE = TELTANOREnumerations.DATA_FORM_MODE.NotOpened
-    Public Event DataFormClosed As IDataForm.DataFormClosedEventHandler Implements TELTANORSystem.QSSNETControls.WinForm.IDataForm.DataFormClosed
-    Public Event DataFormClosing As IDataForm.DataFormClosingEventHandler Implements TELTANORSystem.QSSNETControls.WinForm.IDataForm.DataFormClosing
-    Public Event DataFormShown As IDataForm.DataFormShownEventHandler Implements TELTANORSystem.QSSNETControls.WinForm.IDataForm.DataFormShown
-    Public Event DataObjectChanged As IDataForm.DataObjectChangedEventHandler Implements TELTANORSystem.QSSNETControls.WinForm.IDataForm.DataObjectChanged
+    Public Event DataFormClosed As IDataForm.DataFormClosedEventHandler Implements IDataForm.DataFormClosed
+    Public Event DataFormClosing As IDataForm.DataFormClosingEventHandler Implements IDataForm.DataFormClosing
+    Public Event DataFormShown As IDataForm.DataFormShownEventHandler Implements IDataForm.DataFormShown
+    Public Event DataObjectChanged As IDataForm.DataObjectChangedEventHandler Implements IDataForm.DataObjectChanged
     ''' <summary>
     ''' Runs on the worker thread and checks the lookup window's returned account every 100 ms. The
     ''' loop ends only once a non-blank account appears, so this handler waits until the lookup
@@ -99,8 +97,4 @@ Partial Public Class frmWARAPH
         ' Lookup is turned off after SetUpAccountClass has run.
         qacAccount.AllowLookUp = False
     End Sub
-    Public Property CurrWarrantRecord() As NorvaTor.WarrantManager.WarrantRecord
-    Public Property CurrCaller() As Object
-    Public Property CurrDist() As String
-    Public Property CurrFY() As String
 End Class

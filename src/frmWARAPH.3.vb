@@ -22,7 +22,7 @@ Partial Public Class frmWARAPH
 
 #Region " Public Properties "
 
-    Public ReadOnly Property SSManager As TELTANORStatusStripManager Implements IDataForm.SSManager
+    Public ReadOnly Property SSManager As TELTANORStatusStripManager
 		Get
 			Return _SSManager
 		End Get
@@ -52,7 +52,7 @@ Partial Public Class frmWARAPH
 		End Set
 	End Property
 
-	Public Property CurrCaller() As Object Implements IDataForm.CurrCaller
+	Public Property CurrCaller() As Object
 		Get
 			Return _currCaller
 		End Get
@@ -61,7 +61,7 @@ Partial Public Class frmWARAPH
 		End Set
 	End Property
 
-	Public Property CurrDist() As String Implements IDataForm.CurrDist
+	Public Property CurrDist() As String
 		Get
 			Return _currDist
 		End Get
@@ -72,7 +72,7 @@ Partial Public Class frmWARAPH
 		End Set
 	End Property
 
-	Public Property CurrFY() As String Implements IDataForm.CurrFY
+	Public Property CurrFY() As String
 		Get
 			Return _currFY
 		End Get
@@ -133,7 +133,7 @@ Partial Public Class frmWARAPH
 #End Region
 
 #Region " Public Methods "
-	Public Sub ClearDirtyFlag()
+	Public Sub ClearDirtyFlag() Implements IDataForm.ClearDirtyFlag
 		IsDirty = False
 	End Sub
 
@@ -141,7 +141,7 @@ Partial Public Class frmWARAPH
 	''' txtAddress, txtFY, txtActionDate and txtActionDesc are left alone here; DisplayData sets
 	''' them.
 	''' </summary>
-	Public Sub ClearForm()
+	Public Sub ClearForm() Implements IDataForm.ClearForm
 		'This method is different from PrepareForNewRecord in that it
 		'clears stuff but does not prepare the form for a new record
 		'necessarily.
@@ -166,7 +166,7 @@ Partial Public Class frmWARAPH
         DisplayStatus(Nothing)
 	End Sub
 
-    Public Sub CloseForm()
+    Public Sub CloseForm() Implements IDataForm.CloseForm
         Me.Close()
     End Sub
 

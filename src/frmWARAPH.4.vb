@@ -374,6 +374,8 @@ Partial Public Class frmWARAPH
                     ' With no current record, NEW_RECORD_MODE disables Refresh and clears the
                     ' warrant number, and READ_ONLY_MODE disables Delete.
                     CurrWarrantRecord = Nothing 'So Refresh will access Add
+                    ' The saved number now exists, so it is cleared for the next warrant.
+                    txtWarrantNo.Clear()
                 Catch ex As Exception
 
                 End Try
@@ -382,7 +384,7 @@ Partial Public Class frmWARAPH
             End If
 
         End If
-
+        Return _AddSucceeded
     End Function
 
 

@@ -296,7 +296,7 @@ Partial Public Class frmWARAPH
             If wrno <> "" Then
                 ' The number is padded to 8 characters before the search, and the padded form is
                 ' shown back to the user.
-                wrno = GetFixedLengthString(wrno, 8)
+                wrno = GetFixedLengthString(wrno, 8, "0"c, False)
                 txtWarrantNo.Text = wrno
 
                 If WarrantExists(wrno) Then

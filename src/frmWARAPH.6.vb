@@ -240,7 +240,7 @@ Partial Public Class frmWARAPH
                 If .Rows(e.RowIndex).ReadOnly Then Exit Sub
                 ' The default from SetAccountQ is applied only when the account cell is blank, so
                 ' an account already entered is never overwritten.
-                If Trim(Format(.GetCellValue(.Columns(ACCTNUM).Index, e.RowIndex))) = "" Then
+                If Trim(Strings.Format(.GetCellValue(.Columns(ACCTNUM).Index, e.RowIndex))) = "" Then
                     SetAccountQ(e.RowIndex)
                 End If
             Catch ex As Exception

@@ -18,15 +18,6 @@ Partial Public Class frmWARAPH
 
 #Region "Events"
 
-    'free form data form
-    Private Event DataFormClosed As IDataForm.DataFormClosedEventHandler Implements IDataForm.DataFormClosed
-    ''' <summary>
-    ''' These events are Private, so callers can subscribe only through an IDataForm reference.
-    ''' </summary>
-    Private Event DataFormClosing As IDataForm.DataFormClosingEventHandler Implements IDataForm.DataFormClosing
-    Private Event DataFormShown As IDataForm.DataFormShownEventHandler Implements IDataForm.DataFormShown
-    Private Event DataObjectChanged As IDataForm.DataObjectChangedEventHandler Implements IDataForm.DataObjectChanged
-
 #End Region 'Events
 
 

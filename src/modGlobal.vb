@@ -165,7 +165,7 @@ Public NotInheritable Class modGlobal
         Return Not isZeroDate(d) AndAlso getFullYear(fy) = getFullYear(GetFiscalYear(d))
     End Function
 
-    Public Shared Function FormatNumericString(ByVal value As Double, ByVal fmt As String) As String
+    Public Shared Function FormatNumericString(ByVal value As Double, Optional ByVal fmt As String = "#,##0.00") As String
         Return value.ToString(fmt, Globalization.CultureInfo.InvariantCulture)
     End Function
 
@@ -201,6 +201,21 @@ Public NotInheritable Class modGlobal
         Dim stars As Integer = Math.Max(0, Math.Min(CInt(Val(UserSecurityManager.SecuritySettings(UserSecurityManager.GETEMX))), ssn.Length))
         Return New String("*"c, stars) & ssn.Substring(stars)
     End Function
+
+    ''' <summary>Accounts used lately, offered by the account boxes.</summary>
+    Public Shared __mruAccounts As String() = New String() {}
+
+    ''' <summary>Puts an account at the head of the recent-accounts list and offers the list in the box.</summary>
+    Public Shared Sub PopulateAccountClassCombo(ByVal acct As TELTANORAccountClass, ByVal formattedAccount As String, ByVal b As Boolean)
+        acct.FormattedText = formattedAccount
+        Dim clip As String = acct.ClipText
+        __mruAccounts = {clip}.Concat(__mruAccounts.Where(Function(a) a <> clip)).Take(20).ToArray
+        ReloadAccountClassCombo(acct)
+    End Sub
+
+    Public Shared Sub ReloadAccountClassCombo(ByVal acct As TELTANORAccountClass)
+        acct.LoadList(__mruAccounts)
+    End Sub
 
 #Region " Combo boxes "
 
@@ -278,7 +293,7 @@ Public NotInheritable Class modGlobal
         Next
     End Function
 
-    Public Shared Sub ChangeDatePickerStyle(ByVal f As Control, ByVal style As TELTANOREnumerations.TELTANORDatePickerStyle)
+    Public Shared Sub ChangeDatePickerStyle(ByVal f As Control, Optional ByVal style As TELTANOREnumerations.TELTANORDatePickerStyle = TELTANOREnumerations.TELTANORDatePickerStyle.standard)
         For Each dp In AllControls(f).OfType(Of TELTANORDateTimePicker2)()
             dp.Style = style
         Next

@@ -19,6 +19,7 @@ Public Class ucWarrantUncancelSearch
     Private _currFY As String = QSSsystem.qssnetbase.qssclass.UserYear
     Private ReadOnly _currPresets As WARUCAPresets = DefaultWarrantPresets.WARUCA
     Private ReadOnly _searchStatus As String = "C"
+    Private ReadOnly _handWarrantFlag As String = " "
     Private _currWarrant As WarrantRecord
     Private _frmWARUCA As frmWARUCA
     Private _selectBlank As Boolean
@@ -40,10 +41,11 @@ Public Class ucWarrantUncancelSearch
     End Sub
 
     ''' <summary>For a search panel of the same criteria and grid: its own presets and status searched.</summary>
-    Protected Sub New(ByVal presets As WARUCAPresets, ByVal searchStatus As String)
+    Protected Sub New(ByVal presets As WARUCAPresets, ByVal searchStatus As String, Optional ByVal handWarrantFlag As String = " ")
         Me.New()
         _currPresets = presets
         _searchStatus = searchStatus
+        _handWarrantFlag = handWarrantFlag
     End Sub
 #End Region
 
@@ -277,7 +279,7 @@ Public Class ucWarrantUncancelSearch
                 If isZeroDate(.DateTo) Then .DateTo = .DateFrom
                 .Status = _searchStatus
                 .ssn_empid = "0"
-                .HandWarrantFlag = " "
+                .HandWarrantFlag = _handWarrantFlag
                 'Validate search range
                 Dim ifrom, ito As Integer
                 integer.TryParse(.WarrantFrom, ifrom)

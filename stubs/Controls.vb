@@ -396,6 +396,19 @@ Namespace TELTANORSystem.GUI.Controls
             AllowUserToAddRows = False
         End Sub
 
+        Private _inCellValidating As Boolean
+        ''' <summary>A handler that ends the edit it is validating does not validate the cell again
+        ''' (as in .NET; Mono's grid would recurse).</summary>
+        Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
+            If _inCellValidating Then Return
+            _inCellValidating = True
+            Try
+                MyBase.OnCellValidating(e)
+            Finally
+                _inCellValidating = False
+            End Try
+        End Sub
+
         Public Property Editable As Boolean
             Get
                 Return Not Me.ReadOnly

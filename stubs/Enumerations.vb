@@ -1,7 +1,7 @@
 ' Stand-in for the vendor framework's enumerations. Every spelling the program uses is here; where the
 ' callers show that two spellings mean one mode, they share a value.
 Namespace TELTANORSystem.ConstantsAndStructures
-    Public Class TELTANOREnumerations
+    Public Module TELTANOREnumerations
         Public Enum DATA_FORM_MODE
             NoMode = 0 : qdmNONE = 0 : NotOpened = 0 : frmModeUndefined = 0 : FORM_LOADED = 0
             Browse = 1 : BROWSE_MODE = 1 : DisplayMode = 1 : ViewMode = 1 : qdmView = 1 : Inspect = 1 : InspectMode = 1
@@ -49,5 +49,5 @@ Namespace TELTANORSystem.ConstantsAndStructures
             [Integer] = 3 : PositiveInteger = 3 : tsInteger = 3 : TELTANORWarrantNumber = 3
             Money = 4
         End Enum
-    End Class
+    End Module
 End Namespace

@@ -101,3 +101,77 @@ Namespace QSSSystem.QSSNetBase
         Inherits TELTANORSystem.QSSNETBase.TELTANORClass
     End Class
 End Namespace
+
+Namespace QSSSystem.QSSNetBase
+    ''' <summary>The framework's older (QSS) name of the data-form interface.</summary>
+    Public Interface IDataForm
+        Inherits TELTANORSystem.TELTANORNetBase.IDataForm
+    End Interface
+
+    ''' <summary>
+    ''' The framework's general account check: the account must fit the district's account-class
+    ''' layout and stand, active, in the district's account list (the stand-in's GLDSYS.ACCOUNT_CLASS).
+    ''' </summary>
+    Public Class ValidateAccount
+        Public Shared Property ValidAccount As Boolean
+        Public Shared Property ErrorMessage As String = ""
+
+        Public Shared Sub z(ByVal dist As String, ByVal fy As String, ByVal account As String, ByVal allowPartial As Boolean)
+            Dim srv = TELTANORSystem.StandIn.Server.Current
+            Dim row = srv.Table("GLDSYS.ACCOUNT_CLASS").Rows.FirstOrDefault(Function(r) TELTANORSystem.StandIn.Server.SameNumber(r("DiNo"), dist) AndAlso TELTANORSystem.StandIn.Server.SameYear(r("YrNo"), fy) AndAlso r("Acctclass") = Trim(account))
+            ValidAccount = row IsNot Nothing
+            ErrorMessage = If(row Is Nothing, "account " & Trim(account) & " is not in the account list", "")
+        End Sub
+    End Class
+End Namespace
+
+Namespace TELTANORSystem.TELTANORNetBase
+    ''' <summary>
+    ''' Stand-in for the separate account lookup program: a plain picker of the district's accounts
+    ''' (the stand-in's GLDSYS.ACCOUNT_CLASS table). AccountReturned holds the account picked.
+    ''' </summary>
+    Public Class GLLookupWrapper
+        Public Shared Property DontReturnAcct As Boolean
+        Public Shared Property SessionID As String = ""
+        Public Shared Property UserDI As String = ""
+        Public Shared Property UserYR As String = ""
+        Public Shared Property UserSite As String = ""
+        Public Shared Property DATAName As String = ""
+        Public Shared Property AccountReturned As String = ""
+
+        ''' <summary>0 when the lookup can start.</summary>
+        Public Shared Function InitLookup() As Integer
+            AccountReturned = ""
+            Return 0
+        End Function
+
+        Public Shared Sub ShowLookUp(ByVal startAccount As Object)
+            Dim srv = StandIn.Server.Current
+            Using f As New Form With {.Text = "Account Lookup", .Size = New Size(420, 360), .StartPosition = FormStartPosition.CenterScreen}
+                Dim list As New ListBox With {.Dock = DockStyle.Fill}
+                For Each r In srv.Table("GLDSYS.ACCOUNT_CLASS").Rows.Where(Function(x) StandIn.Server.SameNumber(x("DiNo"), UserDI) AndAlso StandIn.Server.SameYear(x("YrNo"), UserYR))
+                    list.Items.Add(r("Acctclass") & "  " & r("Title"))
+                Next
+                Dim ok As New Button With {.Text = "OK", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
+                f.Controls.Add(list)
+                f.Controls.Add(ok)
+                f.AcceptButton = ok
+                If f.ShowDialog() = DialogResult.OK AndAlso list.SelectedItem IsNot Nothing Then
+                    AccountReturned = list.SelectedItem.ToString.Split(" "c)(0)
+                End If
+            End Using
+        End Sub
+    End Class
+End Namespace
+
+Namespace QSSSystem.QSSNetBase
+    ''' <summary>The framework's older (QSS) name of the string routines.</summary>
+    Public Module CoreRoutines
+        Public Function GetFixedLengthString(ByVal value As String, ByVal length As Integer, Optional ByVal fill As Char = " "c, Optional ByVal padRight As Boolean = True) As String
+            Return TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(value, length, fill, padRight)
+        End Function
+        Public Sub SetupFormCaption(ByVal theForm As Form, ByVal screenName As String, ByVal district As String, ByVal product As String)
+            TELTANORSystem.TELTANORNetBase.CoreRoutines.SetupFormCaption(theForm, screenName, district, product)
+        End Sub
+    End Module
+End Namespace

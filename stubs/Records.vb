@@ -132,11 +132,51 @@ Namespace TELTANORSystem.Databases.GLDSYS
     End Structure
 
     Public Structure VENDOR
+        <Fld(6)> Public No As String
+        <Fld(30)> Public Name As String
+        <Fld(30)> Public Addr1 As String
+        <Fld(30)> Public Addr2 As String
+        <Fld(30)> Public Addr3 As String
+        <Fld(20)> Public City As String
+        <Fld(2)> Public State As String
+        <Fld(10)> Public Zip As String
+        <Fld(30)> Public Rname As String
+        <Fld(30)> Public Raddr1 As String
+        <Fld(30)> Public Raddr2 As String
+        <Fld(30)> Public Raddr3 As String
+        <Fld(20)> Public Rcity As String
+        <Fld(2)> Public Rstate As String
+        <Fld(10)> Public Rzip As String
         <Fld(1)> Public MsgFlag As String
+        <Fld(8, 2, 4)> Public UTaxRate() As Double
+        <Fld(8)> Public UTOb1 As String
+        <Fld(8)> Public UTSo1 As String
+        <Fld(8)> Public UTOb2 As String
+        <Fld(8)> Public UTSo2 As String
         Public Sub New(ByVal init As Object)
             If init Is Nothing Then Return
             Dim b As VENDOR = CType(RecordCodec.Blank(GetType(VENDOR)), VENDOR)
+            No = b.No
+            Name = b.Name
+            Addr1 = b.Addr1
+            Addr2 = b.Addr2
+            Addr3 = b.Addr3
+            City = b.City
+            State = b.State
+            Zip = b.Zip
+            Rname = b.Rname
+            Raddr1 = b.Raddr1
+            Raddr2 = b.Raddr2
+            Raddr3 = b.Raddr3
+            Rcity = b.Rcity
+            Rstate = b.Rstate
+            Rzip = b.Rzip
             MsgFlag = b.MsgFlag
+            UTaxRate = b.UTaxRate
+            UTOb1 = b.UTOb1
+            UTSo1 = b.UTSo1
+            UTOb2 = b.UTOb2
+            UTSo2 = b.UTSo2
         End Sub
         Public Shared Function GetSize(ByVal dataType As String) As Integer
             Return RecordCodec.Size(GetType(VENDOR))
