@@ -42,6 +42,9 @@ Public Class frmMain
         AddScreen("WARPYC", "PAY Warrants", Sub(n) ShowSearchPanel(CtrlPAYWarrantSearch))
         AddScreen("WARUCP", "PAY Warrant Uncancel", Sub(n) ShowSearchPanel(CtrlPAYWarrantUncancelSearch))
         AddScreen("WARAPH", "AP Hand Warrants", Sub(n) ShowSearchPanel(CtrlHandWarrantSearch))
+        AddScreen("WRSTOP", "Stop Payment on Warrant", Sub(n) ShowNodeForm(n, Function() New frmWRSTOPS(Me, n)))
+        AddScreen("REC010", "Recon Account Master", Sub(n) ShowNodeForm(n, Function() New frmREC010(Me, n)))
+        AddScreen("RECUPD", "Recon Records", Sub(n) ShowNodeForm(n, Function() New frmRECUPD(Me, n)))
     End Sub
 
     Private WithEvents _ctrlHandWarrantSearch As ucHandWarrantSearch

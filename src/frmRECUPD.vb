@@ -667,7 +667,7 @@ Public Class frmRECUPD
                         retval = True
                     ' The record already exists, so an Add is refused as a duplicate.
                     Case "A"
-                        DisplayStatus(GlobalServerCalls._GetRD_RECORDResultErrorMsg)
+                        DisplayStatus("A record for this control date and warrant already exists")
                         retval = False
                     Case Else
                         retval = True

@@ -39,6 +39,7 @@ Public Class frmWRSTOPS
         MyBase.New()
         Me.InitializeComponent()
         Me._caller = caller
+        Me._referenceNode = EntryPoint._mainForm.SelectedNode
         Me.PerformStartupChores()
     End Sub
 
@@ -143,6 +144,11 @@ Public Class frmWRSTOPS
         Dim WarrantToStop As String = TELTANORSystem.TELTANORNetBase.CoreRoutines.GetFixedLengthString(Trim(Me.qtbWarrant.Text), 8, "0"c, False)
         Me.qtbWarrant.Text = WarrantToStop
         Me.qtbWarrant.SelectAll()
+        ' The stop applies to the loaded warrant, so the box must still show that warrant.
+        If Me._WRSTOPS Is Nothing OrElse Trim(Me._WRSTOPS.WarrantNumber) <> WarrantToStop Then
+            Me.DisplayStatus("no warrant selected to update")
+            Return
+        End If
         Me.tsbGetWarrant.Enabled = False
         Me.tsmGetWarrant.Enabled = False
         Me.EnableSaveButtons(False)
@@ -900,7 +906,7 @@ Public Class frmWRSTOPS
 
     Private Sub qgDetails_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles qgDetails.SortCompare
         If e.Column.Name = "colAmount" Then
-            'If colAmount is column to sort on (numeric) then put zero amounts at the bottom
+            'If colAmount is column to sort on (numeric) then put non-numeric amounts at the bottom
             If IsNumeric(e.CellValue1) And IsNumeric(e.CellValue2) Then
                 If CDec(e.CellValue1.ToString) > CDec(e.CellValue2.ToString) Then
                     e.SortResult = 1
@@ -914,6 +920,7 @@ Public Class frmWRSTOPS
             ElseIf IsNumeric(e.CellValue2) Then
                 e.SortResult = -1
             End If
+            e.Handled = True
         End If
     End Sub
 #End Region

@@ -217,6 +217,20 @@ Public NotInheritable Class modGlobal
         acct.LoadList(__mruAccounts)
     End Sub
 
+    ''' <summary>Gives a menu item and its toolbar button the icon, and the button the item's text and shortcut as tooltip.</summary>
+    Public Shared Sub SetupMenuAndButton(ByVal item As ToolStripMenuItem, ByVal button As ToolStripItem, ByVal iconName As String, ByVal text As String, ByVal other As Object)
+        item.Image = TELTANORGlobal.GetTELTANORIcon(iconName).ToBitmap
+        If text <> "" Then item.Text = text
+        If button Is Nothing Then Return
+        button.Image = item.Image
+        button.ToolTipText = item.Text.Replace("&", "") & If(item.ShortcutKeyDisplayString <> "", " [" & item.ShortcutKeyDisplayString & "]", "")
+    End Sub
+
+    Public Shared Sub FocusDateControl(ByVal f As Form, ByVal picker As TELTANORDateTimePicker2)
+        picker.MaskedTB.Focus()
+        picker.MaskedTB.SelectAll()
+    End Sub
+
 #Region " Combo boxes "
 
     ''' <summary>Fills a combo with the districts of the logon year (tag: district number).</summary>
@@ -272,7 +286,7 @@ Public NotInheritable Class modGlobal
     End Function
 
     ''' <summary>Widens the drop-down list to its widest item.</summary>
-    Public Shared Sub SetDroppedWidth(ByVal cmb As ComboBox, ByVal b As Object, ByVal other As Object)
+    Public Shared Sub SetDroppedWidth(ByVal cmb As ComboBox, Optional ByVal b As Object = Nothing, Optional ByVal other As Object = Nothing, Optional ByVal c As Object = Nothing, Optional ByVal d As Object = Nothing)
         Dim widest As Integer = cmb.Width
         For Each item In cmb.Items
             widest = Math.Max(widest, TextRenderer.MeasureText(item.ToString, cmb.Font).Width + 20)

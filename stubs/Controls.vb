@@ -344,10 +344,13 @@ Namespace TELTANORSystem.GUI.Controls
         End Property
 
         ''' <summary>The amount typed, without "$" and commas; "" when blank.</summary>
-        Public ReadOnly Property FormattedValue As String
+        Public Property FormattedValue As String
             Get
                 Return _box.Text.Replace("$", "").Replace(",", "").Trim
             End Get
+            Set(ByVal v As String)
+                ClipText = v
+            End Set
         End Property
 
         Public Property Editable As Boolean
