@@ -45,6 +45,8 @@ Public Class frmMain
         AddScreen("WRSTOP", "Stop Payment on Warrant", Sub(n) ShowNodeForm(n, Function() New frmWRSTOPS(Me, n)))
         AddScreen("REC010", "Recon Account Master", Sub(n) ShowNodeForm(n, Function() New frmREC010(Me, n)))
         AddScreen("RECUPD", "Recon Records", Sub(n) ShowNodeForm(n, Function() New frmRECUPD(Me, n)))
+        AddScreen("WARPYV", "PAY Warrant Images", Sub(n) ShowNodeForm(n, Function() New frmViewWarrantPAYPdf(Me, n)))
+        AddScreen("WARAPV", "AP Warrant Images", Sub(n) ShowNodeForm(n, Function() New frmViewWarrantAPYPdf(Me, n)))
     End Sub
 
     Private WithEvents _ctrlHandWarrantSearch As ucHandWarrantSearch

@@ -276,7 +276,7 @@ Public Class frmViewWarrantAPYPdf
         ' Position 1 = "1" allows a district change, 3 = "Y" allows production runs, 5 = "Y"
         ' allows the X1 format. Mid past the end gives "", so a shorter string leaves that right
         ' off.
-        Dim s As String = _SecuritySettings.Item("WRVIEW")
+        Dim s As String = UserSecurityManager.SecuritySettings.Item("WRVIEW")
         DisplayUsersec(RTrim(s))
 
         ' ok to change district?

@@ -328,7 +328,7 @@ Public Class frmViewWarrantPAYPdf
         ' change district, char 4 = "Y" allows production runs, and char 6 = "Y" allows the X1
         ' format. A string too short to reach a position gives "" for it, which counts as not
         ' allowed.
-        Dim usersec As String = _SecuritySettings("WRVIEW")
+        Dim usersec As String = UserSecurityManager.SecuritySettings("WRVIEW")
         DisplayUsersec(RTrim(usersec))
         _OKtoChangeDistrict = (Mid(usersec, 2, 1) = "1")
         cboDistricts.Enabled = _OKtoChangeDistrict

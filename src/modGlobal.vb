@@ -239,7 +239,7 @@ Public NotInheritable Class modGlobal
         cmb.Items.Clear()
         If includeBlank Then cmb.AddItem("", blankTag)
         For Each row As DataRowView In DistrictRecords.DistrictDropdown(UserYear, False, enforceChgDis).DefaultView
-            cmb.AddItem(CStr(row("Display")), CStr(row("No")))
+            cmb.AddItem(CStr(row("No")), CStr(row("No")))
         Next
         If selectBlank AndAlso includeBlank Then
             SelectItemByTag(cmb, blankTag)

@@ -22,10 +22,10 @@ Namespace TELTANORSystem.TELTANORNetBase
             LowerStatusStrip.Items.AddRange(New ToolStripItem() {MessagePanel, ProgressbarPanel})
         End Sub
 
-        Public Sub SetUpStatusStrips(ByVal b1 As Boolean, ByVal b2 As Boolean, ByVal b3 As Boolean, ByVal b4 As Boolean, ByVal b5 As Boolean, ByVal b6 As Boolean, ByVal b7 As Boolean, ByVal b8 As Boolean, ByVal b9 As Boolean, ByVal mode As TELTANOREnumerations.TELTANORStatusStripMode, ByVal dataMode As TELTANOREnumerations.DATA_FORM_MODE)
+        Public Sub SetUpStatusStrips(ByVal showLowerStatusStrip As Boolean, ByVal showLowerMessagePanel As Boolean, ByVal showLowerAccountPanel As Boolean, ByVal showLowerModePanel As Boolean, ByVal showUpperStatusStrip As Boolean, ByVal showUpperUsersecPanel As Boolean, ByVal showUpperModePanel As Boolean, ByVal showUpperProgressBar As Boolean, ByVal showUpperMessagePanel As Boolean, ByVal statusMode As TELTANOREnumerations.TELTANORStatusStripMode, ByVal displayMode As TELTANOREnumerations.DATA_FORM_MODE)
             If Not _form.Controls.Contains(LowerStatusStrip) Then _form.Controls.Add(LowerStatusStrip)
             If Not _form.Controls.Contains(UpperStatusStrip) Then _form.Controls.Add(UpperStatusStrip)
-            DataAccessModePanel.Text = {"", "Browse", "Read only", "Edit", "Add"}(CInt(dataMode))
+            DataAccessModePanel.Text = {"", "Browse", "Read only", "Edit", "Add"}(CInt(displayMode))
         End Sub
 
         Public Sub setStatusMessage(ByVal msg As String)

@@ -46,9 +46,11 @@ End Namespace
 Namespace TELTANORSystem
     ''' <summary>Hands a PDF file to the desktop's PDF viewer (xdg-open) and nothing more.</summary>
     Public Class QSSPDFReader
-        Public Sub ShowPDFFile(ByVal fileName As String)
+        Public Sub ShowPDFFile(ByVal fileName As String, ByVal folder As String, ByVal flag As Boolean)
+            Dim full As String = fileName.Replace("\", "/")
+            If Not IO.Path.IsPathRooted(full) Then full = IO.Path.Combine(folder.Replace("\", "/"), full)
             Try
-                Process.Start(New ProcessStartInfo("xdg-open", """" & fileName & """") With {.UseShellExecute = False})
+                Process.Start(New ProcessStartInfo("xdg-open", """" & full & """") With {.UseShellExecute = False})
             Catch ex As Exception
             End Try
         End Sub
