@@ -216,6 +216,7 @@ Public Class frmMain
         QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMainLocSize", __frmMainLocSize, "frmMainLocSize", False)
         QSSXDSProxy.AddSettingsUpdate("GENERAL", "frmMainSplitDist", __frmMainSplitDist, "frmMainSplitDist", False)
         WarrantPresets.DefaultWarrantPresets.SavePresets()
+        SaveLayoutSettings()
     End Sub
 
     Private Sub ApplyPanelColors()

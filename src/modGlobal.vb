@@ -231,6 +231,56 @@ Public NotInheritable Class modGlobal
         picker.MaskedTB.SelectAll()
     End Sub
 
+    ''' <summary>The settings key of each window layout string read at start (EntryPoint), with the field holding it.</summary>
+    Private Shared ReadOnly LayoutSettings As String(,) = {
+        {"frmWARPYHLocSize", "__frmWARPYHLocSize"}, {"frmWARPYHColWidths", "__frmWARPYHColWidths"},
+        {"frmVwWrAPYPdf", "__frmViewWarrantAPYPdfLocSize"},
+        {"frmVwWrAPYPdfColsDocs", "__frmViewWarrantAPYPdfColWidthsDocs"},
+        {"frmVwWrAPYPdfColsRuns", "__frmViewWarrantAPYPdfColWidthsRuns"},
+        {"frmVwWrPAYPdf", "__frmViewWarrantPAYPdfLocSize"},
+        {"frmVwWrPAYPdfColsDocs", "__frmViewWarrantPAYPdfColWidthsDocs"},
+        {"frmVwWrPAYPdfColsRuns", "__frmViewWarrantPAYPdfColWidthsRuns"},
+        {"frmWROUTLLocSize", "__frmWROUTLLocSize"},
+        {"frmWROUTLColWidths", "__frmWROUTLColWidths"},
+        {"frmWARAPHLocSize", "__frmWARAPHLocSize"},
+        {"frmWARAPHColWidths", "__frmWARAPHColWidths"},
+        {"frmWRSTOPSLocSize", "__frmWRSTOPSLocSize"},
+        {"frmWRSTOPSColWidths", "__frmWRSTOPSColWidths"},
+        {"frmWRSTOPRLocSize", "__frmWRSTOPRLocSize"},
+        {"frmWRSTOPRColWidths", "__frmWRSTOPRColWidths"},
+        {"frmRECUPDLocSize", "__frmRECUPDLocSize"},
+        {"frmREC010LocSize", "__frmREC010LocSize"},
+        {"frmREC010ColWidths", "__frmREC010ColWidths"},
+        {"frmWAR910LocSize", "__frmWAR910LocSize"},
+        {"frmREC000LocSize", "__frmREC000LocSize"},
+        {"frmREC100LocSize", "__frmREC100LocSize"},
+        {"frmREC110LocSize", "__frmREC110LocSize"},
+        {"frmREC120LocSize", "__frmREC120LocSize"},
+        {"frmREC900LocSize", "__frmREC900LocSize"},
+        {"frmWAR303LocSize", "__frmWAR303LocSize"},
+        {"frmWAR400LocSize", "__frmWAR400LocSize"},
+        {"frmWAR410LocSize", "__frmWAR410LocSize"},
+        {"frmWAR420LocSize", "__frmWAR420LocSize"},
+        {"frmWAR500LocSize", "__frmWAR500LocSize"},
+        {"frmWAR510LocSize", "__frmWAR510LocSize"},
+        {"frmWAR911LocSize", "__frmWAR911LocSize"},
+        {"frmWAR920LocSize", "__frmWAR920LocSize"},
+        {"frmWARAPCLocSize", "__frmWARAPCLocSize"},
+        {"frmWARPYCLocSize", "__frmWARPYCLocSize"},
+        {"frmWRVOIDLocSize", "__frmWRVOIDLocSize"},
+        {"frmWRX200UBLocSize", "__frmWRX200UBLocSize"},
+        {"frmWRX200SCLocSize", "__frmWRX200SCLocSize"},
+        {"frmWRX100LocSize", "__frmWRX100LocSize"},
+        {"frmWARUCALocSize", "__frmWARUCALocSize"}}
+
+    ''' <summary>Writes every window layout string back to the settings, under the key it was read from.</summary>
+    Public Shared Sub SaveLayoutSettings()
+        For i As Integer = 0 To LayoutSettings.GetUpperBound(0)
+            Dim value As String = CStr(GetType(modGlobal).GetField(LayoutSettings(i, 1)).GetValue(Nothing))
+            If value <> QSSXDSProxy.SettingValue("GENERAL", LayoutSettings(i, 0), "") Then QSSXDSProxy.AddSettingsUpdate("GENERAL", LayoutSettings(i, 0), value, LayoutSettings(i, 0), False)
+        Next
+    End Sub
+
 #Region " Combo boxes "
 
     ''' <summary>Fills a combo with the districts of the logon year (tag: district number).</summary>

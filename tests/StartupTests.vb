@@ -34,6 +34,39 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub ScreenCodesFromTheCommandLineOpenTheirScreens()
+        Dim opened As New Dictionary(Of String, String)
+        For Each code In {"WARAPC", "WARAPH", "WARPYC", "WARPYV", "WARAPV", "WRSTOP", "RECUPD"}
+            StartProgram({"USER=WARRUSER", "REPORT=" & code}, Sub(f)
+                                                                  Dim panel As String = If(f.pnlRight.Controls.Count = 1, f.pnlRight.Controls(0).GetType.Name, "")
+                                                                  Dim form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x IsNot f AndAlso x.Visible AndAlso x.Name.StartsWith("frm"))
+                                                                  opened(code) = panel & If(form Is Nothing, "", form.GetType.Name)
+                                                                  If form IsNot Nothing Then form.Close()
+                                                              End Sub)
+        Next
+        Assert.Equal("ucWarrantSearch", opened("WARAPC"))
+        Assert.Equal("ucHandWarrantSearch", opened("WARAPH"))
+        Assert.Equal("ucPAYWarrantSearch", opened("WARPYC"))
+        Assert.Equal("frmViewWarrantPAYPdf", opened("WARPYV"))
+        Assert.Equal("frmViewWarrantAPYPdf", opened("WARAPV"))
+        Assert.Equal("frmWRSTOPS", opened("WRSTOP"))
+        Assert.Equal("frmRECUPD", opened("RECUPD"))
+    End Sub
+
+    <Fact>
+    Public Sub AMovedWindowComesBackWhereItWas()
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WRSTOP")
+                                            Dim f = Application.OpenForms.OfType(Of frmWRSTOPS)().First()
+                                            f.Location = New Point(123, 45)
+                                            f.Close()
+                                        End Sub)
+        __frmWRSTOPSLocSize = ""
+        StartProgram({"USER=WARRUSER"}, Nothing, sameData:=True)
+        Assert.StartsWith("123,45,", __frmWRSTOPSLocSize)
+    End Sub
+
+    <Fact>
     Public Sub HelpAboutShowsTheAboutBox()
         StartProgram({"USER=WARRUSER"}, Sub(f) f.mnuAbout.PerformClick())
         Assert.Contains(Messages, Function(m) m.StartsWith("Warrants"))

@@ -39,10 +39,11 @@ Public Module TestHost
         Return Server.Current
     End Function
 
-    ''' <summary>Runs the program's start (EntryPoint.main) with these arguments on a fresh main form,
+    ''' <summary>Runs the program's start (EntryPoint.main) with these arguments on a fresh main form
+    ''' (and a fresh copy of the data unless sameData),
     ''' then runs whenShown once the main window is up and closes it.</summary>
-    Public Sub StartProgram(ByVal args() As String, Optional ByVal whenShown As Action(Of frmMain) = Nothing)
-        FreshServer()
+    Public Sub StartProgram(ByVal args() As String, Optional ByVal whenShown As Action(Of frmMain) = Nothing, Optional ByVal sameData As Boolean = False)
+        If Not sameData Then FreshServer()
         Dim main As New frmMain
         EntryPoint._mainForm = main
         AddHandler main.Shown, Sub()
