@@ -142,10 +142,21 @@ Partial Public NotInheritable Class WarrantManager
 
 #Region " Warrant address and account lines "
 
-    Public Class D_WARRANT_ADDRESSSearchParms
+    ''' <summary>The district, fiscal year and number of one warrant.</summary>
+    Public Class WarrantKeyParms
         Public ReadOnly Dist, FY, WarrantNo As String
         Public Sub New(ByVal dist As String, ByVal fy As String, ByVal warrantNo As String)
             Me.Dist = dist : Me.FY = fy : Me.WarrantNo = warrantNo
+        End Sub
+        Friend Function AsString() As String
+            Return WarrantKey(Dist, FY, WarrantNo)
+        End Function
+    End Class
+
+    Public Class D_WARRANT_ADDRESSSearchParms
+        Inherits WarrantKeyParms
+        Public Sub New(ByVal dist As String, ByVal fy As String, ByVal warrantNo As String)
+            MyBase.New(dist, fy, warrantNo)
         End Sub
     End Class
 
@@ -155,14 +166,14 @@ Partial Public NotInheritable Class WarrantManager
 
     ''' <summary>The warrant's remit address, or Nothing.</summary>
     Public Shared Function GetD_WARRANT_ADDR(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As D_WARRANT_ADDRESSSearchParms) As D_WARRANT_ADDRRecord
-        If SendRequest(SearchSocket, CMD_READ, "03", WarrantKey(parms.Dist, parms.FY, parms.WarrantNo)) <> STR_03 OrElse _replyRecords.Length = 0 Then Return Nothing
+        If SendRequest(SearchSocket, CMD_READ, "03", parms.AsString) <> STR_03 OrElse _replyRecords.Length = 0 Then Return Nothing
         Return New D_WARRANT_ADDRRecord With {.Value = New GLDSYS.D_WARRANT_ADDR(Nothing).FromString(_replyRecords(0), _MySocketProxy.ServerDataType)}
     End Function
 
     Public Class APYAccountsSearchParms
-        Public ReadOnly Dist, FY, WarrantNo As String
+        Inherits WarrantKeyParms
         Public Sub New(ByVal dist As String, ByVal fy As String, ByVal warrantNo As String)
-            Me.Dist = dist : Me.FY = fy : Me.WarrantNo = warrantNo
+            MyBase.New(dist, fy, warrantNo)
         End Sub
     End Class
 
@@ -176,7 +187,7 @@ Partial Public NotInheritable Class WarrantManager
 
     ''' <summary>The AP warrant's account lines, in server order (none: an empty list).</summary>
     Public Shared Function GetAPYAccounts(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As APYAccountsSearchParms) As APYAccountsRecords
-        Dim status As String = SendRequest(SearchSocket, CMD_READ, "04", WarrantKey(parms.Dist, parms.FY, parms.WarrantNo))
+        Dim status As String = SendRequest(SearchSocket, CMD_READ, "04", parms.AsString)
         Dim lines = If(status = STR_03, _replyRecords, New String() {})
         Return New APYAccountsRecords With {.APYAccounts = lines.Select(Function(r) New APYAccountsRecord With {.Value = New GLDSYS.D_APY_ACCOUNT(Nothing).FromString(r, _MySocketProxy.ServerDataType)}).ToArray}
     End Function
@@ -268,9 +279,9 @@ Partial Public NotInheritable Class WarrantManager
 #Region " PAY warrants "
 
     Public Class PAYAccountsSearchParms
-        Public ReadOnly Dist, FY, WarrantNo As String
+        Inherits WarrantKeyParms
         Public Sub New(ByVal dist As String, ByVal fy As String, ByVal warrantNo As String)
-            Me.Dist = dist : Me.FY = fy : Me.WarrantNo = warrantNo
+            MyBase.New(dist, fy, warrantNo)
         End Sub
     End Class
 
@@ -284,7 +295,7 @@ Partial Public NotInheritable Class WarrantManager
 
     ''' <summary>The PAY warrant's account lines, in server order (none: an empty list).</summary>
     Public Shared Function GetPAYAccounts(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As PAYAccountsSearchParms) As PAYAccountsRecords
-        Dim status As String = SendRequest(SearchSocket, CMD_READ, "05", WarrantKey(parms.Dist, parms.FY, parms.WarrantNo))
+        Dim status As String = SendRequest(SearchSocket, CMD_READ, "05", parms.AsString)
         Dim lines = If(status = STR_03, _replyRecords, New String() {})
         Return New PAYAccountsRecords With {.PAYAccounts = lines.Select(Function(r) New PAYAccountsRecord With {.Value = New GLDSYS.D_PAY_ACCOUNT(Nothing).FromString(r, _MySocketProxy.ServerDataType)}).ToArray}
     End Function

@@ -292,13 +292,10 @@ Namespace TELTANORSystem.GUI.Controls
     End Class
 
     ''' <summary>A money box: Text is what is shown, FormattedValue the amount as plain text.</summary>
-    Partial Public Class TELTANORMoneyTextBoxControl
+    ''' <summary>A control built around one text box: Text, MaxLength and Editable are the box's.</summary>
+    Public Class TextBoxHost
         Inherits UserControl
-        Private ReadOnly _box As New TextBox With {.Dock = DockStyle.Fill, .TextAlign = HorizontalAlignment.Right}
-        Public Property MaxAmount As Double = 999999999.99
-        Public Property MinAmount As Double = -999999999.99
-        Public Property MoneyPrecision As Integer = 2
-        Public Property DisplayDollarSign As Boolean
+        Protected ReadOnly _box As New TextBox With {.Dock = DockStyle.Fill}
 
         Public Sub New()
             Controls.Add(_box)
@@ -323,6 +320,31 @@ Namespace TELTANORSystem.GUI.Controls
                 _box.MaxLength = v
             End Set
         End Property
+
+        Public Property Editable As Boolean
+            Get
+                Return Not _box.ReadOnly
+            End Get
+            Set(ByVal v As Boolean)
+                _box.ReadOnly = Not v
+            End Set
+        End Property
+
+        Public Shadows Function Focus() As Boolean
+            Return _box.Focus()
+        End Function
+    End Class
+
+    Partial Public Class TELTANORMoneyTextBoxControl
+        Inherits TextBoxHost
+        Public Property MaxAmount As Double = 999999999.99
+        Public Property MinAmount As Double = -999999999.99
+        Public Property MoneyPrecision As Integer = 2
+        Public Property DisplayDollarSign As Boolean
+
+        Public Sub New()
+            _box.TextAlign = HorizontalAlignment.Right
+        End Sub
 
         Public Sub Clear()
             _box.Clear()
@@ -353,18 +375,6 @@ Namespace TELTANORSystem.GUI.Controls
             End Set
         End Property
 
-        Public Property Editable As Boolean
-            Get
-                Return Not _box.ReadOnly
-            End Get
-            Set(ByVal v As Boolean)
-                _box.ReadOnly = Not v
-            End Set
-        End Property
-
-        Public Shadows Function Focus() As Boolean
-            Return _box.Focus()
-        End Function
     End Class
 
     ''' <summary>A grid with row and cell helpers addressed by column index (or name) and row index.</summary>
@@ -558,7 +568,7 @@ Namespace TELTANORSystem.GUI.Controls
     ''' FldDelimiter(j). ClipText is the account without delimiters, FormattedText with them.
     ''' </summary>
     Partial Public Class TELTANORAccountClass
-        Inherits UserControl
+        Inherits TextBoxHost
 
         Public Enum AcctLayout
             Formatted
@@ -566,7 +576,6 @@ Namespace TELTANORSystem.GUI.Controls
         End Enum
 
         Private Const MaxFields As Integer = 16
-        Private ReadOnly _box As New TextBox With {.Dock = DockStyle.Fill}
         Public Property FldCount As Integer
         Public ReadOnly Property FldLen As Integer() = New Integer(MaxFields - 1) {}
         Public ReadOnly Property FldDelimiter As Char() = New Char(MaxFields - 1) {}
@@ -577,8 +586,6 @@ Namespace TELTANORSystem.GUI.Controls
         Private _list As New List(Of String)
 
         Public Sub New()
-            Controls.Add(_box)
-            Height = _box.Height
             ClearAcctInfo()
         End Sub
 
@@ -592,15 +599,6 @@ Namespace TELTANORSystem.GUI.Controls
         Public Sub Setup()
             _box.MaxLength = Enumerable.Range(0, Math.Min(FldCount, MaxFields)).Sum(Function(j) FldLen(j) + 1)
         End Sub
-
-        Public Property Editable As Boolean
-            Get
-                Return Not _box.ReadOnly
-            End Get
-            Set(ByVal v As Boolean)
-                _box.ReadOnly = Not v
-            End Set
-        End Property
 
         ''' <summary>The account with the delimiters put in.</summary>
         Public Function FormatAcct(ByVal clip As String) As String
@@ -660,15 +658,6 @@ Namespace TELTANORSystem.GUI.Controls
             Return If(layout = AcctLayout.Unformatted, ClipText, FormattedText)
         End Function
 
-        Public Overrides Property Text As String
-            Get
-                Return _box.Text
-            End Get
-            Set(ByVal v As String)
-                _box.Text = v
-            End Set
-        End Property
-
         ''' <summary>Switches between account entry and pseudo-code entry.</summary>
         Public Sub ToggleAccountMode()
             PseudoMode = Not PseudoMode
@@ -691,46 +680,12 @@ Namespace TELTANORSystem.GUI.Controls
 
     ''' <summary>A code box with a list of allowed codes ("code~description" items).</summary>
     Partial Public Class TELTANORTextBoxList
-        Inherits UserControl
-        Private ReadOnly _box As New TextBox With {.Dock = DockStyle.Fill}
+        Inherits TextBoxHost
         Public Enum DisplayOptions
             CodeOnly
             CodeAndDescription
         End Enum
         Public Property Items As String() = New String() {}
-
-        Public Sub New()
-            Controls.Add(_box)
-            Height = _box.Height
-            AddHandler _box.TextChanged, Sub() OnTextChanged(EventArgs.Empty)
-        End Sub
-
-        Public Overrides Property Text As String
-            Get
-                Return _box.Text
-            End Get
-            Set(ByVal v As String)
-                _box.Text = v
-            End Set
-        End Property
-
-        Public Property MaxLength As Integer
-            Get
-                Return _box.MaxLength
-            End Get
-            Set(ByVal v As Integer)
-                _box.MaxLength = v
-            End Set
-        End Property
-
-        Public Property Editable As Boolean
-            Get
-                Return Not _box.ReadOnly
-            End Get
-            Set(ByVal v As Boolean)
-                _box.ReadOnly = Not v
-            End Set
-        End Property
 
         ''' <summary>The index of the item whose code is the text, or -1.</summary>
         Public Property SelectedIndex As Integer
