@@ -121,13 +121,10 @@ Namespace TELTANORSystem.TELTANORNetBase
         Public Sub RegisterClientServerStatusCallBack(ByVal cb As IServerStatus)
         End Sub
 
-        Public Property LastProgress As String = ""
         Public Sub ShowProgress(ByVal title As String, ByVal message As String, ByVal percent As Integer, ByVal b1 As Boolean, ByVal b2 As Boolean, ByVal i As Integer)
-            LastProgress = message
             Trace.WriteLine(title & ": " & message)
         End Sub
         Public Sub CloseProgress()
-            LastProgress = ""
         End Sub
         Public Sub AddStatus(ByVal level As Integer, ByVal message As String)
             Trace.WriteLine(message)

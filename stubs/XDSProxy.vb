@@ -14,7 +14,6 @@ Namespace TELTANORSystem.TELTANORNetBase
 
         Private Shared _user As String = ""
         Friend Shared ReadOnly Entries As New List(Of SettingsEntryNET)
-        Private Shared ReadOnly _requestedMF As New List(Of String)
 
         Friend Shared Sub LoadSettings(ByVal user As String, ByVal app As String, ByVal product As String)
             _user = If(user, "")
@@ -50,13 +49,12 @@ Namespace TELTANORSystem.TELTANORNetBase
             t.Save()
         End Sub
 
+        ''' <summary>Every master file is served whole by ReturnMFAsObjectDictionary, so nothing is queued.</summary>
         Public Shared Sub ADDMF(ByVal name As String, ByVal key As String)
-            _requestedMF.Add(name)
         End Sub
 
         ''' <summary>Tells the XDS callback, through the message loop, that the requested master files are in.</summary>
         Public Shared Sub GetRequestedMF()
-            _requestedMF.Clear()
             Dim cb = TELTANORGlobal.XDSCallBack
             StandIn.MessagePump.Post(Sub() If cb IsNot Nothing Then cb.MasterfilesReceived())
         End Sub
