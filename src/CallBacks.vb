@@ -29,6 +29,14 @@ Public Class MySocketCallBack
         _records.Clear()
     End Sub
 
+    ''' <summary>A progress text of a running search.</summary>
+    Public Class SearchProgressReport
+        Public Text As String = ""
+        Public Overrides Function ToString() As String
+            Return Text
+        End Function
+    End Class
+
     Public Event NotifyProcessCommand(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     Public Event NotifyReceiveComplete(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
     Public Event NotifyErrorInfo(ByVal sender As Object, ByRef lngErrorNum As Integer, ByVal strErrorInformation As String)

@@ -197,8 +197,11 @@ Public Class FrmWarrCancel
             If Me._FormMode = FormMode.Reissue Then
                 Mode = TELTANOREnumerations.DATA_FORM_MODE.Add
             End If
-            Dim NewForm As New FrmWarrDeductions(Mode, _HandWarrantManager, _FormMode)
-            NewForm.ShowDialog(Me)
+            ' The deduction screen edits one deduction: each of the warrant's deductions is shown in turn.
+            For i As Integer = 0 To If(_HandWarrantManager.PDRecords Is Nothing, -1, _HandWarrantManager.PDRecords.Length - 1)
+                Dim NewForm As New FrmWarrDedEdit(_HandWarrantManager, Mode, New PDManager(_HandWarrantManager, i))
+                NewForm.ShowDialog(Me)
+            Next
 
         Catch ex As Exception
         Finally
@@ -416,7 +419,7 @@ Public Class FrmWarrCancel
                 _CancelPAYWarrantParms.CancelFlag = "I"
 
                 ' Only the last nine characters of the stored SSN are sent for the lookup.
-                Dim _GetPayrollMasterResponse As GetPayrollMasterResponse = GlobalServerCalls.GetPayrollMaster(EntryPoint._HRSocketProxy, _HandWarrantManager.District, Strings.Right(_HandWarrantManager.SSN, 9))
+                Dim _GetPayrollMasterResponse As TELTANORSystem.Databases.PERPAY.M_PAYROLL_MASTER = GlobalServerCalls.GetPayrollMaster(EntryPoint._HRSocketProxy, _HandWarrantManager.District, Strings.Right(_HandWarrantManager.SSN, 9))
                 ' A zero SSN in the response means the payroll master had no match. The save goes
                 ' on and only shows a status message.
                 If _GetPayrollMasterResponse.PpmSsn = 0 Then

@@ -25,7 +25,6 @@ Partial Public Class FrmWarrPaylines
     End Structure
 
 #Region " Properties "
-    Public Property Mode() As TELTANOREnumerations.DATA_FORM_MODE
 
     ''' <summary>
     ''' Checks run in a fixed order: pay schedule first, then SP/EP presence, then the server range

@@ -22,18 +22,25 @@ Partial Public NotInheritable Class WarrantManager
 
     ''' <summary>Sends one request and waits for its reply; returns the reply status.</summary>
     Private Shared Function SendRequest(ByRef SearchSocket As TELTANORSocketProxy, ByVal cmd As String, ByVal opt As String, ByVal data As String) As String
+        Return SendRequest(SearchSocket, _SCB, New ServerTaskInfo("GLD", "WARR", "GENERAL"), cmd, opt, data)
+    End Function
+
+    Private Shared _replyCallBack As MySocketCallBack
+
+    ''' <summary>Sends one request on a socket and waits for its reply; returns the reply status (ReplyRecords holds its records).</summary>
+    Friend Shared Function SendRequest(ByVal SearchSocket As TELTANORSocketProxy, ByVal callBack As MySocketCallBack, ByVal taskInfo As ServerTaskInfo, ByVal cmd As String, ByVal opt As String, ByVal data As String) As String
         If _IsProcessing Then Return ""
-        _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
-        _SCB.ResetRecords()
-        _SCB.SuppressStatus = True
-        AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessReply
-        _replyKey = "GLD.WARR.GENERAL." & cmd & "." & opt
+        _replyCallBack = callBack
+        callBack.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
+        callBack.ResetRecords()
+        callBack.SuppressStatus = True
+        AddHandler callBack.NotifyReceiveComplete, AddressOf ProcessReply
+        _replyKey = taskInfo.Task_App & "." & taskInfo.Task_Module & "." & taskInfo.Task_Task & "." & cmd & "." & opt
         _replyStatus = ""
         _replyInfo = ""
         _replyRecords = New String() {}
         _IsProcessing = True
 
-        Dim taskInfo As New ServerTaskInfo("GLD", "WARR", "GENERAL")
         SearchSocket.SendCommand(taskInfo, New ServerCommandInfo(taskInfo, cmd, opt, "00", "N", data))
 
         Do While _IsProcessing
@@ -42,13 +49,25 @@ Partial Public NotInheritable Class WarrantManager
         Return _replyStatus
     End Function
 
+    Friend Shared ReadOnly Property ReplyRecords As String()
+        Get
+            Return _replyRecords
+        End Get
+    End Property
+
+    Friend Shared ReadOnly Property ReplyInfo As String
+        Get
+            Return _replyInfo
+        End Get
+    End Property
+
     Private Shared Sub ProcessReply(ByVal sender As Object, ByRef MH As TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSocketProxy.ServerRequestStatus)
         If Trim(MH.strTask_App) & "." & Trim(MH.strTask_Module) & "." & Trim(MH.strTask_Task) & "." & MH.strCmd & "." & MH.strOption <> _replyKey Then Exit Sub
-        RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessReply
+        RemoveHandler _replyCallBack.NotifyReceiveComplete, AddressOf ProcessReply
         Try
             _replyStatus = MH.strStatus
             _replyInfo = Trim(strInfo)
-            Dim records() As String = _SCB.Records
+            Dim records() As String = _replyCallBack.Records
             If records IsNot Nothing AndAlso records(LBound(records)) IsNot Nothing AndAlso CInt(MH.strRec_Size) > 0 Then
                 _replyRecords = modGlobal.SplitRecords(records, CInt(MH.strRec_Size))
             End If
@@ -136,6 +155,18 @@ Partial Public NotInheritable Class WarrantManager
     ''' <summary>Warrants of a type by district, year, number range, date-paid range and status.</summary>
     Public Shared Function SearchWarrants(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantSearchParms) As WarrantRecords
         Return ToWarrantRecords(SendRequest(SearchSocket, CMD_READ, "01", parms.AsString))
+    End Function
+
+    ''' <summary>PAY warrants by district, year, number range and date paid (the PAY hand-warrant panels).</summary>
+    Public Shared Function SearchDeferredWarrants(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantSearchParms) As WarrantRecords
+        parms.WarrantType = "PAY"
+        Return SearchWarrants(SearchSocket, parms)
+    End Function
+
+    ''' <summary>PAY warrants of an employee (SSN) by date paid.</summary>
+    Public Shared Function SearchWarrantsBySSN(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantSearchParms) As WarrantRecords
+        parms.WarrantType = "PAY"
+        Return SearchWarrants(SearchSocket, parms)
     End Function
 
 #End Region
@@ -286,7 +317,7 @@ Partial Public NotInheritable Class WarrantManager
     End Class
 
     Public Class PAYAccountsRecord
-        Public Property Value As GLDSYS.D_PAY_ACCOUNT
+        Public Property Value As GLDSYS.D_PAY_WARRANT_ACCOUNT
     End Class
 
     Public Class PAYAccountsRecords
@@ -297,7 +328,7 @@ Partial Public NotInheritable Class WarrantManager
     Public Shared Function GetPAYAccounts(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As PAYAccountsSearchParms) As PAYAccountsRecords
         Dim status As String = SendRequest(SearchSocket, CMD_READ, "05", parms.AsString)
         Dim lines = If(status = STR_03, _replyRecords, New String() {})
-        Return New PAYAccountsRecords With {.PAYAccounts = lines.Select(Function(r) New PAYAccountsRecord With {.Value = New GLDSYS.D_PAY_ACCOUNT(Nothing).FromString(r, _MySocketProxy.ServerDataType)}).ToArray}
+        Return New PAYAccountsRecords With {.PAYAccounts = lines.Select(Function(r) New PAYAccountsRecord With {.Value = New GLDSYS.D_PAY_WARRANT_ACCOUNT(Nothing).FromString(r, _MySocketProxy.ServerDataType)}).ToArray}
     End Function
 
     Public Class CancelPAYWarrantParms

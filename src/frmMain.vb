@@ -42,12 +42,34 @@ Public Class frmMain
         AddScreen("WARPYC", "PAY Warrants", Sub(n) ShowSearchPanel(CtrlPAYWarrantSearch))
         AddScreen("WARUCP", "PAY Warrant Uncancel", Sub(n) ShowSearchPanel(CtrlPAYWarrantUncancelSearch))
         AddScreen("WARAPH", "AP Hand Warrants", Sub(n) ShowSearchPanel(CtrlHandWarrantSearch))
+        AddScreen("WARPRCS", "PAY Hand Warrant Cancel/Reissue", Sub(n) ShowSearchPanel(CtrlWARPRCSSearch))
+        AddScreen("WARPRHS", "PAY Hand Warrant History", Sub(n) ShowSearchPanel(CtrlWARPRHSSearch))
+        AddScreen("WARPYH", "PAY Hand Warrants", Sub(n) ShowNodeForm(n, Function() EntryPoint.frmWARPYH))
         AddScreen("WRSTOP", "Stop Payment on Warrant", Sub(n) ShowNodeForm(n, Function() New frmWRSTOPS(Me, n)))
         AddScreen("REC010", "Recon Account Master", Sub(n) ShowNodeForm(n, Function() New frmREC010(Me, n)))
         AddScreen("RECUPD", "Recon Records", Sub(n) ShowNodeForm(n, Function() New frmRECUPD(Me, n)))
         AddScreen("WARPYV", "PAY Warrant Images", Sub(n) ShowNodeForm(n, Function() New frmViewWarrantPAYPdf(Me, n)))
         AddScreen("WARAPV", "AP Warrant Images", Sub(n) ShowNodeForm(n, Function() New frmViewWarrantAPYPdf(Me, n)))
     End Sub
+
+    ''' <summary>The WARPRCS panel; FrmWarrCancel updates its grid.</summary>
+    Friend _ctrlWARPRCSSearch As ucWARPRCSSearch
+
+    Friend ReadOnly Property CtrlWARPRCSSearch As ucWARPRCSSearch
+        Get
+            If _ctrlWARPRCSSearch Is Nothing OrElse _ctrlWARPRCSSearch.IsDisposed Then _ctrlWARPRCSSearch = New ucWARPRCSSearch
+            Return _ctrlWARPRCSSearch
+        End Get
+    End Property
+
+    Private _ctrlWARPRHSSearch As ucWARPRHSSearch
+
+    Friend ReadOnly Property CtrlWARPRHSSearch As ucWARPRHSSearch
+        Get
+            If _ctrlWARPRHSSearch Is Nothing OrElse _ctrlWARPRHSSearch.IsDisposed Then _ctrlWARPRHSSearch = New ucWARPRHSSearch
+            Return _ctrlWARPRHSSearch
+        End Get
+    End Property
 
     Private WithEvents _ctrlHandWarrantSearch As ucHandWarrantSearch
     ''' <summary>The AP hand-warrant search panel (WARAPH).</summary>
@@ -126,6 +148,8 @@ Public Class frmMain
         Dim panel As Control = CurrentSearchPanel
         If TypeOf panel Is ucWarrantUncancelSearch Then CType(panel, ucWarrantUncancelSearch).PerformSearch()
         If TypeOf panel Is ucPAYWarrantUncancelSearch Then CType(panel, ucPAYWarrantUncancelSearch).PerformSearch()
+        If TypeOf panel Is ucWARPRCSSearch Then CType(panel, ucWARPRCSSearch).PerformSearch()
+        If TypeOf panel Is ucWARPRHSSearch Then CType(panel, ucWARPRHSSearch).PerformSearch()
     End Sub
 
     ''' <summary>Clears the criteria and results of the panel shown.</summary>
@@ -133,6 +157,8 @@ Public Class frmMain
         Dim panel As Control = CurrentSearchPanel
         If TypeOf panel Is ucWarrantUncancelSearch Then CType(panel, ucWarrantUncancelSearch).ClearAll()
         If TypeOf panel Is ucPAYWarrantUncancelSearch Then CType(panel, ucPAYWarrantUncancelSearch).ClearAll()
+        If TypeOf panel Is ucWARPRCSSearch Then CType(panel, ucWARPRCSSearch).ClearAll()
+        If TypeOf panel Is ucWARPRHSSearch Then CType(panel, ucWARPRHSSearch).ClearAll()
     End Sub
 
     ''' <summary>Shows a search panel on the right, alone.</summary>

@@ -435,4 +435,82 @@ Public NotInheritable Class modGlobal
 
 #End Region
 
+#Region "Pay-line and PAY hand-warrant helpers"
+
+    ''' <summary>Set when FrmWarrCancel saved, so the search panel that opened it searches again.</summary>
+    Public Shared __SaveWasCompleted As Boolean
+
+    ''' <summary>Shows the text in the form's message panel (its lower status strip).</summary>
+    Public Shared Sub SetFormDisplayStatus(ByVal f As Form, ByVal text As String)
+        For Each strip In f.Controls.OfType(Of StatusStrip)()
+            If strip.Items.ContainsKey("MessagePanel") Then strip.Items("MessagePanel").Text = If(text, "")
+        Next
+    End Sub
+
+    ''' <summary>Empties every text box and combo box of the form.</summary>
+    Public Shared Sub ClearForm(ByVal f As Control)
+        For Each c As Control In getAllControlsOnForm(f)
+            If TypeOf c Is TextBoxBase Then
+                CType(c, TextBoxBase).Clear()
+            ElseIf TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DataSource Is Nothing Then
+                CType(c, ComboBox).SelectedIndex = -1
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Every control of the form, nested ones included.</summary>
+    Public Shared Function getAllControlsOnForm(ByVal f As Control) As ArrayList
+        Dim all As New ArrayList
+        For Each c As Control In f.Controls
+            all.Add(c)
+            all.AddRange(getAllControlsOnForm(c))
+        Next
+        Return all
+    End Function
+
+    Public Shared Function GetWarrantStatusFromCode(ByVal code As String) As String
+        Dim names As New Dictionary(Of String, String) From {{"O", "Outstanding"}, {"C", "Canceled"}, {"S", "Stopped"}, {"R", "Redeemed"}, {"V", "Voided"}}
+        Return If(names.ContainsKey(Trim(code)), names(Trim(code)), code)
+    End Function
+
+    Public Shared Function StringToDouble(ByVal s As String) As Double
+        Dim d As Double
+        Double.TryParse(If(s, "").Replace("$", ""), Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, d)
+        Return d
+    End Function
+
+    Public Shared Function StringToInteger(ByVal s As String) As Integer
+        Return CInt(Math.Truncate(StringToDouble(s)))
+    End Function
+
+    Public Shared Function StringToDate(ByVal s As String) As Date
+        Dim d As Date
+        If Date.TryParse(s, d) Then Return d
+        Return TELTANORSystem.GUI.Controls.TELTANORDateTimePicker.ZERO_DATE
+    End Function
+
+    ''' <summary>The object field of an account class, by the district's field layout (the field whose id is "OB").</summary>
+    Public Shared Function GetObjectPartOfAccountClass(ByVal clipText As String, ByVal dist As GLDSYS.DISTRICT) As String
+        Dim pos As Integer = 0
+        For j As Integer = 0 To dist.AcNoFields - 1
+            If Trim(dist.AcFieldId(j)) = "OB" Then Return Mid(If(clipText, ""), pos + 1, dist.AcFieldLen(j))
+            pos += dist.AcFieldLen(j)
+        Next
+        Return ""
+    End Function
+
+    Public Shared Function IsIntegerInRange(ByVal low As Integer, ByVal high As Integer, ByVal value As Integer) As Boolean
+        Return value >= low AndAlso value <= high
+    End Function
+
+    Public Shared Function IsIntegerInIntegerArray(ByVal values As Integer(), ByVal value As Integer) As Boolean
+        Return values IsNot Nothing AndAlso values.Contains(value)
+    End Function
+
+    Public Shared Function IsStringInStringArray(ByVal values As String(), ByVal value As String) As Boolean
+        Return values IsNot Nothing AndAlso values.Contains(value)
+    End Function
+
+#End Region
+
 End Class

@@ -303,7 +303,7 @@ Public Class ucWARPRHSSearch
     Private Sub PopulateDropdowns()
         Dim tbl As DataTable
         Try
-            CboEmpDist.DataSource = DistrictRecords.DistrictDropdown(TELTANORClass.UserYear)
+            CboEmpDist.DataSource = DistrictRecords.DistrictDropdown(TELTANORClass.UserYear, False, False)
             CboEmpDist.DisplayMember = "Display"
             CboEmpDist.ValueMember = "No"
             CboEmpDist.SelectedValue = TELTANORClass.UserDiNo

@@ -30,6 +30,18 @@ Namespace TELTANORSystem.TELTANORNetBase
     End Interface
 
     Public Module CoreRoutines
+        ''' <summary>A QDBI signed number: the sign, then intDigits + decDigits digits with the decimal point implied.</summary>
+        Public Function VarToQDBISignedNum(ByVal value As Double, ByVal intDigits As Integer, ByVal decDigits As Integer) As String
+            Dim scaled As Long = CLng(Math.Round(Math.Abs(value) * 10 ^ decDigits))
+            Return If(value < 0, "-", "+") & scaled.ToString(New String("0"c, intDigits + decDigits))
+        End Function
+
+        ''' <summary>The digits of the text as a number; 0 when it has none.</summary>
+        Public Function ExtractIntegerFromString(ByVal s As String) As Integer
+            Dim digits As String = New String(If(s, "").Where(Function(c) Char.IsDigit(c)).ToArray)
+            Return If(digits = "", 0, CInt(digits))
+        End Function
+
         ''' <summary>Exactly length characters: padRight left-justifies and fills on the right; otherwise
         ''' right-justifies and fills on the left. A longer value keeps its first (or last) characters.</summary>
         Public Function GetFixedLengthString(ByVal value As String, ByVal length As Integer, Optional ByVal fill As Char = " "c, Optional ByVal padRight As Boolean = True) As String

@@ -32,6 +32,13 @@ Namespace TELTANORSystem.StandIn
         Public Info As String = ""
         Public RecSize As Integer
         Public Blocks As New List(Of String)
+        ''' <summary>Blocks go out as separate 02 messages, then the final status as a message of its own.</summary>
+        Public Stream As Boolean
+        Public Shared Function Messages(ByVal blocks As IEnumerable(Of String), Optional ByVal recSize As Integer = 0) As Reply
+            Dim r As New Reply With {.Stream = True, .RecSize = recSize}
+            r.Blocks.AddRange(blocks)
+            Return r
+        End Function
         Public Shared Function Records(ByVal recs As IEnumerable(Of String), Optional ByVal size As Integer = -1) As Reply
             Dim r As New Reply
             r.Blocks.AddRange(recs)

@@ -49,7 +49,7 @@ Namespace TELTANORSystem.StandIn
                        Return Reply.Records({CType(RecordCodec.FromRow(GetType(GLDSYS.D_WARRANT_ADDR), rows(0)), GLDSYS.D_WARRANT_ADDR).AsString("")})
                    End Function)
             Answer("GLD.WARR.GENERAL.16.04", Function(r) Reply.Records(RowsForWarrant("GLDSYS.D_APY_ACCOUNT", r).Select(Function(row) CType(RecordCodec.FromRow(GetType(GLDSYS.D_APY_ACCOUNT), row), GLDSYS.D_APY_ACCOUNT).AsString(""))))
-            Answer("GLD.WARR.GENERAL.16.05", Function(r) Reply.Records(RowsForWarrant("GLDSYS.D_PAY_ACCOUNT", r).Select(Function(row) CType(RecordCodec.FromRow(GetType(GLDSYS.D_PAY_ACCOUNT), row), GLDSYS.D_PAY_ACCOUNT).AsString(""))))
+            Answer("GLD.WARR.GENERAL.16.05", Function(r) Reply.Records(RowsForWarrant("GLDSYS.D_PAY_WARRANT_ACCOUNT", r).Select(Function(row) CType(RecordCodec.FromRow(GetType(GLDSYS.D_PAY_WARRANT_ACCOUNT), row), GLDSYS.D_PAY_WARRANT_ACCOUNT).AsString(""))))
 
             ' 17.01 cancel: warrant key 15, cancel date 8, reason 30, cash transfer 1, warrant date 8, logon year 4, logon district 3
             Answer("GLD.WARR.GENERAL.17.01",

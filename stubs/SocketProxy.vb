@@ -81,6 +81,10 @@ Namespace TELTANORSystem.TELTANORNetBase
             StandIn.MessagePump.Post(Sub() Deliver(cb, req))
         End Sub
 
+        Public Sub SendCommand(ByVal cmd As ServerCommandInfo)
+            SendCommand(cmd.TaskInfo, cmd)
+        End Sub
+
         Private Shared Sub Deliver(ByVal cb As ISocketCallback, ByVal req As StandIn.Request)
             Dim reply As StandIn.Reply
             Try
@@ -99,9 +103,23 @@ Namespace TELTANORSystem.TELTANORNetBase
             MH.strRec_Size = reply.RecSize.ToString("0000")
             MH.strNum_Recs = reply.Blocks.Count.ToString("0000")
             If cb Is Nothing Then Return
-            For Each block As String In reply.Blocks
-                cb.DataReceived(MH, block)
-            Next
+            If reply.Stream Then
+                ' Each block is a message of its own with status 02 (its records of RecSize, or one
+                ' record of its whole length); the final status comes as one more message.
+                For Each block As String In reply.Blocks
+                    Dim part As MessageHeaderNET = MH
+                    part.strStatus = "02"
+                    part.strRec_Size = If(reply.RecSize > 0, reply.RecSize, block.Length).ToString("0000")
+                    part.strNum_Recs = If(reply.RecSize > 0, block.Length \ reply.RecSize, 1).ToString("0000")
+                    cb.DataReceived(part, block)
+                Next
+                MH.strRec_Size = "0000" : MH.strNum_Recs = "0000"
+                cb.DataReceived(MH, reply.Info)
+            Else
+                For Each block As String In reply.Blocks
+                    cb.DataReceived(MH, block)
+                Next
+            End If
             cb.ReceiveComplete(MH, reply.Info, If(reply.Status = "03" OrElse reply.Status = "00", ServerRequestStatus.Complete, ServerRequestStatus.Failed))
         End Sub
     End Class
