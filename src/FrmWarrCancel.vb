@@ -435,6 +435,7 @@ Public Class FrmWarrCancel
                     _RecordSaved = True
                 Else
                     MessageBox.Show(_CancelPAYWarrantResponse.ToString, "Cancel PAY Warrant", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
+                    Return False
                 End If
 
                 ' Detail records are deleted only when the hand warrant manager is in Change mode.
@@ -461,18 +462,16 @@ Public Class FrmWarrCancel
                 If WarrantManager.UncancelPAYWarrant(EntryPoint._MySocketProxy, _UncancelPayWarrantParms) Then
                     MessageBox.Show(_UncancelPayWarrantParms.ErrorMessage, "Uncancel PAY Warrant", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
                     'Update Warrant Grid in MainForm
-                    Dim CurrentRow As Integer = EntryPoint._mainForm._ctrlWARPRCSSearch.grdSearchResults.GetCurrentRow
-                    If CurrentRow >= 0 Then
+                    Dim CurrentRow As Integer = If(EntryPoint._mainForm._ctrlWARPRCSSearch Is Nothing, -1, EntryPoint._mainForm._ctrlWARPRCSSearch.grdSearchResults.GetCurrentRow)
+                    If CurrentRow >= 0 AndAlso EntryPoint._mainForm._ctrlWARPRCSSearch.SelectedWarrant Is _WarrantRecord Then
                         With EntryPoint._mainForm._ctrlWARPRCSSearch.grdSearchResults
                             'Store updated WarrantRecord back into Grid
                             .Rows(CurrentRow).Tag = _WarrantRecord
                             'Grab Index of columns that will be updated
-                            Dim ColStatus As Integer = .Columns("colStatus").Index
-                            Dim ColCanceldate As Integer = .Columns("colCancelDate").Index
-                            Dim ColDescription As Integer = .Columns("colDescription").Index
+                            Dim ColStatus As Integer = .Columns("Status").Index
+                            Dim ColDescription As Integer = .Columns("Comment").Index
                             'Update column on the Warrant Grid in Main Form
                             .SetCellValue(ColStatus, CurrentRow, "O")
-                            .SetCellValue(ColCanceldate, CurrentRow, "")
                             .SetCellValue(ColDescription, CurrentRow, "")
                         End With
                     End If

@@ -2922,8 +2922,8 @@ Public Class HandWarrantManager
 
     End Sub
     ''' <summary>
-    ''' Detaches every warrant-socket handler this class registers. It is not known which request
-    ''' timed out, and removing an unattached handler has no effect.
+    ''' Detaches every warrant-socket and HR-socket handler this class registers. It is not known which
+    ''' request timed out, and removing an unattached handler has no effect.
     ''' </summary>
     Private Sub HandleTimeout(ByVal sender As Object)
 
@@ -2967,6 +2967,14 @@ Public Class HandWarrantManager
             RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
         Catch ex As Exception
         End Try
+        RemoveHandler EntryPoint._HRSCB.NotifyProcessCommand, AddressOf ProcessPayrollEdits
+        RemoveHandler EntryPoint._HRSCB.NotifyProcessCommand, AddressOf ProcessGetRetirementState
+        RemoveHandler EntryPoint._HRSCB.NotifyProcessCommand, AddressOf ProcessProgramOptionRecord
+        RemoveHandler EntryPoint._HRSCB.NotifyReceiveComplete, AddressOf ProcessGetStaDeductions
+        RemoveHandler EntryPoint._HRSCB.NotifyReceiveComplete, AddressOf ProcessGetSPEPValidationInfo
+        RemoveHandler EntryPoint._HRSCB.NotifyReceiveComplete, AddressOf ProcessGetAccountClassValidationInfo
+        RemoveHandler EntryPoint._HRSCB.NotifyReceiveComplete, AddressOf ProcessGetAccountClassObjectRange
+        RemoveHandler EntryPoint._HRSCB.NotifyServerTimeout, AddressOf HandleTimeout
 
         ' Ends whichever wait loop is running. CallSuccessful keeps the False value each caller
         ' set before sending.

@@ -100,7 +100,7 @@ Namespace TELTANORSystem.StandIn
             ' 04.59 deduction schedules of a district: number 2, name 30.
             Answer("HRE.HRPPMN.GENERAL.04.59", Function(r) Reply.Records(Table("PERPAY.DED_SCHEDULE").Where(Function(row) SameNumber(row("DiNo"), r.Field(1, 2))).Select(Function(row) GetFixedLengthString(row("No"), 2) & GetFixedLengthString(row("Name"), 30))))
             ' 12.05 pay schedules: year 2, code 6, name 30, 10 blanks.
-            Answer("HRE.HRPPMN.GENERAL.12.05", Function(r) Reply.Records(Table("PERPAY.M_PAY_SCHEDULE").Rows.Select(Function(row) GetFixedLengthString(r.Field(1, 2), 2) & GetFixedLengthString(row("Code"), 6) & GetFixedLengthString(row("Name"), 30) & Space(10))))
+            Answer("HRE.PCTSUB.GENERAL.12.05", Function(r) Reply.Records(Table("PERPAY.M_PAY_SCHEDULE").Rows.Select(Function(row) GetFixedLengthString(r.Field(1, 2), 2) & GetFixedLengthString(row("Code"), 6) & GetFixedLengthString(row("Name"), 30) & Space(10))))
             ' 12.10 voluntary deductions of a district: code 4, name 30, abbreviation 8.
             Answer("HRE.HRPPMN.GENERAL.12.10", Function(r) Reply.Records(Table("PERPAY.M_VOL_DED").Where(Function(row) SameNumber(row("DiNo"), r.Field(1, 2))).Select(Function(row) GetFixedLengthString(row("Code"), 4) & GetFixedLengthString(row("Name"), 30) & GetFixedLengthString(row("Abbr"), 8))))
             ' 12.11 the deduction screen's lists: list 4, value 4, name 30, deduction code 4.

@@ -21,6 +21,12 @@ Public Module TestHost
         _pending.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
     End Sub
 
+    ''' <summary>The form's Load has finished and Shown was raised (Mono keeps this in shown_raised).</summary>
+    Private Function Shown(ByVal f As Form) As Boolean
+        Dim fld = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return fld Is Nothing OrElse CBool(fld.GetValue(f))
+    End Function
+
     ''' <summary>Points the stand-in server at a fresh copy of its data and fixes the culture.</summary>
     Public Function FreshServer() As Server
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
@@ -87,7 +93,7 @@ Public Module TestHost
         AddHandler _watcher.Tick, Sub()
                                       For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                           Dim p = _pending.FirstOrDefault(Function(x) x.Key Is f.GetType())
-                                          If p.Key IsNot Nothing AndAlso f.Visible Then
+                                          If p.Key IsNot Nothing AndAlso f.Visible AndAlso Shown(f) Then
                                               _pending.Remove(p)
                                               ' Run outside the tick, so a dialog the action opens gets its own ticks.
                                               Dim action = p.Value

@@ -1,0 +1,87 @@
+Imports TELTANORSystem.StandIn
+''' <summary>PAY hand warrants (WARPRCS, WARPRHS, WARPYH): cancel, uncancel, reissue and reissue identical through FrmWarrCancel.</summary>
+Public Class PayHandWarrantTests
+    ''' <summary>Opens WARPRCS and searches warrant warrantNo of district 05, year 2026.</summary>
+    Private Shared Function Search(ByVal main As frmMain, ByVal warrantNo As String) As ucWARPRCSSearch
+        main.OpenScreen("WARPRCS")
+        Dim panel = CType(main.pnlRight.Controls(0), ucWARPRCSSearch)
+        panel.CboWarrDist.SelectedValue = "05"
+        panel.CboWarrFY.SelectedValue = "2026"
+        panel.TxtWarrantFrom.Text = warrantNo
+        main.mnuSearch.PerformClick()
+        Return panel
+    End Function
+
+    ''' <summary>Fills the cancel form and saves; returns its status text.</summary>
+    Private Shared Function Save(ByVal f As FrmWarrCancel, ByVal cancelDate As String, ByVal reason As String, ByVal fy As String, ByVal effYear As String, ByVal quarter As String) As String
+        f.DtpCancelDate.Text = cancelDate
+        f.TxtReason.Text = reason
+        f.TxtCancelFY.Text = fy
+        f.TxtEffectiveYear.Text = effYear
+        f.TxtEffectiveQtr.Text = quarter
+        f.tsbSave.PerformClick()
+        Return StatusText(f)
+    End Function
+
+    <Fact>
+    Public Sub CancelAPayWarrantFromTheHandWarrantPanel()
+        Dim status As String = Nothing
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, "300002")
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           Save(f, "03/15/2026", "LOST IN MAIL", "26", "26", "3")
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbCancel.PerformClick()
+                                            status = CStr(panel.grdSearchResults.Rows(0).Cells("Status").Value)
+                                        End Sub)
+        Assert.Equal("C", Row("GLDSYS.WARRANT", "No", "00300002")("Status"))
+        Assert.Equal("LOST IN MAIL", Row("GLDSYS.WARRANT", "No", "00300002")("Desc"))
+        Assert.Contains("C", status)
+    End Sub
+    <Fact>
+    Public Sub UncancelAPayWarrant()
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, "300003")
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           f.tsbSave.PerformClick()
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbUncancel.PerformClick()
+                                        End Sub)
+        Assert.Equal("O", Row("GLDSYS.WARRANT", "No", "00300003")("Status"))
+    End Sub
+
+    <Fact>
+    Public Sub ReissueSavesTheDetailAndACannedWarrant()
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, "300001")
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           Save(f, "03/15/2026", "REISSUE NEW ADDRESS", "26", "26", "3")
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbReissue.PerformClick()
+                                        End Sub)
+        Dim canned = Row("GLDSYS.CANNED_WARRANT", "No", "00300001")
+        Assert.Equal("REISSUE NEW ADDRESS", canned("Description"))
+        Dim detail = Server.Current.Table("PERPAY.HW_DETAIL").Rows.Select(Function(r) r("Type")).ToList
+        Assert.Equal({"WR", "PPM", "PPP", "PPA", "PPA", "PD", "PD", "PPO"}, detail)
+        Assert.Equal("20260315", Row("GLDSYS.WARRANT", "No", "00300001")("DateStamp"))
+    End Sub
+
+    <Fact>
+    Public Sub ReissueIdenticalRecordsTheOriginalPay()
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, "300002")
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           Save(f, "03/15/2026", "REPLACE DAMAGED", "26", "26", "3")
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbReissueIdentical.PerformClick()
+                                        End Sub)
+        Dim identical = Row("PERPAY.HW_IDENTICAL", "No", "00300002")
+        Assert.Equal("1875.10", identical("NetPay"))
+        Assert.Equal("NGUYEN, DAVID", identical("Name"))
+        Assert.NotNull(Row("GLDSYS.CANNED_WARRANT", "No", "00300002"))
+    End Sub
+End Class
