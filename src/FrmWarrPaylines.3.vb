@@ -195,14 +195,12 @@ Handles TabControl1.Selecting
             tpCountIndex = 0
             tpCount = 1
 
-            ' Suppresses both tab handlers while the pages are cleared, so nothing is saved or
-            ' displayed for a tab being removed.
+            ' Suppresses both tab handlers while the pages are rebuilt, so nothing is saved or
+            ' displayed for a tab being removed or added.
             IgnorePaylineTabChanged = True
 
             'remove the current tabs
             TabControl1.TabPages.Clear()
-
-            IgnorePaylineTabChanged = False
 
             If _HandWarrantManager.UpdatePaylines IsNot Nothing Then
 
@@ -258,6 +256,7 @@ Handles TabControl1.Selecting
             txtRate.Tag = txtRate.Text
 
             TabControl1.SelectedIndex = -1
+            IgnorePaylineTabChanged = False
             _CurrentTabIndex = 0
 
             EditMode()
@@ -413,13 +412,14 @@ Handles TabControl1.Selecting
             txtAnnContract.Text = FormatNumericString(.PppContractPay, "#,##0.00")
             txtContractControl.Text = CStr(.PppControlCtrl.ToString.PadLeft(2, "0"))
 
+            ' The line's ex-gross comes first: the account rows and their rounding adjustment use it.
+            CalculateExGrossAndAdjustment()
+
             If Not IsNothing(_HandWarrantManager.UpdatePaylines(index).Accounts) Then
                 PopulateAccountTable(index)
             Else
                 ClearAccountTable()
             End If
-
-            CalculateExGrossAndAdjustment()
 
             ' then, set the grid totals row gross value
             If IsNothing(_HandWarrantManager.UpdatePaylines(index).Accounts) Then

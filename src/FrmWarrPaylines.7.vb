@@ -61,7 +61,7 @@ Partial Public Class FrmWarrPaylines
 
                 '//now both fields have values so perform a check for selected pay-schedule
                 Dim request As New HandWarrantManager.SPEPValidationRequest(dist, fy, .PayPaymentRecord.PppPaySchedule, .PayPaymentRecord.PppPayrollBeg, .PayPaymentRecord.PppPayrollEnd)
-                Dim response As HandWarrantManager.SPEPValidationInfo = _HandWarrantManager.GetSPEPValidationInfo(_MySocketProxy, request)
+                Dim response As HandWarrantManager.SPEPValidationInfo = _HandWarrantManager.GetSPEPValidationInfo(_HRSocketProxy, request)
                 ' A null reply is treated as a failure, not as a pass, so a missing response never
                 ' lets the payline through.
                 If response Is Nothing Then

@@ -470,8 +470,11 @@ Namespace TELTANORSystem.GUI.Controls
             If row >= 0 AndAlso row < Rows.Count Then Rows.RemoveAt(row)
         End Sub
 
+        ''' <summary>Sets the cell; the current cell's editor shows the new value, as on .NET.</summary>
         Public Sub SetCellValue(ByVal col As Object, ByVal row As Integer, ByVal value As Object)
-            Rows(row).Cells(ColumnIndex(col)).Value = value
+            Dim cell = Rows(row).Cells(ColumnIndex(col))
+            cell.Value = value
+            If cell Is CurrentCell AndAlso IsCurrentCellInEditMode Then RefreshEdit()
         End Sub
 
         Public Function GetCellValue(ByVal col As Object, ByVal row As Integer) As Object

@@ -84,4 +84,35 @@ Public Class PayHandWarrantTests
         Assert.Equal("NGUYEN, DAVID", identical("Name"))
         Assert.NotNull(Row("GLDSYS.CANNED_WARRANT", "No", "00300002"))
     End Sub
+    <Fact>
+    Public Sub ReissueWithAnEditedPayLine()
+        Dim shown, exGross, rows As String
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, "300001")
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           WhenOpen(Of FrmWarrPaylines)(Sub(p)
+                                                                                                            shown = p.txtExGross.Text
+                                                                                                            rows = p.grdAccounts.GetCellValue(6, 0) & "+" & p.grdAccounts.GetCellValue(6, 1)
+                                                                                                            p.cboPayType.SelectedValue = "OT1 "
+                                                                                                            p.txtRate.Text = "12.35"
+                                                                                                            p.txtUnits.Text = "8"
+                                                                                                            p.txtUnits.Focus()
+                                                                                                            p.txtRate.Focus()
+                                                                                                            exGross = p.txtExGross.Text
+                                                                                                            p.tsbSave.PerformClick()
+                                                                                                            If p.Visible Then p.Close()
+                                                                                                        End Sub)
+                                                                           f.TsbPaylines.PerformClick()
+                                                                           Save(f, "03/15/2026", "REISSUE NEW RATE", "26", "26", "3")
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbReissue.PerformClick()
+                                        End Sub)
+        Assert.Equal("2,315.20", shown)
+        Assert.Equal("1736.40+578.80", rows)
+        Assert.Equal("148.24", exGross)
+        Dim ppp = Row("PERPAY.HW_DETAIL", "Type", "PPP")("Record")
+        Assert.Contains("OT1", ppp)
+        Assert.Contains(" 12.3500 ", ppp)
+    End Sub
 End Class
