@@ -134,6 +134,7 @@ Public Class FrmWarrDedEdit
       CurrentWarrant = warr
       Me.HatchColor = System.Drawing.Color.SkyBlue
       _CurrRecs = pCurrRecs
+      _UsersecPP02PD.Initialize()
 
       'GET PREVIOUS SETTINGS
       SaveCustomSettings.LoadFormSettings(Me, 985, 323, "")
@@ -1095,9 +1096,9 @@ Public Class FrmWarrDedEdit
    Private Sub EnableDisableScreen()
       ' SYSTEM DEFINED CONDITIONS ... WHAT MODE ARE WE IN?
       Dim _IsFoundDataInvalid As Boolean = False
-      ' The fields are locked when the form is not in edit mode or the payroll is locked. No
+      ' The fields are locked when the form is not in edit or add mode or the payroll is locked. No
       ' branch here sets Editable back to True, so a lock lasts for the life of the form.
-      If Mode <> DATA_FORM_MODE.EDIT_MODE Then
+      If Mode <> DATA_FORM_MODE.EDIT_MODE AndAlso Mode <> DATA_FORM_MODE.ADD_MODE Then
          _IsFoundDataInvalid = True
       End If
       If _CurrRecs.PayrollLocked Then

@@ -95,7 +95,7 @@ Public Class PDManager
     Private Function Table(ByVal name As String, Optional ByVal vdNo As String = Nothing) As DataTable
         Dim dt As New DataTable
         dt.Columns.Add("Code") : dt.Columns.Add("Value") : dt.Columns.Add("Name")
-        dt.Rows.Add(" ", " ", " ")
+        dt.Rows.Add("", "", "")
         For Each r As String In _Tables
             r = r.PadRight(42)
             If r.Substring(0, 4).Trim = name AndAlso (vdNo Is Nothing OrElse r.Substring(38, 4).Trim = vdNo.Trim) Then
@@ -108,7 +108,7 @@ Public Class PDManager
     Public Sub LoadCodeTableDataSet(ByVal planCode As String, ByVal vdNo As String)
         Dim dt As New DataTable
         dt.Columns.Add("Code") : dt.Columns.Add("Value") : dt.Columns.Add("Name")
-        dt.Rows.Add(" ", " ", " ")
+        dt.Rows.Add("", "", "")
         Dim deds As GlobalServerCalls.VolDed() = GlobalServerCalls.CallForVolDeds(EntryPoint._HRSocketProxy, GetFixedLengthString(Trim(RecordForScreen.District), 2, "0"c, False))
         If deds IsNot Nothing Then
             For Each d As GlobalServerCalls.VolDed In deds.Where(Function(x) x IsNot Nothing)

@@ -115,4 +115,61 @@ Public Class PayHandWarrantTests
         Assert.Contains("OT1", ppp)
         Assert.Contains(" 12.3500 ", ppp)
     End Sub
+    <Fact>
+    Public Sub ReissueWithAnEditedDeduction()
+        Dim code, plan, amount As String
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, "300001")
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           WhenOpen(Of FrmWarrDedEdit)(Sub(d)
+                                                                                                           code = CStr(d.cboCode.SelectedValue)
+                                                                                                           plan = CStr(d.cboPlan.SelectedValue)
+                                                                                                           amount = d.txtEmployee.Text
+                                                                                                           d.txtEmployee.Text = "130.00"
+                                                                                                           d.tsbVerify.PerformClick()
+                                                                                                           d.tsbCommit.PerformClick()
+                                                                                                           d.Close()
+                                                                                                       End Sub)
+                                                                           WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
+                                                                           f.TsbDeductions.PerformClick()
+                                                                           Save(f, "03/15/2026", "REISSUE NEW DEDUCTION", "26", "26", "3")
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbReissue.PerformClick()
+                                        End Sub)
+        Assert.Equal("0410", code)
+        Assert.Equal("DELT", plan)
+        Assert.Equal("125.00", amount)
+        Dim pd = Row("PERPAY.HW_DETAIL", "Type", "PD")("Record")
+        Assert.Contains(" 130.00 ", pd)
+    End Sub
+    <Fact>
+    Public Sub ReissueWithAnEditedW4()
+        Dim status, exemptions, additional As String
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, "300001")
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           WhenOpen(Of FrmWarrW4)(Sub(w)
+                                                                                                      status = CStr(GetSelectedListItemTag(w.cmbStatusFederal))
+                                                                                                      exemptions = w.txtExemptions1Federal.Text
+                                                                                                      additional = w.txtAdditionalFederal.Text
+                                                                                                      SelectItemByTag(w.cmbStatusFederal, "S")
+                                                                                                      w.txtExemptions1Federal.Text = "04"
+                                                                                                      w.txtAdditionalFederal.Text = "40.00"
+                                                                                                      w.tsbSave.PerformClick()
+                                                                                                      If w.Visible Then w.Close()
+                                                                                                  End Sub)
+                                                                           f.TsbW4.PerformClick()
+                                                                           Save(f, "03/15/2026", "REISSUE NEW W4", "26", "26", "3")
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbReissue.PerformClick()
+                                        End Sub)
+        Assert.Equal("M", status)
+        Assert.Equal("02", exemptions)
+        Assert.Equal("25.00", additional)
+        Dim ppm = Row("PERPAY.HW_DETAIL", "Type", "PPM")("Record")
+        Assert.StartsWith("SM 4 2", ppm)
+        Assert.Contains(" 40.00 ", ppm)
+    End Sub
 End Class

@@ -15,6 +15,8 @@ Public Module TestHost
     Public AnswerWith As DialogResult = DialogResult.OK
     <ThreadStatic> Private _watcher As System.Windows.Forms.Timer
     Private ReadOnly _pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    ''' <summary>Forms already given an action: each form gets one.</summary>
+    Private ReadOnly _handled As New HashSet(Of Form)
 
     ''' <summary>Runs action on the next form of type T that is shown (e.g. a modal dialog).</summary>
     Public Sub WhenOpen(Of T As Form)(ByVal action As Action(Of T))
@@ -40,6 +42,7 @@ Public Module TestHost
         Server.Current = New Server(target)
         Messages.Clear()
         _pending.Clear()
+        _handled.Clear()
         AnswerWith = DialogResult.OK
         WatchMessageBoxes()
         Return Server.Current
@@ -93,8 +96,9 @@ Public Module TestHost
         AddHandler _watcher.Tick, Sub()
                                       For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                           Dim p = _pending.FirstOrDefault(Function(x) x.Key Is f.GetType())
-                                          If p.Key IsNot Nothing AndAlso f.Visible AndAlso Shown(f) Then
+                                          If p.Key IsNot Nothing AndAlso f.Visible AndAlso Shown(f) AndAlso Not _handled.Contains(f) Then
                                               _pending.Remove(p)
+                                              _handled.Add(f)
                                               ' Run outside the tick, so a dialog the action opens gets its own ticks.
                                               Dim action = p.Value
                                               f.BeginInvoke(New MethodInvoker(Sub() action.Invoke(f)))
