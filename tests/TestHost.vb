@@ -15,7 +15,7 @@ Public Module TestHost
     Public AnswerWith As DialogResult = DialogResult.OK
     <ThreadStatic> Private _watcher As System.Windows.Forms.Timer
     Private ReadOnly _pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
-    ''' <summary>Forms already given an action: each form gets one.</summary>
+    ''' <summary>Forms whose action is running: a form gets no second action until its first is done.</summary>
     Private ReadOnly _handled As New HashSet(Of Form)
 
     ''' <summary>Runs action on the next form of type T that is shown (e.g. a modal dialog).</summary>
@@ -101,7 +101,10 @@ Public Module TestHost
                                               _handled.Add(f)
                                               ' Run outside the tick, so a dialog the action opens gets its own ticks.
                                               Dim action = p.Value
-                                              f.BeginInvoke(New MethodInvoker(Sub() action.Invoke(f)))
+                                              f.BeginInvoke(New MethodInvoker(Sub()
+                                                                                                  action.Invoke(f)
+                                                                                                  _handled.Remove(f)
+                                                                                              End Sub))
                                           ElseIf f.GetType().Name = "MessageBoxForm" Then
                                               Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                               Messages.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
