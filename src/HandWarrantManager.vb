@@ -665,10 +665,10 @@ Public Class HandWarrantManager
 
                 For i = Index To UBound(Accounts)
 
-                    ' Entries from Index onward get their array index as the new account sequence
-                    ' number. Example: deleting index 1 of 3 leaves indices 0 and 1, and the entry
-                    ' now at 1 gets 1.
-                    Accounts(i).PpaAcctSeqNo = i
+                    ' Entries from Index onward are renumbered from their position, counting from 1
+                    ' as AddAnAccount and the server do. Example: deleting the second of 1, 2, 3
+                    ' leaves 1, 2.
+                    Accounts(i).PpaAcctSeqNo = i + 1
 
                 Next i
 

@@ -172,4 +172,50 @@ Public Class PayHandWarrantTests
         Assert.StartsWith("SM 4 2", ppm)
         Assert.Contains(" 40.00 ", ppm)
     End Sub
+    <Fact>
+    Public Sub FindAnEmployeesWarrantsThroughTheEmployeePicker()
+        Dim picked As String = Nothing
+        Dim found As New List(Of String)
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WARPRCS")
+                                            Dim panel = CType(main.pnlRight.Controls(0), ucWARPRCSSearch)
+                                            panel.TabControl1.SelectedTab = panel.TabEmployee
+                                            panel.CboEmpDist.SelectedValue = "05"
+                                            panel.CboEmpFY.SelectedValue = "2026"
+                                            WhenOpen(Of frmEmpSearch)(Sub(e)
+                                                                          e.txtName.Text = "GAR"
+                                                                          e.btnSearch.PerformClick()
+                                                                          e.btnSelect.PerformClick()
+                                                                      End Sub)
+                                            panel.BtnEmpSearch.PerformClick()
+                                            picked = panel.TxtEmployeeID.Text
+                                            main.mnuSearch.PerformClick()
+                                            found.AddRange(panel.grdSearchResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("WarrantNumber").Value)))
+                                        End Sub)
+        Assert.Equal("123456789", picked)
+        Assert.Equal({"00300001", "00300003"}, found)
+    End Sub
+
+    <Fact>
+    Public Sub HandWarrantHistoryByEmployeeAndDatePaidAndItsOwnWindow()
+        Dim found As New List(Of String)
+        Dim windowShown As Boolean
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WARPRHS")
+                                            Dim panel = CType(main.pnlRight.Controls(0), ucWARPRHSSearch)
+                                            panel.CboEmpDist.SelectedValue = "05"
+                                            panel.CboEmpFY.SelectedValue = "2026"
+                                            panel.TxtEmployeeID.Text = "123456789"
+                                            panel.DtpEmpFromDate.Text = "10/01/2025"
+                                            panel.DtpEmpToDate.Text = "10/31/2025"
+                                            main.mnuSearch.PerformClick()
+                                            found.AddRange(panel.grdSearchResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Amount").Value)))
+                                            main.OpenScreen("WARPYH")
+                                            windowShown = EntryPoint.frmWARPYH.Visible AndAlso EntryPoint.frmWARPYH.ctrlSearch IsNot Nothing
+                                            EntryPoint.frmWARPYH.Close()
+                                        End Sub)
+        Assert.Equal({"$2,315.40"}, found)
+        Assert.True(windowShown)
+        Assert.NotEqual("", __frmWARPYHLocSize)
+    End Sub
 End Class
