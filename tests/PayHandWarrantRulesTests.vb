@@ -3,20 +3,10 @@ Imports TELTANORSystem.StandIn
 ''' <summary>The rules the PAY hand-warrant jobs rest on: the cancel form's checks, pay-line arithmetic,
 ''' account numbering, deduction limits and the request layouts of HandWarrantManager.</summary>
 Public Class PayHandWarrantRulesTests
-    Private Shared Function OpenReissue(ByVal main As frmMain, ByVal warrantNo As String) As ucWARPRCSSearch
-        main.OpenScreen("WARPRCS")
-        Dim panel = CType(main.pnlRight.Controls(0), ucWARPRCSSearch)
-        panel.CboWarrDist.SelectedValue = "05"
-        panel.CboWarrFY.SelectedValue = "2026"
-        panel.TxtWarrantFrom.Text = warrantNo
-        main.mnuSearch.PerformClick()
-        Return panel
-    End Function
-
     <Fact>
     Public Sub CancelFormChecksEachFieldAndSavesNothing()
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = OpenReissue(main, "300001")
+                                            Dim panel = PayHandWarrantTests.Search(main, "300001")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            For Each values In {({"", "X", "26", "26", "3"}), ({"08/01/2026", "X", "26", "26", "3"}), ({"03/15/2026", "", "26", "26", "3"}),
                                                                                                ({"03/15/2026", "X", "", "26", "3"}), ({"03/15/2026", "X", "24", "26", "3"}), ({"03/15/2026", "X", "27", "26", "3"}),
@@ -46,7 +36,7 @@ Public Class PayHandWarrantRulesTests
     Public Sub PayLineGrossRoundsTheRateFirstAndSplitsPercentLines()
         Dim results As New List(Of String)
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = OpenReissue(main, "300001")
+                                            Dim panel = PayHandWarrantTests.Search(main, "300001")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            WhenOpen(Of FrmWarrPaylines)(Sub(p)
                                                                                                             For Each line In {({"NML ", "10.005", "3"}), ({"OT2 ", "12.35", "8"}), ({"NML ", "20", "80"})}
@@ -85,7 +75,7 @@ Public Class PayHandWarrantRulesTests
     <Fact>
     Public Sub DeductionAmountsOutsideTheirLimitsAreRefused()
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = OpenReissue(main, "300001")
+                                            Dim panel = PayHandWarrantTests.Search(main, "300001")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            WhenOpen(Of FrmWarrDedEdit)(Sub(d)
                                                                                                            d.txtEmployee.Text = "100000"

@@ -2,7 +2,7 @@ Imports TELTANORSystem.StandIn
 ''' <summary>PAY hand warrants (WARPRCS, WARPRHS, WARPYH): cancel, uncancel, reissue and reissue identical through FrmWarrCancel.</summary>
 Public Class PayHandWarrantTests
     ''' <summary>Opens WARPRCS and searches warrant warrantNo of district 05, year 2026.</summary>
-    Private Shared Function Search(ByVal main As frmMain, ByVal warrantNo As String) As ucWARPRCSSearch
+    Friend Shared Function Search(ByVal main As frmMain, ByVal warrantNo As String) As ucWARPRCSSearch
         main.OpenScreen("WARPRCS")
         Dim panel = CType(main.pnlRight.Controls(0), ucWARPRCSSearch)
         panel.CboWarrDist.SelectedValue = "05"
@@ -145,12 +145,13 @@ Public Class PayHandWarrantTests
     End Sub
     <Fact>
     Public Sub ReissueWithAnEditedW4()
-        Dim status, exemptions, additional As String
+        Dim status, exemptions, additional, lists As String
         StartProgram({"USER=WARRUSER"}, Sub(main)
                                             Dim panel = Search(main, "300001")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            WhenOpen(Of FrmWarrW4)(Sub(w)
                                                                                                       status = CStr(GetSelectedListItemTag(w.cmbStatusFederal))
+                                                                                                      lists = w.cmbStatusFederal.Items.Count & "/" & w.cmbTaxCCFederal.Items.Count & "/" & w.cmbStatusState.Items.Count
                                                                                                       exemptions = w.txtExemptions1Federal.Text
                                                                                                       additional = w.txtAdditionalFederal.Text
                                                                                                       SelectItemByTag(w.cmbStatusFederal, "S")
@@ -166,6 +167,7 @@ Public Class PayHandWarrantTests
                                             panel.TsbReissue.PerformClick()
                                         End Sub)
         Assert.Equal("M", status)
+        Assert.Equal("3/2/3", lists)
         Assert.Equal("02", exemptions)
         Assert.Equal("25.00", additional)
         Dim ppm = Row("PERPAY.HW_DETAIL", "Type", "PPM")("Record")
