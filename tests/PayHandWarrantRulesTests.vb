@@ -60,6 +60,31 @@ Public Class PayHandWarrantRulesTests
     End Sub
 
     <Fact>
+    Public Sub PayLineChecksListTheirMessagesAndKeepTheFormOpen()
+        Dim shown As New List(Of String)
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = PayHandWarrantTests.Search(main, "300001")
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           WhenOpen(Of FrmWarrPaylines)(Sub(p)
+                                                                                                            p.cboPayType.SelectedValue = "    "
+                                                                                                            p.txtS.Text = ""
+                                                                                                            p.txtSP.Text = ""
+                                                                                                            p.tsbSave.PerformClick()
+                                                                                                            shown.AddRange(p.flpMessages.Controls.Cast(Of Control).Select(Function(c) c.Text))
+                                                                                                            AnswerWith = DialogResult.No
+                                                                                                            p.Close()
+                                                                                                        End Sub)
+                                                                           f.TsbPaylines.PerformClick()
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbReissue.PerformClick()
+                                        End Sub)
+        Assert.Contains("Tab 1: Required field (SUI) is missing.", shown)
+        Assert.Contains("Tab 1: You must enter a valid pay type.", shown)
+        Assert.Contains("Tab 1: SP must be specified", shown)
+    End Sub
+
+    <Fact>
     Public Sub AccountsAreNumberedFromOneAfterAddAndDelete()
         Dim line As New HandWarrantManager.Payline
         line.PayPaymentRecord = New TELTANORSystem.Databases.PERPAY.D_PAY_PAYMENT("") With {.PppSeqNo = 1}

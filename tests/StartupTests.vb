@@ -36,7 +36,7 @@ Public Class StartupTests
     <Fact>
     Public Sub ScreenCodesFromTheCommandLineOpenTheirScreens()
         Dim opened As New Dictionary(Of String, String)
-        For Each code In {"WARAPC", "WARAPH", "WARPYC", "WARPYV", "WARAPV", "WRSTOP", "RECUPD"}
+        For Each code In {"WARAPC", "WARAPH", "WARPYC", "WARPYV", "WARPYH", "WARAPV", "WRSTOP", "RECUPD"}
             StartProgram({"USER=WARRUSER", "REPORT=" & code}, Sub(f)
                                                                   Dim panel As String = If(f.pnlRight.Controls.Count = 1, f.pnlRight.Controls(0).GetType.Name, "")
                                                                   Dim form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x IsNot f AndAlso x.Visible AndAlso x.Name.StartsWith("frm"))
@@ -48,6 +48,7 @@ Public Class StartupTests
         Assert.Equal("ucHandWarrantSearch", opened("WARAPH"))
         Assert.Equal("ucPAYWarrantSearch", opened("WARPYC"))
         Assert.Equal("frmViewWarrantPAYPdf", opened("WARPYV"))
+        Assert.Equal("frmWARPYH", opened("WARPYH"))
         Assert.Equal("frmViewWarrantAPYPdf", opened("WARAPV"))
         Assert.Equal("frmWRSTOPS", opened("WRSTOP"))
         Assert.Equal("frmRECUPD", opened("RECUPD"))
