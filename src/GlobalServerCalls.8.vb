@@ -340,6 +340,8 @@ Partial Public NotInheritable Class GlobalServerCalls
         Catch ex As Exception
 
         End Try
+        ' Ends the wait loop of the request that timed out.
+        _IsProcessing = False : _IsSearching = False
     End Sub
 
 #End Region
