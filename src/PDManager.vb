@@ -76,7 +76,7 @@ Public Class PDManager
     Public Sub Initialize(ByVal district As String)
         InitializationDone = False
         UsersecPDMode.Initialize()
-        PP0002Globals.UseDSFlag = Mid(GlobalServerCalls.GetProgramOption(GetFixedLengthString(Trim(district), 2, "0"c, False), "PP0002").Data, 2, 1)
+        PP0002Globals.UseDSFlag = Mid(ProgramOptionManager.PP0002Data(district), 2, 1)
         If WarrantManager.SendRequest(EntryPoint._HRSocketProxy, EntryPoint._HRSCB, New ServerTaskInfo("HRE", "HRPPMN", "GENERAL"), "12", "11", GetFixedLengthString(Trim(district), 2, "0"c, False)) = "03" Then
             _Tables = WarrantManager.ReplyRecords
         End If
@@ -93,9 +93,7 @@ Public Class PDManager
 
     ''' <summary>Rows of one list in the 12/11 reply: list 4, value 4, name 30, deduction code 4.</summary>
     Private Function Table(ByVal name As String, Optional ByVal vdNo As String = Nothing) As DataTable
-        Dim dt As New DataTable
-        dt.Columns.Add("Code") : dt.Columns.Add("Value") : dt.Columns.Add("Name")
-        dt.Rows.Add("", "", "")
+        Dim dt As DataTable = NewList()
         For Each r As String In _Tables
             r = r.PadRight(42)
             If r.Substring(0, 4).Trim = name AndAlso (vdNo Is Nothing OrElse r.Substring(38, 4).Trim = vdNo.Trim) Then
@@ -105,10 +103,16 @@ Public Class PDManager
         Return dt
     End Function
 
-    Public Sub LoadCodeTableDataSet(ByVal planCode As String, ByVal vdNo As String)
+    ''' <summary>A list for a combo: Code (shown), Value and Name (sort), starting with a blank entry.</summary>
+    Private Shared Function NewList() As DataTable
         Dim dt As New DataTable
         dt.Columns.Add("Code") : dt.Columns.Add("Value") : dt.Columns.Add("Name")
         dt.Rows.Add("", "", "")
+        Return dt
+    End Function
+
+    Public Sub LoadCodeTableDataSet(ByVal planCode As String, ByVal vdNo As String)
+        Dim dt As DataTable = NewList()
         Dim deds As GlobalServerCalls.VolDed() = GlobalServerCalls.CallForVolDeds(EntryPoint._HRSocketProxy, GetFixedLengthString(Trim(RecordForScreen.District), 2, "0"c, False))
         If deds IsNot Nothing Then
             For Each d As GlobalServerCalls.VolDed In deds.Where(Function(x) x IsNot Nothing)

@@ -7,8 +7,12 @@ Public Class ProgramOptionManager
     End Structure
 
     Public Shared Function GetCurrentPP0002MiscParms(ByVal district As String) As PP0002_MISC_PARMS
-        Dim opt As String = GlobalServerCalls.GetProgramOption(GetFixedLengthString(Trim(district), 2, "0"c, False), "PP0002").Data
-        Return New PP0002_MISC_PARMS With {.AccountClassUnique = (Mid(If(opt, ""), 1, 1) = "Y")}
+        Return New PP0002_MISC_PARMS With {.AccountClassUnique = (Mid(PP0002Data(district), 1, 1) = "Y")}
+    End Function
+
+    ''' <summary>The district's PP0002 option text ("" when it has none).</summary>
+    Friend Shared Function PP0002Data(ByVal district As String) As String
+        Return If(GlobalServerCalls.GetProgramOption(GetFixedLengthString(Trim(district), 2, "0"c, False), "PP0002").Data, "")
     End Function
 
 End Class

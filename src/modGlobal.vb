@@ -468,9 +468,9 @@ Public NotInheritable Class modGlobal
         Return all
     End Function
 
+    ''' <summary>The text of a warrant status code (the AP search's names); an unknown code as it is.</summary>
     Public Shared Function GetWarrantStatusFromCode(ByVal code As String) As String
-        Dim names As New Dictionary(Of String, String) From {{"O", "Outstanding"}, {"C", "Canceled"}, {"S", "Stopped"}, {"R", "Redeemed"}, {"V", "Voided"}}
-        Return If(names.ContainsKey(Trim(code)), names(Trim(code)), code)
+        Return If(ucWarrantSearch.GetStatusDescFromCode(Trim(code)), code)
     End Function
 
     Public Shared Function StringToDouble(ByVal s As String) As Double

@@ -18,13 +18,13 @@ Namespace TELTANORSystem.StandIn
             Return RecordCodec.FormatRecord(RecordCodec.FromRow(GetType(T), row))
         End Function
 
-        Private Function EmployeeRows(ByVal table As String, ByVal dist As String, ByVal ssn As String) As List(Of Dictionary(Of String, String))
-            Return Me.Table(table).Where(Function(row) SameNumber(row("DiNo"), dist) AndAlso SameNumber(row(If(table = "PERPAY.M_PAYROLL_MASTER", "PpmSsn", "Ssn")), ssn))
+        Private Function EmployeeRows(ByVal table As String, ByVal dist As String, ByVal ssn As String, Optional ByVal ssnColumn As String = "Ssn") As List(Of Dictionary(Of String, String))
+            Return Me.Table(table).Where(Function(row) SameNumber(row("DiNo"), dist) AndAlso SameNumber(row(ssnColumn), ssn))
         End Function
 
         ''' <summary>The employee's payroll master text, with its W-4 slice (101-235) replaced when given.</summary>
         Private Function PayrollMasterText(ByVal dist As String, ByVal ssn As String, Optional ByVal w4 As String = Nothing) As String
-            Dim rows = EmployeeRows("PERPAY.M_PAYROLL_MASTER", dist, ssn)
+            Dim rows = EmployeeRows("PERPAY.M_PAYROLL_MASTER", dist, ssn, "PpmSsn")
             Dim full As String = If(rows.Count > 0, AsRecord(Of PERPAY.M_PAYROLL_MASTER)(rows(0)), New PERPAY.M_PAYROLL_MASTER("").AsString(""))
             If w4 Is Nothing Then Return full
             Return full.Substring(0, 100) & w4.PadRight(135).Substring(0, 135) & full.Substring(235)
@@ -50,7 +50,7 @@ Namespace TELTANORSystem.StandIn
                        Dim dist = r.Field(1, 3), ssn = r.Field(16, 9)
                        Dim w = FindWarrant(dist, r.Field(4, 4), r.Field(8, 8), "PAY")
                        If w Is Nothing Then Return Reply.Fail("PAY warrant " & r.Field(8, 8) & " not found")
-                       Dim ppm = EmployeeRows("PERPAY.M_PAYROLL_MASTER", dist, ssn)
+                       Dim ppm = EmployeeRows("PERPAY.M_PAYROLL_MASTER", dist, ssn, "PpmSsn")
                        If ppm.Count = 0 Then Return Reply.Fail("SSN " & ssn & " is not in the payroll master of district " & dist)
                        Dim pca As New PERPAY.PCAREC("")
                        pca.PcaDatePerEnd = If(w("PeriodEnd") = "", RecordCodec.ZERO_DATE, Date.ParseExact(w("PeriodEnd"), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture))
