@@ -23,6 +23,19 @@ Public Class PayHandWarrantTests
         Return StatusText(f)
     End Function
 
+    ''' <summary>Reissues warrantNo from WARPRCS with this reason; edit runs on the cancel form before it saves.</summary>
+    Private Shared Sub Reissue(ByVal warrantNo As String, ByVal reason As String, ByVal edit As Action(Of FrmWarrCancel))
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, warrantNo)
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           edit(f)
+                                                                           Save(f, "03/15/2026", reason, "26", "26", "3")
+                                                                           f.Close()
+                                                                       End Sub)
+                                            panel.TsbReissue.PerformClick()
+                                        End Sub)
+    End Sub
+
     <Fact>
     Public Sub CancelAPayWarrantFromTheHandWarrantPanel()
         Dim status As String = Nothing
@@ -39,6 +52,7 @@ Public Class PayHandWarrantTests
         Assert.Equal("LOST IN MAIL", Row("GLDSYS.WARRANT", "No", "00300002")("Desc"))
         Assert.Contains("C", status)
     End Sub
+
     <Fact>
     Public Sub UncancelAPayWarrant()
         StartProgram({"USER=WARRUSER"}, Sub(main)
@@ -54,14 +68,8 @@ Public Class PayHandWarrantTests
 
     <Fact>
     Public Sub ReissueSavesTheDetailAndACannedWarrant()
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = Search(main, "300001")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           Save(f, "03/15/2026", "REISSUE NEW ADDRESS", "26", "26", "3")
-                                                                           f.Close()
-                                                                       End Sub)
-                                            panel.TsbReissue.PerformClick()
-                                        End Sub)
+        Reissue("300001", "REISSUE NEW ADDRESS", Sub(f)
+                                  End Sub)
         Dim canned = Row("GLDSYS.CANNED_WARRANT", "No", "00300001")
         Assert.Equal("REISSUE NEW ADDRESS", canned("Description"))
         Dim detail = Server.Current.Table("PERPAY.HW_DETAIL").Rows.Select(Function(r) r("Type")).ToList
@@ -84,30 +92,25 @@ Public Class PayHandWarrantTests
         Assert.Equal("NGUYEN, DAVID", identical("Name"))
         Assert.NotNull(Row("GLDSYS.CANNED_WARRANT", "No", "00300002"))
     End Sub
+
     <Fact>
     Public Sub ReissueWithAnEditedPayLine()
         Dim shown, exGross, rows As String
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = Search(main, "300001")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           WhenOpen(Of FrmWarrPaylines)(Sub(p)
-                                                                                                            shown = p.txtExGross.Text
-                                                                                                            rows = p.grdAccounts.GetCellValue(6, 0) & "+" & p.grdAccounts.GetCellValue(6, 1)
-                                                                                                            p.cboPayType.SelectedValue = "OT1 "
-                                                                                                            p.txtRate.Text = "12.35"
-                                                                                                            p.txtUnits.Text = "8"
-                                                                                                            p.txtUnits.Focus()
-                                                                                                            p.txtRate.Focus()
-                                                                                                            exGross = p.txtExGross.Text
-                                                                                                            p.tsbSave.PerformClick()
-                                                                                                            If p.Visible Then p.Close()
-                                                                                                        End Sub)
-                                                                           f.TsbPaylines.PerformClick()
-                                                                           Save(f, "03/15/2026", "REISSUE NEW RATE", "26", "26", "3")
-                                                                           f.Close()
-                                                                       End Sub)
-                                            panel.TsbReissue.PerformClick()
-                                        End Sub)
+        Reissue("300001", "REISSUE NEW RATE", Sub(f)
+                                      WhenOpen(Of FrmWarrPaylines)(Sub(p)
+                                                                       shown = p.txtExGross.Text
+                                                                       rows = p.grdAccounts.GetCellValue(6, 0) & "+" & p.grdAccounts.GetCellValue(6, 1)
+                                                                       p.cboPayType.SelectedValue = "OT1 "
+                                                                       p.txtRate.Text = "12.35"
+                                                                       p.txtUnits.Text = "8"
+                                                                       p.txtUnits.Focus()
+                                                                       p.txtRate.Focus()
+                                                                       exGross = p.txtExGross.Text
+                                                                       p.tsbSave.PerformClick()
+                                                                       If p.Visible Then p.Close()
+                                                                   End Sub)
+                                      f.TsbPaylines.PerformClick()
+                                  End Sub)
         Assert.Equal("2,315.20", shown)
         Assert.Equal("1736.40+578.80", rows)
         Assert.Equal("148.24", exGross)
@@ -115,57 +118,47 @@ Public Class PayHandWarrantTests
         Assert.Contains("OT1", ppp)
         Assert.Contains(" 12.3500 ", ppp)
     End Sub
+
     <Fact>
     Public Sub ReissueWithAnEditedDeduction()
         Dim code, plan, amount As String
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = Search(main, "300001")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           WhenOpen(Of FrmWarrDedEdit)(Sub(d)
-                                                                                                           code = CStr(d.cboCode.SelectedValue)
-                                                                                                           plan = CStr(d.cboPlan.SelectedValue)
-                                                                                                           amount = d.txtEmployee.Text
-                                                                                                           d.txtEmployee.Text = "130.00"
-                                                                                                           d.tsbVerify.PerformClick()
-                                                                                                           d.tsbCommit.PerformClick()
-                                                                                                           d.Close()
-                                                                                                       End Sub)
-                                                                           WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
-                                                                           f.TsbDeductions.PerformClick()
-                                                                           Save(f, "03/15/2026", "REISSUE NEW DEDUCTION", "26", "26", "3")
-                                                                           f.Close()
-                                                                       End Sub)
-                                            panel.TsbReissue.PerformClick()
-                                        End Sub)
+        Reissue("300001", "REISSUE NEW DEDUCTION", Sub(f)
+                                      WhenOpen(Of FrmWarrDedEdit)(Sub(d)
+                                                                      code = CStr(d.cboCode.SelectedValue)
+                                                                      plan = CStr(d.cboPlan.SelectedValue)
+                                                                      amount = d.txtEmployee.Text
+                                                                      d.txtEmployee.Text = "130.00"
+                                                                      d.tsbVerify.PerformClick()
+                                                                      d.tsbCommit.PerformClick()
+                                                                      d.Close()
+                                                                  End Sub)
+                                      WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
+                                      f.TsbDeductions.PerformClick()
+                                  End Sub)
         Assert.Equal("0410", code)
         Assert.Equal("DELT", plan)
         Assert.Equal("125.00", amount)
         Dim pd = Row("PERPAY.HW_DETAIL", "Type", "PD")("Record")
         Assert.Contains(" 130.00 ", pd)
     End Sub
+
     <Fact>
     Public Sub ReissueWithAnEditedW4()
         Dim status, exemptions, additional, lists As String
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = Search(main, "300001")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           WhenOpen(Of FrmWarrW4)(Sub(w)
-                                                                                                      status = CStr(GetSelectedListItemTag(w.cmbStatusFederal))
-                                                                                                      lists = w.cmbStatusFederal.Items.Count & "/" & w.cmbTaxCCFederal.Items.Count & "/" & w.cmbStatusState.Items.Count
-                                                                                                      exemptions = w.txtExemptions1Federal.Text
-                                                                                                      additional = w.txtAdditionalFederal.Text
-                                                                                                      SelectItemByTag(w.cmbStatusFederal, "S")
-                                                                                                      w.txtExemptions1Federal.Text = "04"
-                                                                                                      w.txtAdditionalFederal.Text = "40.00"
-                                                                                                      w.tsbSave.PerformClick()
-                                                                                                      If w.Visible Then w.Close()
-                                                                                                  End Sub)
-                                                                           f.TsbW4.PerformClick()
-                                                                           Save(f, "03/15/2026", "REISSUE NEW W4", "26", "26", "3")
-                                                                           f.Close()
-                                                                       End Sub)
-                                            panel.TsbReissue.PerformClick()
-                                        End Sub)
+        Reissue("300001", "REISSUE NEW W4", Sub(f)
+                                      WhenOpen(Of FrmWarrW4)(Sub(w)
+                                                                 status = CStr(GetSelectedListItemTag(w.cmbStatusFederal))
+                                                                 lists = w.cmbStatusFederal.Items.Count & "/" & w.cmbTaxCCFederal.Items.Count & "/" & w.cmbStatusState.Items.Count
+                                                                 exemptions = w.txtExemptions1Federal.Text
+                                                                 additional = w.txtAdditionalFederal.Text
+                                                                 SelectItemByTag(w.cmbStatusFederal, "S")
+                                                                 w.txtExemptions1Federal.Text = "04"
+                                                                 w.txtAdditionalFederal.Text = "40.00"
+                                                                 w.tsbSave.PerformClick()
+                                                                 If w.Visible Then w.Close()
+                                                             End Sub)
+                                      f.TsbW4.PerformClick()
+                                  End Sub)
         Assert.Equal("M", status)
         Assert.Equal("3/2/3", lists)
         Assert.Equal("02", exemptions)
@@ -174,6 +167,7 @@ Public Class PayHandWarrantTests
         Assert.StartsWith("SM 4 2", ppm)
         Assert.Contains(" 40.00 ", ppm)
     End Sub
+
     <Fact>
     Public Sub FindAnEmployeesWarrantsThroughTheEmployeePicker()
         Dim picked As String = Nothing
