@@ -477,7 +477,7 @@ Public Class FrmWarrCancel
                     End If
                 Else
                     MessageBox.Show(_UncancelPayWarrantParms.ErrorMessage, "Uncancel PAY Warrant", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
-
+                    Return False
                 End If
 
             Case FormMode.ReissueIdentical

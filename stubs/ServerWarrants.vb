@@ -68,7 +68,7 @@ Namespace TELTANORSystem.StandIn
                        Dim w = FindWarrant(r.Field(1, 3), r.Field(4, 4), r.Field(8, 8), "PAY")
                        If w Is Nothing Then Return Reply.Fail("PAY warrant " & r.Field(8, 8) & " not found")
                        If w("Status") = "C" Then Return Reply.Fail("Warrant " & w("No") & " is already canceled")
-                       w("Status") = "C" : w("DateStamp") = r.Field(16, 8) : w("Desc") = r.Field(24, 30)
+                       w("Status") = "C" : w("DateStamp") = r.Field(16, 8) : w("Desc") = r.Field(24, 30) : w("CancelPending") = "Y"
                        Audit(w)
                        Table(WARRANTS).Save()
                        Return Reply.Done("PAY warrant " & w("No") & " canceled for FY " & r.Field(54, 4) & ", effective " & r.Field(58, 4) & " quarter " & r.Field(62, 1))
@@ -79,7 +79,7 @@ Namespace TELTANORSystem.StandIn
                        Dim w = FindWarrant(r.Field(1, 3), r.Field(4, 4), Mid(r.Data, 8).Trim, "PAY")
                        If w Is Nothing Then Return Reply.Fail("PAY warrant " & Mid(r.Data, 8).Trim & " not found")
                        If w("Status") <> "C" Then Return Reply.Fail("Warrant " & w("No") & " is not canceled")
-                       w("Status") = "O" : w("DateStamp") = "" : w("Desc") = ""
+                       w("Status") = "O" : w("DateStamp") = "" : w("Desc") = "" : w("CancelPending") = "N" : w("ReissuePending") = "N"
                        Audit(w)
                        Table(WARRANTS).Save()
                        Dim answer = Reply.Records({"Warrant " & w("No") & " " & w("Name") & " is outstanding again"})

@@ -6,7 +6,7 @@ Public Class PayHandWarrantRulesTests
     <Fact>
     Public Sub CancelFormChecksEachFieldAndSavesNothing()
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = PayHandWarrantTests.Search(main, "300001")
+                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            For Each values In {({"", "X", "26", "26", "3"}), ({"08/01/2026", "X", "26", "26", "3"}), ({"03/15/2026", "", "26", "26", "3"}),
                                                                                                ({"03/15/2026", "X", "", "26", "3"}), ({"03/15/2026", "X", "24", "26", "3"}), ({"03/15/2026", "X", "27", "26", "3"}),
@@ -21,22 +21,39 @@ Public Class PayHandWarrantRulesTests
                                                                            Next
                                                                            f.Close()
                                                                        End Sub)
-                                            panel.TsbReissue.PerformClick()
+                                            Press(panel.TsbReissue)
                                         End Sub)
         Assert.Equal({"Invalid Date", "Date is not in the current fiscal year", "The Reason field is required", "The Cancel FY field is required",
                       "Cancellation year cannot be before date paid year", "Cancellation year cannot be more than date paid year + 1",
                       "The Effective Year field is required", "Effective year cannot be less than date paid year - 1",
                       "Effective year cannot be more than date paid year + 1", "The Effective Qtr field is required", "The Effective Qtr must be between 1 and 4"},
                      Messages.Where(Function(m) Not m.StartsWith("You have unsaved")).ToArray)
-        Assert.Null(Row("GLDSYS.CANNED_WARRANT", "No", "00300001"))
+        Assert.Null(Row("GLDSYS.CANNED_WARRANT", "No", "00300003"))
         Assert.Empty(Server.Current.Table("PERPAY.HW_DETAIL").Rows)
+    End Sub
+
+    <Fact>
+    Public Sub ARefusedUncancelKeepsTheCancelFormOpen()
+        Dim stillOpen As Boolean
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
+                                            Row("GLDSYS.WARRANT", "No", "00300003")("Status") = "O"
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           f.tsbSave.PerformClick()
+                                                                           stillOpen = f.Visible
+                                                                           f.Close()
+                                                                       End Sub)
+                                            Press(panel.TsbUncancel)
+                                        End Sub)
+        Assert.True(stillOpen)
+        Assert.Contains(Messages, Function(m) m.Contains("is not canceled"))
     End Sub
 
     <Fact>
     Public Sub PayLineGrossRoundsTheRateFirstAndSplitsPercentLines()
         Dim results As New List(Of String)
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = PayHandWarrantTests.Search(main, "300001")
+                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            WhenOpen(Of FrmWarrPaylines)(Sub(p)
                                                                                                             For Each line In {({"NML ", "10.005", "3"}), ({"OT2 ", "12.35", "8"}), ({"NML ", "20", "80"})}
@@ -54,7 +71,7 @@ Public Class PayHandWarrantRulesTests
                                                                            f.TsbPaylines.PerformClick()
                                                                            f.Close()
                                                                        End Sub)
-                                            panel.TsbReissue.PerformClick()
+                                            Press(panel.TsbReissue)
                                         End Sub)
         Assert.Equal({"30.03", "197.60", "1,600.00", "1,200.00+400.00"}, results)
     End Sub
@@ -63,7 +80,7 @@ Public Class PayHandWarrantRulesTests
     Public Sub PayLineChecksListTheirMessagesAndKeepTheFormOpen()
         Dim shown As New List(Of String)
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = PayHandWarrantTests.Search(main, "300001")
+                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            WhenOpen(Of FrmWarrPaylines)(Sub(p)
                                                                                                             p.cboPayType.SelectedValue = "    "
@@ -77,7 +94,7 @@ Public Class PayHandWarrantRulesTests
                                                                            f.TsbPaylines.PerformClick()
                                                                            f.Close()
                                                                        End Sub)
-                                            panel.TsbReissue.PerformClick()
+                                            Press(panel.TsbReissue)
                                         End Sub)
         Assert.Contains("Tab 1: Required field (SUI) is missing.", shown)
         Assert.Contains("Tab 1: You must enter a valid pay type.", shown)
@@ -100,7 +117,7 @@ Public Class PayHandWarrantRulesTests
     <Fact>
     Public Sub DeductionAmountsOutsideTheirLimitsAreRefused()
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = PayHandWarrantTests.Search(main, "300001")
+                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            WhenOpen(Of FrmWarrDedEdit)(Sub(d)
                                                                                                            d.txtEmployee.Text = "100000"
@@ -114,7 +131,7 @@ Public Class PayHandWarrantRulesTests
                                                                            f.TsbDeductions.PerformClick()
                                                                            f.Close()
                                                                        End Sub)
-                                            panel.TsbReissue.PerformClick()
+                                            Press(panel.TsbReissue)
                                         End Sub)
         Assert.Contains("The amount cannot be greater than 99,999.99.", Messages)
         Assert.Contains("The amount cannot be less than -99,999.99.", Messages)

@@ -1,5 +1,6 @@
 Imports TELTANORSystem.StandIn
-''' <summary>PAY hand warrants (WARPRCS, WARPRHS, WARPYH): cancel, uncancel, reissue and reissue identical through FrmWarrCancel.</summary>
+''' <summary>PAY hand warrants (WARPRCS, WARPRHS, WARPYH): cancel, uncancel, reissue and reissue identical through FrmWarrCancel,
+''' each action pressed only when the panel offers it.</summary>
 Public Class PayHandWarrantTests
     ''' <summary>Opens WARPRCS and searches warrant warrantNo of district 05, year 2026.</summary>
     Friend Shared Function Search(ByVal main As frmMain, ByVal warrantNo As String) As ucWARPRCSSearch
@@ -12,6 +13,25 @@ Public Class PayHandWarrantTests
         Return panel
     End Function
 
+    ''' <summary>Which of Cancel, Uncancel, Reissue and Reissue Identical the toolbar, then the context menu, offer.</summary>
+    Private Shared Function Actions(ByVal p As ucWARPRCSSearch) As String
+        Return Offered(p.TsbCancel, p.TsbUncancel, p.TsbReissue, p.TsbReissueIdentical) & "/" & Offered(p.CmnuCancel, p.CmnuUncancel, p.CmnuReissue, p.CmnuReissueIdentical)
+    End Function
+
+    Private Shared Function Actions(ByVal p As ucWARPRHSSearch) As String
+        Return Offered(p.TsbCancel, p.TsbUncancel, p.TsbReissue, p.TsbReissueIdentical) & "/" & Offered(p.CmnuCancel, p.CmnuUncancel, p.CmnuReissue, p.CmnuReissueIdentical)
+    End Function
+
+    ''' <summary>Presses an employee search button and picks the first employee the name search finds.</summary>
+    Friend Shared Sub PickEmployee(ByVal button As Button, ByVal name As String)
+        WhenOpen(Of frmEmpSearch)(Sub(e)
+                                      e.txtName.Text = name
+                                      e.btnSearch.PerformClick()
+                                      e.btnSelect.PerformClick()
+                                  End Sub)
+        button.PerformClick()
+    End Sub
+
     ''' <summary>Fills the cancel form and saves; returns its status text.</summary>
     Private Shared Function Save(ByVal f As FrmWarrCancel, ByVal cancelDate As String, ByVal reason As String, ByVal fy As String, ByVal effYear As String, ByVal quarter As String) As String
         f.DtpCancelDate.Text = cancelDate
@@ -23,80 +43,128 @@ Public Class PayHandWarrantTests
         Return StatusText(f)
     End Function
 
-    ''' <summary>Reissues warrantNo from WARPRCS with this reason; edit runs on the cancel form before it saves.</summary>
-    Private Shared Sub Reissue(ByVal warrantNo As String, ByVal reason As String, ByVal edit As Action(Of FrmWarrCancel))
+    ''' <summary>Cancels the selected warrant through the cancel form (the Cancel button must be offered).</summary>
+    Private Shared Function CancelWith(ByVal cancelButton As ToolStripItem, ByVal reason As String) As Boolean
+        WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                       Save(f, "03/15/2026", reason, "26", "26", "3")
+                                       f.Close()
+                                   End Sub)
+        Return Press(cancelButton)
+    End Function
+
+    ''' <summary>Reissues the seeded cancel-pending 300003 from WARPRCS with this reason; edit runs on the cancel form before it saves.</summary>
+    Private Shared Function Reissue(ByVal reason As String, ByVal edit As Action(Of FrmWarrCancel)) As Boolean
+        Dim pressed As Boolean
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = Search(main, warrantNo)
+                                            Dim panel = Search(main, "300003")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            edit(f)
                                                                            Save(f, "03/15/2026", reason, "26", "26", "3")
                                                                            f.Close()
                                                                        End Sub)
-                                            panel.TsbReissue.PerformClick()
+                                            pressed = Press(panel.TsbReissue)
                                         End Sub)
-    End Sub
+        Return pressed
+    End Function
 
     <Fact>
-    Public Sub CancelAPayWarrantFromTheHandWarrantPanel()
+    Public Sub CancelThenUncancelFromTheHandWarrantPanel()
+        Dim states As New List(Of String)
+        Dim canceled, uncanceled As Boolean
         Dim status As String = Nothing
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = Search(main, "300002")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           Save(f, "03/15/2026", "LOST IN MAIL", "26", "26", "3")
-                                                                           f.Close()
-                                                                       End Sub)
-                                            panel.TsbCancel.PerformClick()
+                                            Dim panel = Search(main, "300001")
+                                            states.Add(Actions(panel))
+                                            canceled = CancelWith(panel.TsbCancel, "LOST IN MAIL")
+                                            states.Add(Actions(panel))
                                             status = CStr(panel.grdSearchResults.Rows(0).Cells("Status").Value)
-                                        End Sub)
-        Assert.Equal("C", Row("GLDSYS.WARRANT", "No", "00300002")("Status"))
-        Assert.Equal("LOST IN MAIL", Row("GLDSYS.WARRANT", "No", "00300002")("Desc"))
-        Assert.Contains("C", status)
-    End Sub
-
-    <Fact>
-    Public Sub UncancelAPayWarrant()
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = Search(main, "300003")
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            f.tsbSave.PerformClick()
                                                                            f.Close()
                                                                        End Sub)
-                                            panel.TsbUncancel.PerformClick()
+                                            uncanceled = Press(panel.CmnuUncancel)
+                                            states.Add(Actions(panel))
                                         End Sub)
-        Assert.Equal("O", Row("GLDSYS.WARRANT", "No", "00300003")("Status"))
+        Assert.True(canceled And uncanceled)
+        Assert.Equal({"YNNN/YNNN", "NYYY/NYYY", "YNNN/YNNN"}, states)
+        Assert.Equal("C", status)
+        Assert.Equal("O", Row("GLDSYS.WARRANT", "No", "00300001")("Status"))
+        Assert.Equal("", Row("GLDSYS.WARRANT", "No", "00300001")("Desc"))
     End Sub
 
     <Fact>
-    Public Sub ReissueSavesTheDetailAndACannedWarrant()
-        Reissue("300001", "REISSUE NEW ADDRESS", Sub(f)
-                                  End Sub)
-        Dim canned = Row("GLDSYS.CANNED_WARRANT", "No", "00300001")
-        Assert.Equal("REISSUE NEW ADDRESS", canned("Description"))
+    Public Sub HandWarrantHistoryCancelThenReissueSavesTheDetail()
+        Dim found As New List(Of String)
+        Dim states As New List(Of String)
+        Dim canceled, reissued As Boolean
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WARPRHS")
+                                            Dim panel = CType(main.pnlRight.Controls(0), ucWARPRHSSearch)
+                                            panel.CboEmpDist.SelectedValue = "05"
+                                            panel.CboEmpFY.SelectedValue = "2026"
+                                            panel.TxtEmployeeID.Text = "123456789"
+                                            panel.DtpEmpFromDate.Text = "09/01/2025"
+                                            panel.DtpEmpToDate.Text = "09/30/2025"
+                                            main.mnuSearch.PerformClick()
+                                            found.AddRange(panel.grdSearchResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Amount").Value)))
+                                            states.Add(Actions(panel))
+                                            canceled = CancelWith(panel.TsbCancel, "REISSUE NEW ADDRESS")
+                                            main.mnuSearch.PerformClick()
+                                            states.Add(Actions(panel))
+                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
+                                                                           Save(f, "03/15/2026", "REISSUE NEW ADDRESS", "26", "26", "3")
+                                                                           f.Close()
+                                                                       End Sub)
+                                            reissued = Press(panel.TsbReissue)
+                                        End Sub)
+        Assert.Equal({"$2,315.40"}, found)
+        Assert.Equal({"YNNN/YNNN", "NYYY/NYYY"}, states)
+        Assert.True(canceled And reissued)
+        Assert.Equal("REISSUE NEW ADDRESS", Row("GLDSYS.CANNED_WARRANT", "No", "00300001")("Description"))
         Dim detail = Server.Current.Table("PERPAY.HW_DETAIL").Rows.Select(Function(r) r("Type")).ToList
         Assert.Equal({"WR", "PPM", "PPP", "PPA", "PPA", "PD", "PD", "PPO"}, detail)
         Assert.Equal("20260315", Row("GLDSYS.WARRANT", "No", "00300001")("DateStamp"))
     End Sub
 
     <Fact>
-    Public Sub ReissueIdenticalRecordsTheOriginalPay()
+    Public Sub HandWarrantWindowFindsAnEmployeeCancelsAndReissuesIdentical()
+        Dim picked As String = Nothing
+        Dim canceled, reissued As Boolean
+        Dim states As New List(Of String)
         StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = Search(main, "300002")
+                                            main.OpenScreen("WARPYH")
+                                            Dim window = EntryPoint.frmWARPYH
+                                            Dim panel = window.ctrlSearch
+                                            Dim pressF5 = Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window, {New KeyEventArgs(Keys.F5)})
+                                            panel.CboEmpDist.SelectedValue = "12"
+                                            panel.CboEmpFY.SelectedValue = "2026"
+                                            PickEmployee(panel.btnEmpSearch, "JOHN")
+                                            picked = panel.TxtEmployeeID.Text
+                                            pressF5()
+                                            canceled = CancelWith(panel.CmnuCancel, "REPLACE DAMAGED")
+                                            pressF5()
+                                            states.Add(Actions(panel))
                                             WhenOpen(Of FrmWarrCancel)(Sub(f)
                                                                            Save(f, "03/15/2026", "REPLACE DAMAGED", "26", "26", "3")
                                                                            f.Close()
                                                                        End Sub)
-                                            panel.TsbReissueIdentical.PerformClick()
+                                            reissued = Press(panel.TsbReissueIdentical)
+                                            window.Close()
                                         End Sub)
-        Dim identical = Row("PERPAY.HW_IDENTICAL", "No", "00300002")
-        Assert.Equal("1875.10", identical("NetPay"))
-        Assert.Equal("NGUYEN, DAVID", identical("Name"))
-        Assert.NotNull(Row("GLDSYS.CANNED_WARRANT", "No", "00300002"))
+        Assert.Equal("456789012", picked)
+        Assert.True(canceled And reissued)
+        Assert.Equal({"NYYY/NYYY"}, states)
+        Dim identical = Row("PERPAY.HW_IDENTICAL", "No", "00400001")
+        Assert.Equal("2050.00", identical("NetPay"))
+        Assert.Equal("JOHNSON, LISA", identical("Name"))
+        Assert.NotNull(Row("GLDSYS.CANNED_WARRANT", "No", "00400001"))
+        Assert.NotEqual("", __frmWARPYHLocSize)
     End Sub
 
     <Fact>
     Public Sub ReissueWithAnEditedPayLine()
         Dim shown, exGross, rows As String
-        Reissue("300001", "REISSUE NEW RATE", Sub(f)
+        Assert.True(Reissue("REISSUE NEW RATE", Sub(f)
                                       WhenOpen(Of FrmWarrPaylines)(Sub(p)
                                                                        shown = p.txtExGross.Text
                                                                        rows = p.grdAccounts.GetCellValue(6, 0) & "+" & p.grdAccounts.GetCellValue(6, 1)
@@ -110,7 +178,7 @@ Public Class PayHandWarrantTests
                                                                        If p.Visible Then p.Close()
                                                                    End Sub)
                                       f.TsbPaylines.PerformClick()
-                                  End Sub)
+                                  End Sub))
         Assert.Equal("2,315.20", shown)
         Assert.Equal("1736.40+578.80", rows)
         Assert.Equal("148.24", exGross)
@@ -122,7 +190,7 @@ Public Class PayHandWarrantTests
     <Fact>
     Public Sub ReissueWithAnEditedDeduction()
         Dim code, plan, amount As String
-        Reissue("300001", "REISSUE NEW DEDUCTION", Sub(f)
+        Assert.True(Reissue("REISSUE NEW DEDUCTION", Sub(f)
                                       WhenOpen(Of FrmWarrDedEdit)(Sub(d)
                                                                       code = CStr(d.cboCode.SelectedValue)
                                                                       plan = CStr(d.cboPlan.SelectedValue)
@@ -134,7 +202,7 @@ Public Class PayHandWarrantTests
                                                                   End Sub)
                                       WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
                                       f.TsbDeductions.PerformClick()
-                                  End Sub)
+                                  End Sub))
         Assert.Equal("0410", code)
         Assert.Equal("DELT", plan)
         Assert.Equal("125.00", amount)
@@ -145,7 +213,7 @@ Public Class PayHandWarrantTests
     <Fact>
     Public Sub ReissueWithAnEditedW4()
         Dim status, exemptions, additional, lists As String
-        Reissue("300001", "REISSUE NEW W4", Sub(f)
+        Assert.True(Reissue("REISSUE NEW W4", Sub(f)
                                       WhenOpen(Of FrmWarrW4)(Sub(w)
                                                                  status = CStr(GetSelectedListItemTag(w.cmbStatusFederal))
                                                                  lists = w.cmbStatusFederal.Items.Count & "/" & w.cmbTaxCCFederal.Items.Count & "/" & w.cmbStatusState.Items.Count
@@ -158,7 +226,7 @@ Public Class PayHandWarrantTests
                                                                  If w.Visible Then w.Close()
                                                              End Sub)
                                       f.TsbW4.PerformClick()
-                                  End Sub)
+                                  End Sub))
         Assert.Equal("M", status)
         Assert.Equal("3/2/3", lists)
         Assert.Equal("02", exemptions)
@@ -178,40 +246,12 @@ Public Class PayHandWarrantTests
                                             panel.TabControl1.SelectedTab = panel.TabEmployee
                                             panel.CboEmpDist.SelectedValue = "05"
                                             panel.CboEmpFY.SelectedValue = "2026"
-                                            WhenOpen(Of frmEmpSearch)(Sub(e)
-                                                                          e.txtName.Text = "GAR"
-                                                                          e.btnSearch.PerformClick()
-                                                                          e.btnSelect.PerformClick()
-                                                                      End Sub)
-                                            panel.BtnEmpSearch.PerformClick()
+                                            PickEmployee(panel.BtnEmpSearch, "GAR")
                                             picked = panel.TxtEmployeeID.Text
                                             main.mnuSearch.PerformClick()
                                             found.AddRange(panel.grdSearchResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("WarrantNumber").Value)))
                                         End Sub)
         Assert.Equal("123456789", picked)
         Assert.Equal({"00300001", "00300003"}, found)
-    End Sub
-
-    <Fact>
-    Public Sub HandWarrantHistoryByEmployeeAndDatePaidAndItsOwnWindow()
-        Dim found As New List(Of String)
-        Dim windowShown As Boolean
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            main.OpenScreen("WARPRHS")
-                                            Dim panel = CType(main.pnlRight.Controls(0), ucWARPRHSSearch)
-                                            panel.CboEmpDist.SelectedValue = "05"
-                                            panel.CboEmpFY.SelectedValue = "2026"
-                                            panel.TxtEmployeeID.Text = "123456789"
-                                            panel.DtpEmpFromDate.Text = "10/01/2025"
-                                            panel.DtpEmpToDate.Text = "10/31/2025"
-                                            main.mnuSearch.PerformClick()
-                                            found.AddRange(panel.grdSearchResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Amount").Value)))
-                                            main.OpenScreen("WARPYH")
-                                            windowShown = EntryPoint.frmWARPYH.Visible AndAlso EntryPoint.frmWARPYH.ctrlSearch IsNot Nothing
-                                            EntryPoint.frmWARPYH.Close()
-                                        End Sub)
-        Assert.Equal({"$2,315.40"}, found)
-        Assert.True(windowShown)
-        Assert.NotEqual("", __frmWARPYHLocSize)
     End Sub
 End Class

@@ -65,6 +65,18 @@ Public Module TestHost
         EntryPoint.main(args)
     End Sub
 
+    ''' <summary>Clicks the item only when it is enabled, as a user can; returns whether it was.</summary>
+    Public Function Press(ByVal item As ToolStripItem) As Boolean
+        Dim enabled As Boolean = item.Enabled
+        If enabled Then item.PerformClick()
+        Return enabled
+    End Function
+
+    ''' <summary>"Y" or "N" for each item: whether it is enabled.</summary>
+    Public Function Offered(ByVal ParamArray items() As ToolStripItem) As String
+        Return String.Concat(items.Select(Function(i) If(i.Enabled, "Y", "N")))
+    End Function
+
     ''' <summary>The text of a form's status strip message (the status strip manager's lower strip).</summary>
     Public Function StatusText(ByVal f As Control) As String
         For Each strip In f.Controls.OfType(Of StatusStrip)()
