@@ -353,6 +353,23 @@ Public Class ucPAYWarrantUncancelSearch
         qlDistrictName.Text = If(IsNumeric(CurrDist), GetDistrictName(CurrDist), "all districts")
     End Sub
 
+    ' The employee picker searches the chosen district; the picked employee's SSN fills the box.
+    Private Sub btnEmpSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEmpSearch.Click
+        Try
+            RemoveHandler EntryPoint.EmpSearchForm.EmployeeSelected, AddressOf EmpSearchEmployeeSelected
+            AddHandler EntryPoint.EmpSearchForm.EmployeeSelected, AddressOf EmpSearchEmployeeSelected
+            EntryPoint.EmpSearchForm.CurrDistrict = CurrDist
+            EntryPoint.EmpSearchForm.ActiveOnly = False
+            EntryPoint.EmpSearchForm.ShowDialog()
+            RemoveHandler EntryPoint.EmpSearchForm.EmployeeSelected, AddressOf EmpSearchEmployeeSelected
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub EmpSearchEmployeeSelected(ByVal SelectedEmployee As Employee.EMP_DATA)
+        txtEmployeeID.Text = SelectedEmployee.SSN
+    End Sub
+
     Private Sub SetDistFY()
         CurrFY = TELTANORClass.UserYear
 

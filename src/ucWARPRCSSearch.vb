@@ -489,7 +489,7 @@ Public Class ucWARPRCSSearch
 
     Friend Sub PerformSearch()
 
-        If UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "Y" Then
+        If UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "N" Then
             MessageBox.Show("You cannot use this screen unless you are in Immediate mode for warrants", "Search", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
         End If
 

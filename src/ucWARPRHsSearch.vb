@@ -434,7 +434,7 @@ Public Class ucWARPRHSSearch
     Friend Sub PerformSearch()
 
         ' The message does not stop the search; execution carries on below.
-        If UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "Y" Then
+        If UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "N" Then
             MessageBox.Show("You cannot use this screen unless you are in Immediate mode for warrants", "Search", MessageBoxButtons.OK, _
                 MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
         End If

@@ -32,7 +32,7 @@ Public Class PayWarrantTests
                                                                        address = f.txtAddress.Text
                                                                        lines = f.grdDetails.Rows.Count
                                                                        WhenOpen(Of frmCancelPAYWarrantInfo)(Sub(d) Fill(d, "03/15/2026", "EMPLOYEE TERMINATED", "", "", ""))
-                                                                       f.tsbCancelWarrant.PerformClick()
+                                                                       Press(f.tsbCancelWarrant)
                                                                        status = f.txtStatus.Text
                                                                        f.Close()
                                                                    End Sub)
@@ -75,18 +75,65 @@ Public Class PayWarrantTests
     End Sub
 
     <Fact>
-    Public Sub UncancelAFoundCanceledPayWarrant()
+    Public Sub CancelInWARPYCThenUncancelInWARUCP()
+        Dim canceled, uncanceled As Boolean
         Dim status As String = Nothing
         StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            WhenOpen(Of frmWARPYC)(Sub(f)
+                                                                       WhenOpen(Of frmCancelPAYWarrantInfo)(Sub(d) Fill(d, "03/15/2026", "LOST IN MAIL", "", "", ""))
+                                                                       canceled = Press(f.tsbCancelWarrant)
+                                                                       f.Close()
+                                                                   End Sub)
+                                            SearchOne(main, "WARPYC", "300002")
                                             WhenOpen(Of frmWARUCP)(Sub(f)
-                                                                       f.tsbUncancelWarrant.PerformClick()
+                                                                       uncanceled = Press(f.tsmUncancelWarrant)
                                                                        status = StatusText(f)
                                                                        f.Close()
                                                                    End Sub)
-                                            SearchOne(main, "WARUCP", "")
+                                            SearchOne(main, "WARUCP", "300002")
                                         End Sub)
-        Assert.StartsWith("PAY warrant 00300003 uncanceled", status)
-        Assert.Equal("O", Row("GLDSYS.WARRANT", "No", "00300003")("Status"))
+        Assert.True(canceled And uncanceled)
+        Assert.StartsWith("PAY warrant 00300002 uncanceled", status)
+        Assert.Equal("O", Row("GLDSYS.WARRANT", "No", "00300002")("Status"))
+    End Sub
+
+    <Fact>
+    Public Sub TheReadOnlyUserIsNotOfferedUncancel()
+        Dim offer, reason As String
+        ' The rights are read once a run, so the read-only user's PAYCTL immediate flag (N) is set here.
+        UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "N"
+        Try
+            StartProgram({"USER=VIEWUSER"}, Sub(main)
+                                                WhenOpen(Of frmWARUCP)(Sub(f)
+                                                                           offer = Offered(f.tsmUncancelWarrant, f.tsbUncancelWarrant)
+                                                                           reason = f.tsbUncancelWarrant.ToolTipText
+                                                                           f.Close()
+                                                                       End Sub)
+                                                SearchOne(main, "WARUCP", "300003")
+                                            End Sub)
+        Finally
+            UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "Y"
+        End Try
+        Assert.Equal("NN", offer)
+        Assert.Contains("Uncancel not allowed (PAYCTL usersec).", reason)
+        Assert.Equal("C", Row("GLDSYS.WARRANT", "No", "00300003")("Status"))
+    End Sub
+
+    <Fact>
+    Public Sub FindAnEmployeesPayWarrantsThroughTheEmployeeButton()
+        Dim found As New List(Of String)
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WARPYC")
+                                            Dim panel = CType(main.pnlRight.Controls(0), ucPAYWarrantUncancelSearch)
+                                            SelectItemByTag(panel.cmbDistrict, "05")
+                                            SelectItemByTag(panel.cmbFY, "2026")
+                                            panel.txtWarrantFrom.Text = ""
+                                            PayHandWarrantTests.PickEmployee(panel.btnEmpSearch, "GAR")
+                                            found.Add(panel.txtEmployeeID.Text)
+                                            main.mnuSearch.PerformClick()
+                                            found.AddRange(panel.grdSearchResults.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("colWarrantNumber").Value)))
+                                        End Sub)
+        Assert.Equal({"123456789", "00300001", "00300003"}, found)
     End Sub
 
     <Fact>
@@ -122,7 +169,7 @@ Public Class PayWarrantTests
                                             WhenOpen(Of frmWARPYC)(Sub(f)
                                                                        Row("GLDSYS.WARRANT", "No", "00300002")("Status") = "C"
                                                                        WhenOpen(Of frmCancelPAYWarrantInfo)(Sub(d) Fill(d, "03/15/2026", "DUPLICATE", "", "", ""))
-                                                                       f.tsbCancelWarrant.PerformClick()
+                                                                       Press(f.tsbCancelWarrant)
                                                                        status = f.txtStatus.Text
                                                                        f.Close()
                                                                    End Sub)
