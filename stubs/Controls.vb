@@ -176,6 +176,8 @@ Namespace TELTANORSystem.GUI.Controls
             Controls.Add(MaskedTB)
             Height = MaskedTB.Height
             AddHandler MaskedTB.Validated, Sub() Value = DateOnScreen
+            ' Focus given to the box itself (by the form's code) goes on to the text it edits.
+            AddHandler Enter, Sub() MaskedTB.Focus()
         End Sub
 
         ''' <summary>The date as typed now; the zero date when blank or not a date.</summary>

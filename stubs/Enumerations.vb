@@ -1,11 +1,12 @@
 ' Stand-in for the vendor framework's enumerations. Every spelling the program uses is here; where the
-' callers show that two spellings mean one mode, they share a value.
+' callers show that two spellings mean one mode, they share a value. Each mode's name as the forms' mode label
+' prints it (Browse for 1) stands where the enumeration's name lookup finds it.
 Namespace TELTANORSystem.ConstantsAndStructures
     Public Module TELTANOREnumerations
         Public Enum DATA_FORM_MODE
             NoMode = 0 : qdmNONE = 0 : NotOpened = 0 : frmModeUndefined = 0 : FORM_LOADED = 0
-            Browse = 1 : BROWSE_MODE = 1 : DisplayMode = 1 : ViewMode = 1 : qdmView = 1 : Inspect = 1 : InspectMode = 1
-            Inquire = 1 : INQUIRE_MODE = 1 : ReadOnlyMode = 2 : READ_ONLY_MODE = 2 : NO_EDIT_MODE = 2 : NOEDIT_MODE = 2 : ViewValidated = 1
+            ViewValidated = 1 : BROWSE_MODE = 1 : DisplayMode = 1 : ViewMode = 1 : qdmView = 1 : Inspect = 1 : InspectMode = 1
+            Inquire = 1 : INQUIRE_MODE = 1 : ReadOnlyMode = 2 : READ_ONLY_MODE = 2 : NO_EDIT_MODE = 2 : NOEDIT_MODE = 2 : Browse = 1
             Edit = 3 : EDIT_MODE = 3 : EditMode = 3 : Change = 3 : Modify = 3 : frmModeUpdate = 3
             Add = 4 : ADD_MODE = 4 : NewMode = 4 : NEW_RECORD_MODE = 4
         End Enum

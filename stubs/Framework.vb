@@ -23,8 +23,13 @@ Namespace TELTANORSystem.TELTANORNetBase
         End Sub
 
         Public Sub SetUpStatusStrips(ByVal showLowerStatusStrip As Boolean, ByVal showLowerMessagePanel As Boolean, ByVal showLowerAccountPanel As Boolean, ByVal showLowerModePanel As Boolean, ByVal showUpperStatusStrip As Boolean, ByVal showUpperUsersecPanel As Boolean, ByVal showUpperModePanel As Boolean, ByVal showUpperProgressBar As Boolean, ByVal showUpperMessagePanel As Boolean, ByVal statusMode As TELTANOREnumerations.TELTANORStatusStripMode, ByVal displayMode As TELTANOREnumerations.DATA_FORM_MODE)
-            If Not _form.Controls.Contains(LowerStatusStrip) Then _form.Controls.Add(LowerStatusStrip)
-            If Not _form.Controls.Contains(UpperStatusStrip) Then _form.Controls.Add(UpperStatusStrip)
+            If Not _form.Controls.Contains(LowerStatusStrip) Then
+                _form.Controls.Add(UpperStatusStrip)
+                _form.Controls.Add(LowerStatusStrip)
+                FitStrips()
+                AddHandler UpperStatusStrip.SizeChanged, AddressOf StripSizeChanged
+                AddHandler LowerStatusStrip.SizeChanged, AddressOf StripSizeChanged
+            End If
             DataAccessModePanel.Text = {"", "Browse", "Read only", "Edit", "Add"}(CInt(displayMode))
         End Sub
 
@@ -40,23 +45,50 @@ Namespace TELTANORSystem.TELTANORNetBase
         Public Sub setUsersecString(ByVal s As String)
             UsersecPanel.Text = If(s, "")
         End Sub
+
+        Private _heightAdded As Integer
+
+        ''' <summary>The strips sit below the form's own controls (the lower one at the bottom): the form grows
+        ''' or shrinks with their height (a longer message) and its controls keep their places.</summary>
+        Private Sub FitStrips()
+            Dim change As Integer = StripsHeight(_form) - _heightAdded
+            If change = 0 Then Return
+            Dim places = _form.Controls.Cast(Of Control)().Where(Function(c) c.Dock = DockStyle.None).ToDictionary(Function(c) c, Function(c) c.Bounds)
+            _heightAdded += change
+            _form.ClientSize = New Size(_form.ClientSize.Width, _form.ClientSize.Height + change)
+            For Each p In places
+                p.Key.Bounds = p.Value
+            Next
+        End Sub
+
+        ''' <summary>A strip's new height is fitted once the layout that changed it is done.</summary>
+        Private Sub StripSizeChanged(ByVal sender As Object, ByVal e As EventArgs)
+            If _form.IsHandleCreated Then _form.BeginInvoke(New MethodInvoker(AddressOf FitStrips)) Else FitStrips()
+        End Sub
+
+        ''' <summary>The height the strips add to a form (0 before they are added).</summary>
+        Friend Shared Function StripsHeight(ByVal f As Form) As Integer
+            Return f.Controls.OfType(Of StatusStrip)().Where(Function(c) c.Name = "UpperStatusStrip" OrElse c.Name = "LowerStatusStrip").Sum(Function(c) c.Height)
+        End Function
     End Class
 
-    ''' <summary>Keeps a form's size and position, and a grid's column widths, in the user's settings.</summary>
+    ''' <summary>Keeps a form's size and position, and a grid's column widths, in the user's settings. The height
+    ''' kept leaves out the status strips, which grow the form when they are added. The default size never
+    ''' shrinks a form below the size its font scaling gave it.</summary>
     Public Class SaveCustomSettings
         Public Shared Sub LoadFormSettings(ByVal f As Form, ByVal width As Integer, ByVal height As Integer, ByVal key As String)
             Dim p = Split(QSSXDSProxy.SettingValue("FORMS", f.Name & key, ""), ",")
             If p.Length = 4 AndAlso p.All(Function(x) IsNumeric(x)) Then
                 f.StartPosition = FormStartPosition.Manual
-                f.Bounds = New Rectangle(CInt(p(0)), CInt(p(1)), CInt(p(2)), CInt(p(3)))
+                f.Bounds = New Rectangle(CInt(p(0)), CInt(p(1)), CInt(p(2)), CInt(p(3)) + TELTANORStatusStripManager.StripsHeight(f))
             Else
-                f.Size = New Size(width, height)
+                f.Size = New Size(Math.Max(width, f.Width), Math.Max(height, f.Height))
             End If
         End Sub
 
         Public Shared Sub SaveFormSettings(ByVal f As Form, ByVal key As String)
             If f.WindowState <> FormWindowState.Normal Then Return
-            QSSXDSProxy.AddSettingsUpdate("FORMS", f.Name & key, f.Left & "," & f.Top & "," & f.Width & "," & f.Height, f.Name, False)
+            QSSXDSProxy.AddSettingsUpdate("FORMS", f.Name & key, f.Left & "," & f.Top & "," & f.Width & "," & (f.Height - TELTANORStatusStripManager.StripsHeight(f)), f.Name, False)
         End Sub
 
         Public Shared Sub LoadGridSettings(ByVal grid As DataGridView, ByVal b1 As Boolean, ByVal b2 As Boolean, ByVal b3 As Boolean, ByVal key As String)

@@ -3,7 +3,7 @@ Imports TELTANORSystem.GUI.Controls
 ''' <summary>AP warrants (WARAPC) and AP uncancel (WARUCA), opened from the main window's tree.</summary>
 Public Class ApWarrantTests
     ''' <summary>Searches the panel of a screen for one warrant of district 05; the single result opens.</summary>
-    Private Shared Sub SearchOne(ByVal main As frmMain, ByVal screen As String, ByVal warrantNo As String)
+    Friend Shared Sub SearchOne(ByVal main As frmMain, ByVal screen As String, ByVal warrantNo As String)
         main.OpenScreen(screen)
         Dim panel = CType(main.pnlRight.Controls(0), ucWarrantUncancelSearch)
         SelectItemByTag(panel.cmbDistrict, "05")

@@ -1,7 +1,7 @@
 ''' <summary>PAY warrants (WARPYC) and PAY uncancel (WARUCP), opened from the main window's tree.</summary>
 Public Class PayWarrantTests
     ''' <summary>Searches the panel of a screen for one warrant of district 05, year 2026; the single result opens.</summary>
-    Private Shared Sub SearchOne(ByVal main As frmMain, ByVal screen As String, ByVal warrantNo As String)
+    Friend Shared Sub SearchOne(ByVal main As frmMain, ByVal screen As String, ByVal warrantNo As String)
         main.OpenScreen(screen)
         Dim panel = CType(main.pnlRight.Controls(0), ucPAYWarrantUncancelSearch)
         SelectItemByTag(panel.cmbDistrict, "05")
@@ -148,6 +148,7 @@ Public Class PayWarrantTests
                                                          End Sub
                                             SelectItemByTag(panel.cmbDistrict, "  ")
                                             SelectItemByTag(panel.cmbFY, "2026")
+                                            panel.txtWarrantFrom.Text = ""
                                             search()
                                             panel.txtWarrantFrom.Text = "300001"
                                             panel.txtEmployeeID.Text = "123456789"
