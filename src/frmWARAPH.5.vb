@@ -290,8 +290,8 @@ Partial Public Class frmWARAPH
                                      ByVal e As System.ComponentModel.CancelEventArgs) Handles txtWarrantNo.Validating
         DisplayStatus("")
 
-        ' The existence check runs only when Mode is True.
-        If Mode Then
+        ' The existence check runs only when a warrant is being added.
+        If Mode = TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations.DATA_FORM_MODE.ADD_MODE Then
             Dim wrno As String = Trim(txtWarrantNo.Text)
             If wrno <> "" Then
                 ' The number is padded to 8 characters before the search, and the padded form is

@@ -114,6 +114,11 @@ Public Class ucVendorDisplay
         Dim extra As GlobalServerCalls.VendorAddtlAddressRecord = Nothing
         If _addresses IsNot Nothing AndAlso _addresses.TryGetValue(VendorAddress, extra) Then
             txtInfo.Text = extra.ToString
+            ' The chosen address goes on in the vendor record's remit fields, which the form saves.
+            Dim v = _CurrVendorRecord.Value
+            v.Rname = extra.VendorName : v.Raddr1 = extra.VendorAddress1 : v.Raddr2 = extra.VendorAddress2 : v.Raddr3 = extra.VendorAddress3
+            v.Rcity = extra.VendorCity : v.Rstate = extra.VendorState : v.Rzip = extra.VendorZIP
+            _CurrVendorRecord.FromString(v.AsString(EntryPoint._MySocketProxy.ServerDataType))
         Else
             With _CurrVendorRecord.Value
                 txtInfo.Text = String.Join(vbCrLf, {.Name, .Addr1, .Addr2, .Addr3, Trim(.City) & ", " & .State & " " & .Zip}.Select(Function(l) Trim(l)).Where(Function(l) l <> ""))

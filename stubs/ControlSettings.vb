@@ -9,22 +9,11 @@ Namespace TELTANORSystem.GUI.Controls
         Public Property AllowPseudo As Boolean
         Public Property AllowQuestionMark As Boolean
         Public Property AllowQuestionMarksHistory As Boolean
-        Public Property AssociateLabelAutoSize As Boolean
-        Public Property AssociateLabelHighlightOnFocus As Boolean
-        Public Property AssociateLabelPadding As Integer
-        Public Property AssociateLabelPosition As TELTANOREnumerations.TELTANORCaptionlabelPosition
-        Public Property AssociateLabelText As String
         Public Property BackColorOnFocus As Color
-        Public Property BackColorOnUnEditable As Color
         Public Property ChangeBackColorOnFocus As Boolean
         Public Property DataName As String
         Public Property FldPresetAllFields As String
-        Public Property FormattingEnabled As Boolean
-        Public Property GrowOnGotFocus As Boolean
-        Public Property GrowToFit As TELTANOREnumerations.TELTANORControlGrowToFitSpecs
-        Public Property HasAssociateLabel As Boolean
         Public Property HeaderToolTip As String
-        Public Property IsMasterFile As Boolean
         Public Property PromptChar As Char
         Public Property SelLength As Integer
         Public Property SelStart As Integer

@@ -563,22 +563,119 @@ Namespace TELTANORSystem.GUI.Controls
         Inherits MaskedTextBox
     End Class
 
+    ''' <summary>A grid column whose cells edit through the account editing control.</summary>
     Public Class TELTANORAccountClassColumn
-        Inherits DataGridViewTextBoxColumn
+        Inherits DataGridViewColumn
+        Public Sub New()
+            MyBase.New(New TELTANORAccountClassCell)
+        End Sub
+    End Class
+
+    ''' <summary>A text cell edited through the account editing control, laid out as the grid's account class.</summary>
+    Public Class TELTANORAccountClassCell
+        Inherits DataGridViewTextBoxCell
+        Public Overrides ReadOnly Property EditType As Type
+            Get
+                Return GetType(TELTANORAccountClassEditingControl)
+            End Get
+        End Property
+
+        Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal style As DataGridViewCellStyle)
+            Dim ctl = CType(DataGridView.EditingControl, TELTANORAccountClassEditingControl)
+            Dim grid = TryCast(DataGridView, TELTANORGridNET)
+            If grid IsNot Nothing Then ctl.CopyLayout(grid.GlobalAccountClass)
+            ctl.ApplyCellStyleToEditingControl(style)
+            ctl.ShowValue(Convert.ToString(initialFormattedValue))
+        End Sub
     End Class
 
     ''' <summary>The grid's account editing control.</summary>
     Public Class TELTANORAccountClassEditingControl
         Inherits TELTANORAccountClass
-        Public Property EditingControlRowIndex As Integer
+        Implements IDataGridViewEditingControl
+
+        Public Property EditingControlRowIndex As Integer Implements IDataGridViewEditingControl.EditingControlRowIndex
+        Public Property EditingControlDataGridView As DataGridView Implements IDataGridViewEditingControl.EditingControlDataGridView
+        Public Property EditingControlValueChanged As Boolean Implements IDataGridViewEditingControl.EditingControlValueChanged
+
+        Public Property EditingControlFormattedValue As Object Implements IDataGridViewEditingControl.EditingControlFormattedValue
+            Get
+                Return Text
+            End Get
+            Set(ByVal v As Object)
+                Text = Convert.ToString(v)
+            End Set
+        End Property
+
+        Public ReadOnly Property EditingPanelCursor As Cursor Implements IDataGridViewEditingControl.EditingPanelCursor
+            Get
+                Return Cursors.Default
+            End Get
+        End Property
+
+        Public ReadOnly Property RepositionEditingControlOnValueChange As Boolean Implements IDataGridViewEditingControl.RepositionEditingControlOnValueChange
+            Get
+                Return False
+            End Get
+        End Property
+
+        ''' <summary>The grid takes the typed text here, once it has been validated (Mono's grid ends an edit
+        ''' without the control's Validating, where the forms resolve a pseudo code).</summary>
+        Public Function GetEditingControlFormattedValue(ByVal context As DataGridViewDataErrorContexts) As Object Implements IDataGridViewEditingControl.GetEditingControlFormattedValue
+            If Not _validated Then OnValidating(New System.ComponentModel.CancelEventArgs)
+            Return Text
+        End Function
+
+        Public Sub ApplyCellStyleToEditingControl(ByVal style As DataGridViewCellStyle) Implements IDataGridViewEditingControl.ApplyCellStyleToEditingControl
+            Font = style.Font
+        End Sub
+
+        ''' <summary>The arrows and Home/End move in the text; other keys go to the grid when it wants them.</summary>
+        Public Function EditingControlWantsInputKey(ByVal key As Keys, ByVal gridWantsKey As Boolean) As Boolean Implements IDataGridViewEditingControl.EditingControlWantsInputKey
+            Select Case key And Keys.KeyCode
+                Case Keys.Left, Keys.Right, Keys.Home, Keys.End
+                    Return True
+                Case Else
+                    Return Not gridWantsKey
+            End Select
+        End Function
+
+        Public Sub PrepareEditingControlForEdit(ByVal selectAll As Boolean) Implements IDataGridViewEditingControl.PrepareEditingControlForEdit
+            If selectAll Then Me.SelectAll()
+        End Sub
+
+        Private _validated As Boolean
+
+        ''' <summary>Shows the cell's value: nothing typed yet, nothing to validate.</summary>
+        Friend Sub ShowValue(ByVal value As String)
+            Text = value
+            _validated = True
+            EditingControlValueChanged = False
+        End Sub
+
+        Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
+            _validated = True
+            MyBase.OnValidating(e)
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            MyBase.OnTextChanged(e)
+            _validated = False
+            If EditingControlDataGridView IsNot Nothing AndAlso Not EditingControlValueChanged Then
+                EditingControlValueChanged = True
+                EditingControlDataGridView.NotifyCurrentCellDirty(True)
+            End If
+        End Sub
     End Class
 
     ''' <summary>
-    ''' An account-class box: the account is FldCount fields of FldLen(j) characters joined by
-    ''' FldDelimiter(j). ClipText is the account without delimiters, FormattedText with them.
+    ''' An account-class box, a combo box offering the recent accounts: the account is FldCount fields of
+    ''' FldLen(j) characters joined by FldDelimiter(j). ClipText is the account without delimiters,
+    ''' FormattedText with them. In pseudo mode the text is a pseudo code for the form to resolve: set by
+    ''' ToggleAccountMode, or text with a letter and no field delimiter, which is no account number.
     ''' </summary>
     Partial Public Class TELTANORAccountClass
-        Inherits TextBoxHost
+        Inherits TELTANORComboBox
 
         Public Enum AcctLayout
             Formatted
@@ -592,8 +689,17 @@ Namespace TELTANORSystem.GUI.Controls
         Public ReadOnly Property FldDefaultFillChar As Char() = New Char(MaxFields - 1) {}
         Public ReadOnly Property FldNumeric As Boolean() = New Boolean(MaxFields - 1) {}
         Public Property AllowLookUp As Boolean
+        Private _pseudoMode As Boolean
+
         Public Property PseudoMode As Boolean
-        Private _list As New List(Of String)
+            Get
+                Dim t As String = Trim(Text)
+                Return _pseudoMode OrElse (t.Any(AddressOf Char.IsLetter) AndAlso t.IndexOf(FldDelimiter(0)) < 0)
+            End Get
+            Set(ByVal v As Boolean)
+                _pseudoMode = v
+            End Set
+        End Property
 
         Public Sub New()
             ClearAcctInfo()
@@ -606,8 +712,16 @@ Namespace TELTANORSystem.GUI.Controls
             Next
         End Sub
 
+        ''' <summary>Takes the field layout of another account box.</summary>
+        Public Sub CopyLayout(ByVal other As TELTANORAccountClass)
+            FldCount = other.FldCount
+            For j As Integer = 0 To MaxFields - 1
+                FldLen(j) = other.FldLen(j) : FldDelimiter(j) = other.FldDelimiter(j) : FldDefaultFillChar(j) = other.FldDefaultFillChar(j) : FldNumeric(j) = other.FldNumeric(j)
+            Next
+        End Sub
+
         Public Sub Setup()
-            _box.MaxLength = Enumerable.Range(0, Math.Min(FldCount, MaxFields)).Sum(Function(j) FldLen(j) + 1)
+            MaxLength = Enumerable.Range(0, Math.Min(FldCount, MaxFields)).Sum(Function(j) FldLen(j) + 1)
         End Sub
 
         ''' <summary>The account with the delimiters put in.</summary>
@@ -628,12 +742,12 @@ Namespace TELTANORSystem.GUI.Controls
         ''' <summary>The account without delimiters.</summary>
         Public Property ClipText As String
             Get
-                If FldCount <= 0 Then Return _box.Text
-                Dim parts = SplitFields(_box.Text)
+                If FldCount <= 0 Then Return Text
+                Dim parts = SplitFields(Text)
                 Return String.Concat(Enumerable.Range(0, parts.Length).Select(Function(j) parts(j).PadRight(FldLen(j)).Substring(0, FldLen(j))))
             End Get
             Set(ByVal v As String)
-                _box.Text = FormatAcct(v)
+                Text = FormatAcct(v)
             End Set
         End Property
 
@@ -660,7 +774,7 @@ Namespace TELTANORSystem.GUI.Controls
                 Return FormatAcct(ClipText)
             End Get
             Set(ByVal v As String)
-                _box.Text = v
+                Text = v
             End Set
         End Property
 
@@ -670,21 +784,20 @@ Namespace TELTANORSystem.GUI.Controls
 
         ''' <summary>Switches between account entry and pseudo-code entry.</summary>
         Public Sub ToggleAccountMode()
-            PseudoMode = Not PseudoMode
-            _box.Clear()
+            _pseudoMode = Not PseudoMode
+            Text = ""
         End Sub
 
         Public Sub ClearPseudoText()
-            If PseudoMode Then _box.Clear()
+            If PseudoMode Then Text = ""
         End Sub
 
         ''' <summary>Recently used accounts offered while typing.</summary>
         Public Sub LoadList(ByVal accounts() As String)
-            _list = New List(Of String)(If(accounts, New String() {}))
-            _box.AutoCompleteCustomSource.Clear()
-            _box.AutoCompleteCustomSource.AddRange(_list.Select(Function(a) FormatAcct(a)).ToArray)
-            _box.AutoCompleteSource = AutoCompleteSource.CustomSource
-            _box.AutoCompleteMode = AutoCompleteMode.Suggest
+            Dim typed As String = Text
+            Items.Clear()
+            Items.AddRange(If(accounts, New String() {}).Select(Function(a) CObj(FormatAcct(a))).ToArray)
+            Text = typed
         End Sub
     End Class
 

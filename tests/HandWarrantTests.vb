@@ -84,7 +84,78 @@ Public Class HandWarrantTests
     End Sub
 
     <Fact>
-    Public Sub AccountClassAndPseudoCodeRepliesOfTheServer()
+    Public Sub AnOpenedHandWarrantCloses()
+        Dim closed As Boolean
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WARAPH")
+                                            WhenOpen(Of frmWARAPH)(Sub(f)
+                                                                       f.txtWarrantNo.Focus()
+                                                                       Press(f.tsmExit)
+                                                                       closed = Not f.Visible
+                                                                       If f.Visible Then
+                                                                           f.txtWarrantNo.CausesValidation = False
+                                                                           f.Close()
+                                                                       End If
+                                                                   End Sub)
+                                            Dim panel = main.CtrlHandWarrantSearch
+                                            SelectItemByTag(panel.cmbDistrict, "05")
+                                            panel.txtWarrantFrom.Text = "500009"
+                                            main.mnuSearch.PerformClick()
+                                        End Sub)
+        Assert.True(closed)
+    End Sub
+
+    <Fact>
+    Public Sub TheChosenVendorAddressIsSaved()
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WARAPH")
+                                            WhenOpen(Of frmWARAPH)(Sub(f)
+                                                                       Fill(f, "500002", "03/10/2026", "WEST BRANCH ORDER", "1234", {"01.0000.4300.110", "40.00"})
+                                                                       f.UcVendorDisplay1.VendorAddress = "02"
+                                                                       f.tsbSaveAndStay.PerformClick()
+                                                                       f.Close()
+                                                                   End Sub)
+                                            main.mnuNew.PerformClick()
+                                        End Sub)
+        Dim address = Row("GLDSYS.D_WARRANT_ADDR", "No", "00500002")
+        Assert.Equal({"02", "ACME OFFICE SUPPLY WEST", "88 WEST AVENUE", "CLOVIS", "93612"}, {address("VeAddrNo"), address("VeAddr1"), address("VeAddr2"), address("VeCity"), address("VeZip")})
+    End Sub
+
+    ''' <summary>Adds warrant 500003 with one line whose account is typed on the keyboard, then Tab.</summary>
+    Private Shared Sub AddWithTypedAccount(ByVal typed As String)
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("WARAPH")
+                                            WhenOpen(Of frmWARAPH)(Sub(f)
+                                                                       Fill(f, "500003", "03/10/2026", "OFFICE SUPPLIES", "1234", {"", "60.00"})
+                                                                       f.grdDetails.Focus()
+                                                                       f.grdDetails.CurrentCell = f.grdDetails.Rows(0).Cells("colAcctNumber")
+                                                                       f.grdDetails.BeginEdit(True)
+                                                                       Process.Start("xdotool", "type --delay 20 " & typed).WaitForExit()
+                                                                       Process.Start("xdotool", "key Tab").WaitForExit()
+                                                                       WaitFor(Function() Not f.grdDetails.IsCurrentCellInEditMode OrElse Messages.Count > 0, 3)
+                                                                       f.tsbSaveAndStay.PerformClick()
+                                                                       AnswerWith = DialogResult.No
+                                                                       f.Close()
+                                                                   End Sub)
+                                            main.mnuNew.PerformClick()
+                                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnAccountEnteredAsAPseudoCodeIsSavedAsItsAccount()
+        AddWithTypedAccount("SUPPLIES")
+        Assert.Equal("0100004300110", Row("GLDSYS.D_APY_ACCOUNT", "No", "00500003")("Acctclass"))
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownPseudoCodeIsRefused()
+        AddWithTypedAccount("NOSUCH")
+        Assert.Contains("That pseudo-code could not be resolved", Messages)
+        Assert.Null(Row("GLDSYS.D_APY_ACCOUNT", "No", "00500003"))
+    End Sub
+
+    <Fact>
+    Public Sub AccountClassRepliesOfTheServer()
         StartProgram({"USER=WARRUSER"}, Sub(main)
                                             Dim check = Function(acct As String) GlobalServerCalls.GetAdditionalAcctClassValidationInfo(EntryPoint._MySocketProxy,
                                                             New GlobalServerCalls.AdditionalAcctClassValidationRequestBuffer("05", "26", "HW", acct, GlobalServerCalls.AdditionalAcctClassValidationRequestBuffer.CheckFlagEnum.CheckCoRecord))
@@ -93,8 +164,6 @@ Public Class HandWarrantTests
                                             Assert.False(inactive.Success)
                                             Assert.Contains("is inactive", inactive.ErrorMessage)
                                             Assert.False(check("0199999999999").Success)
-                                            Assert.Equal("0172305800110", GlobalServerCalls.GetResolvedAcctClassFromPseudoCode(EntryPoint._MySocketProxy, "05", "2026", "BUSES"))
-                                            Assert.Null(GlobalServerCalls.GetResolvedAcctClassFromPseudoCode(EntryPoint._MySocketProxy, "05", "2026", "NOSUCH"))
                                         End Sub)
     End Sub
 End Class
