@@ -702,7 +702,7 @@ Public Class frmViewWarrantAPYPdf
             If Not FileContent = "" Then
                 Try
                     ' Open the file to write   
-                    Dim writer As New System.IO.StreamWriter(fileToDisplay, False, System.Text.Encoding.Default)
+                    Dim writer As New System.IO.StreamWriter(fileToDisplay, False, System.Text.Encoding.GetEncoding(28591))
                     writer.Write(FileContent)
                     ' Close the file
                     writer.Close()
@@ -784,7 +784,7 @@ Public Class frmViewWarrantAPYPdf
             If Not FileContent = "" Then
                 Try
                     ' Open the file to write   
-                    Dim writer As New System.IO.StreamWriter(fileToDisplay, False, System.Text.Encoding.Default)
+                    Dim writer As New System.IO.StreamWriter(fileToDisplay, False, System.Text.Encoding.GetEncoding(28591))
                     writer.Write(FileContent)
                     ' Close the file
                     writer.Close()

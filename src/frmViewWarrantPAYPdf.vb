@@ -729,7 +729,7 @@ Public Class frmViewWarrantPAYPdf
             If tekst = "" Then Exit Sub
             Try
                 ' False means the file is overwritten, not appended to.
-                Dim sw As New System.IO.StreamWriter(fullpath, False, System.Text.Encoding.[Default])
+                Dim sw As New System.IO.StreamWriter(fullpath, False, System.Text.Encoding.GetEncoding(28591))
                 sw.Write(tekst)
                 sw.Close()
                 showFileResult = True
@@ -804,7 +804,7 @@ Public Class frmViewWarrantPAYPdf
             'write text (which is PDF binary/ byte document) to file
             If tekst = "" Then Exit Sub
             Try
-                Dim sw As New System.IO.StreamWriter(fullpath, False, System.Text.Encoding.[Default])
+                Dim sw As New System.IO.StreamWriter(fullpath, False, System.Text.Encoding.GetEncoding(28591))
                 sw.Write(tekst)
                 sw.Close()
                 showFileResult = True

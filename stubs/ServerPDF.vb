@@ -74,7 +74,7 @@ Namespace TELTANORSystem.StandIn
                                         Return If(Date.TryParse(s, CultureInfo.InvariantCulture, DateTimeStyles.None, d), d.ToString("yyyyMMdd"), "")
                                     End Function
                        Dim fromDate = asDate(r.Field(4, 10)), toDate = asDate(r.Field(14, 10))
-                       Dim runs = Table("GLDSYS.PDF_RUN").Where(Function(x) x("ModuleType") = r.Field(42, 6) AndAlso (r.Field(24, 8) = "" OrElse x("SaveID") = r.Field(24, 8)) AndAlso
+                       Dim runs = Table("GLDSYS.PDF_RUN").Where(Function(x) x("ModuleType") = r.Field(36, 6) AndAlso (r.Field(24, 8) = "" OrElse x("SaveID") = r.Field(24, 8)) AndAlso
                            (r.Field(32, 4) = "" OrElse x("RunType") = r.Field(32, 4)) AndAlso (fromDate = "" OrElse x("DocumentDate") >= fromDate) AndAlso (toDate = "" OrElse x("DocumentDate") <= toDate))
                        If runs.Count = 0 Then Return Reply.Fail("No production runs found")
                        Return Reply.Records(runs.Select(Function(x) Fx(x("SaveID"), 8) & Fx(x("RunType"), 4) & Fx(x("DocumentID"), 9) & Fx(Shown(x("DocumentDate")), 10) & Fx(x("Description"), 60) &

@@ -7,9 +7,9 @@ Namespace TELTANORSystem.StandIn
 
         Private Const WARRANTS As String = "GLDSYS.WARRANT"
 
-        ''' <summary>The warrant row of district, fiscal year and number (type, when given).</summary>
+        ''' <summary>The warrant row of district, fiscal year (any, when blank) and number (type, when given).</summary>
         Public Function FindWarrant(ByVal dist As String, ByVal fy As String, ByVal no As String, Optional ByVal warrantType As String = "") As Dictionary(Of String, String)
-            Return Table(WARRANTS).Rows.FirstOrDefault(Function(r) SameNumber(r("DiNo"), dist) AndAlso SameYear(r("YrNo"), fy) AndAlso SameNumber(r("No"), no) AndAlso (warrantType = "" OrElse r("WarrantType") = warrantType))
+            Return Table(WARRANTS).Rows.FirstOrDefault(Function(r) SameNumber(r("DiNo"), dist) AndAlso (fy = "" OrElse SameYear(r("YrNo"), fy)) AndAlso SameNumber(r("No"), no) AndAlso (warrantType = "" OrElse r("WarrantType") = warrantType))
         End Function
 
         ''' <summary>A search reply record: WARRANT, period end, cancel and reissue pending flags, comment.</summary>
