@@ -423,6 +423,8 @@ Public Class frmREC010
             DisplayStatus("validating ...")
 
             Do
+                ' Each pass checks for duplicates afresh.
+                AcctList.Clear()
                 ' The limit counts rows as they stand before blank rows are removed below.
                 If (qgDetails.Rows.Count > 40) Then
                     DisplayStatus("Maximum of 40 accounts is allowed")

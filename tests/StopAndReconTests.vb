@@ -85,6 +85,23 @@ Public Class StopAndReconTests
     End Sub
 
     <Fact>
+    Public Sub AnAccountWhoseNameIsClearedIsDroppedOnSave()
+        Dim status As String = Nothing, rows As Integer
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            main.OpenScreen("REC010")
+                                            Dim f = Opened(Of frmREC010)()
+                                            f.qgDetails.Rows(1).Cells("colName").Value = ""
+                                            f.tsbSaveAndStay.PerformClick()
+                                            status = StatusText(f)
+                                            rows = f.qgDetails.Rows.Count
+                                            f.Close()
+                                        End Sub)
+        Assert.DoesNotContain("already exists", status)
+        Assert.Equal(2, rows)
+        Assert.Equal({"000101", "000205"}, TELTANORSystem.StandIn.Server.Current.Table("GLDSYS.M_ACCOUNT").Rows.Select(Function(r) r("Ra_AcctNo")).OrderBy(Function(n) n).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub ReconRecordAddThenDuplicateAddIsRefused()
         Dim firstStatus As String = Nothing, secondStatus As String = Nothing
         StartProgram({"USER=WARRUSER"}, Sub(main)
