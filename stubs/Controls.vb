@@ -506,11 +506,10 @@ Namespace TELTANORSystem.GUI.Controls
         Public Sub GoToRow(ByVal row As Integer)
             If row < 0 OrElse row >= Rows.Count Then Return
             Dim col As Integer = If(CurrentCell Is Nothing, FirstVisibleColumn(), CurrentCell.ColumnIndex)
-            ' Going to the row reports it as current even when it already is.
-            If col >= 0 AndAlso CurrentCell Is Rows(row).Cells(col) Then
-                OnCurrentCellChanged(EventArgs.Empty)
-            ElseIf col >= 0 Then
-                CurrentCell = Rows(row).Cells(col)
+            If col >= 0 Then
+                Dim target = Rows(row).Cells(col)
+                ' Going to the row reports it as current even when it already is.
+                If CurrentCell Is target Then OnCurrentCellChanged(EventArgs.Empty) Else CurrentCell = target
             End If
             Rows(row).Selected = True
         End Sub

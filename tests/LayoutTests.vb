@@ -75,20 +75,17 @@ Public Class LayoutTests
     <Fact>
     Public Sub TheCancelDateTakesTypingAfterARefusedSave()
         Dim typed As String = Nothing
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           f.DtpCancelDate.Text = ""
-                                                                           f.TxtReason.Text = "X"
-                                                                           f.tsbSave.PerformClick()
-                                                                           ' Typed on the keyboard, into whatever has the focus.
-                                                                           Process.Start("xdotool", "type --delay 20 03/15/2026").WaitForExit()
-                                                                           WaitFor(Function() f.DtpCancelDate.Text = "03/15/2026", 5)
-                                                                           typed = f.DtpCancelDate.Text
-                                                                           AnswerWith = DialogResult.No
-                                                                           f.Close()
-                                                                       End Sub)
-                                            Press(PayHandWarrantTests.Search(main, "300003").TsbReissue)
-                                        End Sub)
+        PayHandWarrantTests.OnReissueForm(Sub(f)
+                                              f.DtpCancelDate.Text = ""
+                                              f.TxtReason.Text = "X"
+                                              f.tsbSave.PerformClick()
+                                              ' Typed on the keyboard, into whatever has the focus.
+                                              Process.Start("xdotool", "type --delay 20 03/15/2026").WaitForExit()
+                                              WaitFor(Function() f.DtpCancelDate.Text = "03/15/2026", 5)
+                                              typed = f.DtpCancelDate.Text
+                                              AnswerWith = DialogResult.No
+                                              f.Close()
+                                          End Sub)
         Assert.Contains("Invalid Date", Messages)
         Assert.Equal("03/15/2026", typed)
     End Sub

@@ -5,24 +5,20 @@ Imports TELTANORSystem.StandIn
 Public Class PayHandWarrantRulesTests
     <Fact>
     Public Sub CancelFormChecksEachFieldAndSavesNothing()
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           For Each values In {({"", "X", "26", "26", "3"}), ({"08/01/2026", "X", "26", "26", "3"}), ({"03/15/2026", "", "26", "26", "3"}),
-                                                                                               ({"03/15/2026", "X", "", "26", "3"}), ({"03/15/2026", "X", "24", "26", "3"}), ({"03/15/2026", "X", "27", "26", "3"}),
-                                                                                               ({"03/15/2026", "X", "26", "", "3"}), ({"03/15/2026", "X", "26", "23", "3"}), ({"03/15/2026", "X", "26", "27", "3"}),
-                                                                                               ({"03/15/2026", "X", "26", "26", ""}), ({"03/15/2026", "X", "26", "26", "5"})}
-                                                                               f.DtpCancelDate.Text = values(0)
-                                                                               f.TxtReason.Text = values(1)
-                                                                               f.TxtCancelFY.Text = values(2)
-                                                                               f.TxtEffectiveYear.Text = values(3)
-                                                                               f.TxtEffectiveQtr.Text = values(4)
-                                                                               f.tsbSave.PerformClick()
-                                                                           Next
-                                                                           f.Close()
-                                                                       End Sub)
-                                            Press(panel.TsbReissue)
-                                        End Sub)
+        PayHandWarrantTests.OnReissueForm(Sub(f)
+                                              For Each values In {({"", "X", "26", "26", "3"}), ({"08/01/2026", "X", "26", "26", "3"}), ({"03/15/2026", "", "26", "26", "3"}),
+                                                                  ({"03/15/2026", "X", "", "26", "3"}), ({"03/15/2026", "X", "24", "26", "3"}), ({"03/15/2026", "X", "27", "26", "3"}),
+                                                                  ({"03/15/2026", "X", "26", "", "3"}), ({"03/15/2026", "X", "26", "23", "3"}), ({"03/15/2026", "X", "26", "27", "3"}),
+                                                                  ({"03/15/2026", "X", "26", "26", ""}), ({"03/15/2026", "X", "26", "26", "5"})}
+                                                  f.DtpCancelDate.Text = values(0)
+                                                  f.TxtReason.Text = values(1)
+                                                  f.TxtCancelFY.Text = values(2)
+                                                  f.TxtEffectiveYear.Text = values(3)
+                                                  f.TxtEffectiveQtr.Text = values(4)
+                                                  f.tsbSave.PerformClick()
+                                              Next
+                                              f.Close()
+                                          End Sub)
         Assert.Equal({"Invalid Date", "Date is not in the current fiscal year", "The Reason field is required", "The Cancel FY field is required",
                       "Cancellation year cannot be before date paid year", "Cancellation year cannot be more than date paid year + 1",
                       "The Effective Year field is required", "Effective year cannot be less than date paid year - 1",
@@ -52,50 +48,42 @@ Public Class PayHandWarrantRulesTests
     <Fact>
     Public Sub PayLineGrossRoundsTheRateFirstAndSplitsPercentLines()
         Dim results As New List(Of String)
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           WhenOpen(Of FrmWarrPaylines)(Sub(p)
-                                                                                                            For Each line In {({"NML ", "10.005", "3"}), ({"OT2 ", "12.35", "8"}), ({"NML ", "20", "80"})}
-                                                                                                                p.cboPayType.SelectedValue = line(0)
-                                                                                                                p.txtRate.Text = line(1)
-                                                                                                                p.txtUnits.Text = line(2)
-                                                                                                                p.txtUnits.Focus()
-                                                                                                                p.txtRate.Focus()
-                                                                                                                results.Add(p.txtExGross.Text)
-                                                                                                            Next
-                                                                                                            results.Add(p.grdAccounts.GetCellValue(6, 0) & "+" & p.grdAccounts.GetCellValue(6, 1))
-                                                                                                            AnswerWith = DialogResult.No
-                                                                                                            p.Close()
-                                                                                                        End Sub)
-                                                                           f.TsbPaylines.PerformClick()
-                                                                           f.Close()
-                                                                       End Sub)
-                                            Press(panel.TsbReissue)
-                                        End Sub)
+        PayHandWarrantTests.OnReissueForm(Sub(f)
+                                              WhenOpen(Of FrmWarrPaylines)(Sub(p)
+                                                                               For Each line In {({"NML ", "10.005", "3"}), ({"OT2 ", "12.35", "8"}), ({"NML ", "20", "80"})}
+                                                                                   p.cboPayType.SelectedValue = line(0)
+                                                                                   p.txtRate.Text = line(1)
+                                                                                   p.txtUnits.Text = line(2)
+                                                                                   p.txtUnits.Focus()
+                                                                                   p.txtRate.Focus()
+                                                                                   results.Add(p.txtExGross.Text)
+                                                                               Next
+                                                                               results.Add(p.grdAccounts.GetCellValue(6, 0) & "+" & p.grdAccounts.GetCellValue(6, 1))
+                                                                               AnswerWith = DialogResult.No
+                                                                               p.Close()
+                                                                           End Sub)
+                                              f.TsbPaylines.PerformClick()
+                                              f.Close()
+                                          End Sub)
         Assert.Equal({"30.03", "197.60", "1,600.00", "1,200.00+400.00"}, results)
     End Sub
 
     <Fact>
     Public Sub PayLineChecksListTheirMessagesAndKeepTheFormOpen()
         Dim shown As New List(Of String)
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           WhenOpen(Of FrmWarrPaylines)(Sub(p)
-                                                                                                            p.cboPayType.SelectedValue = "    "
-                                                                                                            p.txtS.Text = ""
-                                                                                                            p.txtSP.Text = ""
-                                                                                                            p.tsbSave.PerformClick()
-                                                                                                            shown.AddRange(p.flpMessages.Controls.Cast(Of Control).Select(Function(c) c.Text))
-                                                                                                            AnswerWith = DialogResult.No
-                                                                                                            p.Close()
-                                                                                                        End Sub)
-                                                                           f.TsbPaylines.PerformClick()
-                                                                           f.Close()
-                                                                       End Sub)
-                                            Press(panel.TsbReissue)
-                                        End Sub)
+        PayHandWarrantTests.OnReissueForm(Sub(f)
+                                              WhenOpen(Of FrmWarrPaylines)(Sub(p)
+                                                                               p.cboPayType.SelectedValue = "    "
+                                                                               p.txtS.Text = ""
+                                                                               p.txtSP.Text = ""
+                                                                               p.tsbSave.PerformClick()
+                                                                               shown.AddRange(p.flpMessages.Controls.Cast(Of Control).Select(Function(c) c.Text))
+                                                                               AnswerWith = DialogResult.No
+                                                                               p.Close()
+                                                                           End Sub)
+                                              f.TsbPaylines.PerformClick()
+                                              f.Close()
+                                          End Sub)
         Assert.Contains("Tab 1: Required field (SUI) is missing.", shown)
         Assert.Contains("Tab 1: You must enter a valid pay type.", shown)
         Assert.Contains("Tab 1: SP must be specified", shown)
@@ -116,23 +104,19 @@ Public Class PayHandWarrantRulesTests
 
     <Fact>
     Public Sub DeductionAmountsOutsideTheirLimitsAreRefused()
-        StartProgram({"USER=WARRUSER"}, Sub(main)
-                                            Dim panel = PayHandWarrantTests.Search(main, "300003")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           WhenOpen(Of FrmWarrDedEdit)(Sub(d)
-                                                                                                           d.txtEmployee.Text = "100000"
-                                                                                                           d.ValidateChildren()
-                                                                                                           d.txtEmployee.Text = "-100000"
-                                                                                                           d.ValidateChildren()
-                                                                                                           d.txtEmployee.Text = "125.00"
-                                                                                                           d.Close()
-                                                                                                       End Sub)
-                                                                           WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
-                                                                           f.TsbDeductions.PerformClick()
-                                                                           f.Close()
-                                                                       End Sub)
-                                            Press(panel.TsbReissue)
-                                        End Sub)
+        PayHandWarrantTests.OnReissueForm(Sub(f)
+                                              WhenOpen(Of FrmWarrDedEdit)(Sub(d)
+                                                                              d.txtEmployee.Text = "100000"
+                                                                              d.ValidateChildren()
+                                                                              d.txtEmployee.Text = "-100000"
+                                                                              d.ValidateChildren()
+                                                                              d.txtEmployee.Text = "125.00"
+                                                                              d.Close()
+                                                                          End Sub)
+                                              WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
+                                              f.TsbDeductions.PerformClick()
+                                              f.Close()
+                                          End Sub)
         Assert.Contains("The amount cannot be greater than 99,999.99.", Messages)
         Assert.Contains("The amount cannot be less than -99,999.99.", Messages)
     End Sub

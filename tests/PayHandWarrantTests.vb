@@ -52,19 +52,25 @@ Public Class PayHandWarrantTests
         Return Press(cancelButton)
     End Function
 
-    ''' <summary>Reissues the seeded cancel-pending 300003 from WARPRCS with this reason; edit runs on the cancel form before it saves.</summary>
-    Private Shared Function Reissue(ByVal reason As String, ByVal edit As Action(Of FrmWarrCancel)) As Boolean
+    ''' <summary>Starts the program, presses Reissue on the seeded cancel-pending 300003 in WARPRCS and runs action on
+    ''' the cancel form; returns whether Reissue was offered.</summary>
+    Friend Shared Function OnReissueForm(ByVal action As Action(Of FrmWarrCancel)) As Boolean
         Dim pressed As Boolean
         StartProgram({"USER=WARRUSER"}, Sub(main)
                                             Dim panel = Search(main, "300003")
-                                            WhenOpen(Of FrmWarrCancel)(Sub(f)
-                                                                           edit(f)
-                                                                           Save(f, "03/15/2026", reason, "26", "26", "3")
-                                                                           f.Close()
-                                                                       End Sub)
+                                            WhenOpen(Of FrmWarrCancel)(action)
                                             pressed = Press(panel.TsbReissue)
                                         End Sub)
         Return pressed
+    End Function
+
+    ''' <summary>Reissues 300003 with this reason; edit runs on the cancel form before it saves.</summary>
+    Private Shared Function Reissue(ByVal reason As String, ByVal edit As Action(Of FrmWarrCancel)) As Boolean
+        Return OnReissueForm(Sub(f)
+                                 edit(f)
+                                 Save(f, "03/15/2026", reason, "26", "26", "3")
+                                 f.Close()
+                             End Sub)
     End Function
 
     <Fact>
