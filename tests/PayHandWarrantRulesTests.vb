@@ -105,16 +105,14 @@ Public Class PayHandWarrantRulesTests
     <Fact>
     Public Sub DeductionAmountsOutsideTheirLimitsAreRefused()
         PayHandWarrantTests.OnReissueForm(Sub(f)
-                                              WhenOpen(Of FrmWarrDedEdit)(Sub(d)
-                                                                              d.txtEmployee.Text = "100000"
-                                                                              d.ValidateChildren()
-                                                                              d.txtEmployee.Text = "-100000"
-                                                                              d.ValidateChildren()
-                                                                              d.txtEmployee.Text = "125.00"
-                                                                              d.Close()
-                                                                          End Sub)
-                                              WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
-                                              f.TsbDeductions.PerformClick()
+                                              PayHandWarrantTests.OnFirstDeduction(f, Sub(d)
+                                                                                          d.txtEmployee.Text = "100000"
+                                                                                          d.ValidateChildren()
+                                                                                          d.txtEmployee.Text = "-100000"
+                                                                                          d.ValidateChildren()
+                                                                                          d.txtEmployee.Text = "125.00"
+                                                                                          d.Close()
+                                                                                      End Sub)
                                               f.Close()
                                           End Sub)
         Assert.Contains("The amount cannot be greater than 99,999.99.", Messages)

@@ -64,6 +64,13 @@ Public Class PayHandWarrantTests
         Return pressed
     End Function
 
+    ''' <summary>Opens the deduction editor from the cancel form: edit runs on the first deduction shown, the second one shown is closed.</summary>
+    Friend Shared Sub OnFirstDeduction(ByVal f As FrmWarrCancel, ByVal edit As Action(Of FrmWarrDedEdit))
+        WhenOpen(Of FrmWarrDedEdit)(edit)
+        WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
+        f.TsbDeductions.PerformClick()
+    End Sub
+
     ''' <summary>Reissues 300003 with this reason; edit runs on the cancel form before it saves.</summary>
     Private Shared Function Reissue(ByVal reason As String, ByVal edit As Action(Of FrmWarrCancel)) As Boolean
         Return OnReissueForm(Sub(f)
@@ -197,17 +204,15 @@ Public Class PayHandWarrantTests
     Public Sub ReissueWithAnEditedDeduction()
         Dim code, plan, amount As String
         Assert.True(Reissue("REISSUE NEW DEDUCTION", Sub(f)
-                                      WhenOpen(Of FrmWarrDedEdit)(Sub(d)
-                                                                      code = CStr(d.cboCode.SelectedValue)
-                                                                      plan = CStr(d.cboPlan.SelectedValue)
-                                                                      amount = d.txtEmployee.Text
-                                                                      d.txtEmployee.Text = "130.00"
-                                                                      d.tsbVerify.PerformClick()
-                                                                      d.tsbCommit.PerformClick()
-                                                                      d.Close()
-                                                                  End Sub)
-                                      WhenOpen(Of FrmWarrDedEdit)(Sub(d) d.Close())
-                                      f.TsbDeductions.PerformClick()
+                                      OnFirstDeduction(f, Sub(d)
+                                                              code = CStr(d.cboCode.SelectedValue)
+                                                              plan = CStr(d.cboPlan.SelectedValue)
+                                                              amount = d.txtEmployee.Text
+                                                              d.txtEmployee.Text = "130.00"
+                                                              d.tsbVerify.PerformClick()
+                                                              d.tsbCommit.PerformClick()
+                                                              d.Close()
+                                                          End Sub)
                                   End Sub))
         Assert.Equal("0410", code)
         Assert.Equal("DELT", plan)
