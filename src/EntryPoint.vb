@@ -127,14 +127,6 @@ Module EntryPoint
         AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf TELTANORExceptionManager.TELTANORUnhandledApplicationExceptionHandler
         AddHandler System.Windows.Forms.Application.ThreadException, AddressOf TELTANORExceptionManager.TELTANORThreadExceptionHandler
 
-        Dim sb As New StringBuilder
-        Dim s As String
-        For Each s In cmdArgs
-            sb.Append(s)
-        Next
-        ' Puts all arguments on the clipboard, joined with no separator.
-        Clipboard.SetDataObject(sb.ToString)
-
         If cmdArgs.Length > 0 Then
             ' If any argument holds a comma, the parser splits on commas instead of its default
             ' delimiter.
@@ -358,9 +350,9 @@ Module EntryPoint
     End Function
     ''' <summary>
     ''' Cuts each string in A into pieces of length L, in order, into one flat array. The piece
-    ''' count uses CInt, which rounds halves to even. Length 14 with L 4 gives 3.5, rounded to 4
-    ''' pieces (4, 4, 4 and 2 characters). Length 10 with L 4 gives 2.5, rounded to 2 pieces, so the
-    ''' last 2 characters are not returned. If every string is empty, the result is Nothing.
+    ''' count is rounded up, so a shorter last piece is kept. Length 14 with L 4 gives 4
+    ''' pieces (4, 4, 4 and 2 characters). Length 10 with L 4 gives 3 pieces (4, 4 and 2
+    ''' characters). If every string is empty, the result is Nothing.
     ''' </summary>
     Friend Function SplitRecords(ByVal A() As String, ByVal L As Integer) As String()
 
@@ -369,7 +361,7 @@ Module EntryPoint
 
         For I As Integer = 0 To UBound(A)
             Dim E As Integer = 1
-            For J As Integer = 0 To CInt(A(I).Length / L) - 1
+            For J As Integer = 0 To CInt(Math.Ceiling(A(I).Length / L)) - 1
                 SplitsTotal = SplitsTotal + 1
                 ReDim Preserve b(SplitsTotal - 1)
                 Dim a2 As String = Mid(A(I), E, L)

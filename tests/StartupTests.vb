@@ -104,8 +104,8 @@ Public Class DistrictAndSecurityTests
     End Sub
 
     <Fact>
-    Public Sub SplitRecordsCutsEachBlockAndRoundsHalvesToEven()
-        Assert.Equal({"abcd", "efgh", "ABCD"}, EntryPoint.SplitRecords({"abcdefghij", "ABCDEFGHIJKLMN"}, 4).Take(3).ToArray())
-        Assert.Equal(6, EntryPoint.SplitRecords({"abcdefghij", "ABCDEFGHIJKLMN"}, 4).Length)
+    Public Sub SplitRecordsCutsEachBlockAndKeepsAShortLastPiece()
+        Assert.Equal({"abcd", "efgh", "ij", "ABCD"}, EntryPoint.SplitRecords({"abcdefghij", "ABCDEFGHIJKLMN"}, 4).Take(4).ToArray())
+        Assert.Equal(7, EntryPoint.SplitRecords({"abcdefghij", "ABCDEFGHIJKLMN"}, 4).Length)
     End Sub
 End Class
