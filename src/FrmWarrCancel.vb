@@ -182,6 +182,7 @@ Public Class FrmWarrCancel
 
 
         Catch ex As Exception
+            MsgBox(ex.Message, , _ScreenName)
         Finally
             ' Runs even if the subscreen throws, so the save buttons always reflect _RecordSaved
             ' afterwards.
@@ -244,6 +245,7 @@ Public Class FrmWarrCancel
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, , _ScreenName)
         Finally
             _SavedClicked = False
         End Try
@@ -365,7 +367,8 @@ Public Class FrmWarrCancel
             _RecordSaved = False
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, , _ScreenName)
+            _RecordSaved = True
         End Try
         EnableDisableFields()
 
@@ -694,8 +697,8 @@ Public Class FrmWarrCancel
 
     Private Sub EnableDisableFields()
 
-        ' _RecordSaved becomes True only after a successful cancel. After that, saving is disabled
-        ' for the rest of this form's life.
+        ' _RecordSaved becomes True after a successful cancel or a failed load. After that, saving
+        ' is disabled for the rest of this form's life.
         If _RecordSaved Then
             mnuSave.Enabled = False
             tsbSave.Enabled = False
