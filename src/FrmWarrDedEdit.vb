@@ -222,7 +222,7 @@ Public Class FrmWarrDedEdit
             .SSN = CurrentWarrant.SSN
             .DedSchedule = cboDedSchedule.SelectedValue.ToString
             .VdNo = cboCode.SelectedValue.ToString
-            If Not IsNothing(cboPlan.SelectedValue.ToString) Then
+            If Not IsNothing(cboPlan.SelectedValue) Then
                .Plan = cboPlan.SelectedValue.ToString
             End If
             .TransCode = cboTransCode.SelectedValue.ToString
@@ -722,6 +722,7 @@ Public Class FrmWarrDedEdit
       Try
          cboDedSchedule.SelectedValue = _cboDedSchedIndex
          cboCode.SelectedValue = _cboCodeIndex
+         BuildPlanDropDown(_cboCodeIndex)
          cboPlan.SelectedValue = _cboPlanIndex
          cboTransCode.SelectedValue = _cboTCIndex
          cboRule.SelectedValue = _cboRuleIndex
@@ -743,7 +744,7 @@ Public Class FrmWarrDedEdit
             .SSN = CurrentWarrant.SSN
             .DedSchedule = cboDedSchedule.SelectedValue.ToString
             .VdNo = cboCode.SelectedValue.ToString
-            If Not IsNothing(cboPlan.SelectedValue.ToString) Then
+            If Not IsNothing(cboPlan.SelectedValue) Then
                .Plan = cboPlan.SelectedValue.ToString
             End If
             .TransCode = cboTransCode.SelectedValue.ToString
@@ -807,7 +808,8 @@ Public Class FrmWarrDedEdit
             MsgBox(_CurrRecs.ValidateError, , "Payroll Deductions")
          End If
       Catch ex As Exception
-
+         DisplayStatus("Commit failed.")
+         MsgBox(ex.Message, , "Payroll Deductions")
       End Try
       Me.Enabled = True
    End Sub

@@ -205,6 +205,9 @@ Public Class PayHandWarrantTests
         Dim code, plan, amount As String
         Assert.True(Reissue("REISSUE NEW DEDUCTION", Sub(f)
                                       OnFirstDeduction(f, Sub(d)
+                                                              ' Resorting the lists keeps the deduction shown.
+                                                              d.tsbSortByName.PerformClick()
+                                                              d.tsbSortByCode.PerformClick()
                                                               code = CStr(d.cboCode.SelectedValue)
                                                               plan = CStr(d.cboPlan.SelectedValue)
                                                               amount = d.txtEmployee.Text
