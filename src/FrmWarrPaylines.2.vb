@@ -82,7 +82,7 @@ Partial Public Class FrmWarrPaylines
         SetFormDisplayStatus(Me, "")
     End Sub
 
-    Private Sub FrmWarrPaylines_MouseClick(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub FrmWarrPaylines_MouseClick(sender As Object, e As MouseEventArgs) Handles MyBase.MouseClick
         SetFormDisplayStatus(Me, "")
     End Sub
 
