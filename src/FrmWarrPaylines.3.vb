@@ -31,13 +31,13 @@ Handles TabControl1.Selecting
 
         If Not IgnorePaylineTabChanged Then
 
-            ' Static keeps this flag per form across calls. A nested call pumps messages until the
-            ' earlier call finishes, so two tab loads never interleave.
+            ' Static keeps this flag per form across calls. A nested call returns at once while an
+            ' earlier call is running, so two tab loads never interleave.
             Static MessageLoopBusy As Boolean = False
 
-            While MessageLoopBusy
-                System.Windows.Forms.Application.DoEvents()
-            End While
+            If MessageLoopBusy Then
+                Exit Sub
+            End If
 
             MessageLoopBusy = True
 
@@ -130,6 +130,7 @@ Handles TabControl1.Selecting
                 Me.Close()
             End If
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             _SavedClicked = False
         End Try
