@@ -274,7 +274,7 @@ UseAcct:
                                 Dim strValue As String = grdAccounts.GetCellValue(1, i)
 
                                 If String.IsNullOrEmpty(Trim(strValue)) Then
-                                    grdAccounts.SetCellValue(5, i, String.Empty)
+                                    grdAccounts.SetCellValue(6, i, String.Empty)
                                     Continue For
                                 Else
                                     Decimal.TryParse(strValue, Acct)

@@ -59,13 +59,20 @@ Public Class PayHandWarrantRulesTests
                                                                                    results.Add(p.txtExGross.Text)
                                                                                Next
                                                                                results.Add(p.grdAccounts.GetCellValue(6, 0) & "+" & p.grdAccounts.GetCellValue(6, 1))
+                                                                               ' A percent left blank clears that line's pay and keeps its indicators.
+                                                                               Dim indicators = p.grdAccounts.GetCellValue(5, 1)
+                                                                               p.grdAccounts.SetCellValue(1, 1, "")
+                                                                               p.grdAccounts.CurrentCell = p.grdAccounts(1, 0)
+                                                                               p.grdAccounts.BeginEdit(False)
+                                                                               p.grdAccounts.EndEdit()
+                                                                               results.Add(indicators & "|" & p.grdAccounts.GetCellValue(5, 1) & "|" & p.grdAccounts.GetCellValue(6, 1))
                                                                                AnswerWith = DialogResult.No
                                                                                p.Close()
                                                                            End Sub)
                                               f.TsbPaylines.PerformClick()
                                               f.Close()
                                           End Sub)
-        Assert.Equal({"30.03", "197.60", "1,600.00", "1,200.00+400.00"}, results)
+        Assert.Equal({"30.03", "197.60", "1,600.00", "1,200.00+400.00", "1Y.|1Y.|"}, results)
     End Sub
 
     <Fact>
