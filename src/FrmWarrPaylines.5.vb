@@ -25,6 +25,7 @@ Partial Public Class FrmWarrPaylines
             MsgBox("The district record for district " & district & " and fiscal year " & year & " is not set up (missing GLDSYS district information).", vbCritical, "District Info missing")
             _IsDirty = False
             Me.Close()
+            Return warrantPayLines
         End If
         SetUpAccountClass(internalAcctControl, _CurrGLDSYSDistrict, True)
 
