@@ -327,9 +327,9 @@ Partial Public Class FrmWarrPaylines
             Dim intCurIndex As Integer = _CurrentTabIndex
 
             Try
-                If _HandWarrantManager.USEMDAFlag AndAlso _HandWarrantManager.UpdatePaylines(intCurIndex).PayPaymentRecord.PppPosition <> 0 AndAlso _
-                            (_HandWarrantManager.UpdatePaylines(intCurIndex).PayPaymentRecord.PppPU = "P" Or _
-                             Trim(_HandWarrantManager.UpdatePaylines(intCurIndex).PayPaymentRecord.PppPU) = "") Then
+                If _HandWarrantManager.USEMDAFlag AndAlso theAccounts.PayPaymentRecord.PppPosition <> 0 AndAlso _
+                            (theAccounts.PayPaymentRecord.PppPU = "P" Or _
+                             Trim(theAccounts.PayPaymentRecord.PppPU) = "") Then
                     theReturn = False
                 Else
                     theReturn = True
@@ -380,8 +380,8 @@ Partial Public Class FrmWarrPaylines
         ' If the entry is unclassified, skip validating the objects and account classes
         If _HandWarrantManager.UseMDAFlag = True Then
             Dim UnclassifiedEntry As Boolean = False
-            If _HandWarrantManager.UpdatePaylines(paylineNum).PayPaymentRecord.PppPU = "P" Or Trim(_HandWarrantManager.UpdatePaylines(paylineNum).PayPaymentRecord.PppPU) = "" Then
-                If _HandWarrantManager.UpdatePaylines(paylineNum).PayPaymentRecord.PppPosition <> 0 Then
+            If thePayline.PayPaymentRecord.PppPU = "P" Or Trim(thePayline.PayPaymentRecord.PppPU) = "" Then
+                If thePayline.PayPaymentRecord.PppPosition <> 0 Then
                     UnclassifiedEntry = True
                 End If
             End If
@@ -459,15 +459,15 @@ Partial Public Class FrmWarrPaylines
             End If
         Next accountLine
 
-        ' If every class went to the twin list, the payline passes here without any lookups.
-        If acctClassUpdateInstance = -1 Then Return True
+        ' If no class was collected in either list, the payline passes here without any lookups.
+        If acctClassUpdateInstance = -1 AndAlso acctClassTwinInstance = -1 Then Return True
 
         ' Check for valid accounts
-        Dim clsreq As New HandWarrantManager.AccountClassValidationInfoRequestBuffer(updateDist, updateYear, acctClassesUpdate, _HandWarrantManager.EditFUOBFlag)
         Dim clsVal() As HandWarrantManager.AccountClassValidationInfo = Nothing
 
         Dim opErrInfo As String = Nothing
         If Not acctClassesUpdate Is Nothing Then
+            Dim clsreq As New HandWarrantManager.AccountClassValidationInfoRequestBuffer(updateDist, updateYear, acctClassesUpdate, _HandWarrantManager.EditFUOBFlag)
             clsVal = _HandWarrantManager.GetAccountClassValidationInfo(clsreq, opErrInfo)
             If Not String.IsNullOrEmpty(opErrInfo) Then
                 SetFormDisplayStatus(Me, Trim(opErrInfo))
@@ -646,9 +646,9 @@ Partial Public Class FrmWarrPaylines
 
         For accountLine = 0 To UBound(payline.Accounts)
             ' The three fields are joined with no separators, so each is expected to be one
-            ' character. A blank PpaSui with Ben "Y" puts "Y" in the S position, and it fails the
-            ' S check.
-            Dim sbt As String = payline.Accounts(accountLine).PpaSui & payline.Accounts(accountLine).PpaBen & payline.Accounts(accountLine).PpaTwin
+            ' character. A blank field is held as a space, so the other fields keep their
+            ' positions.
+            Dim sbt As String = (payline.Accounts(accountLine).PpaSui & "").PadRight(1) & (payline.Accounts(accountLine).PpaBen & "").PadRight(1) & (payline.Accounts(accountLine).PpaTwin & "").PadRight(1)
             sbt = GetFixedLengthString(sbt, 3, " "c, True)
             sbtInstance = sbtInstance + 1
             ReDim Preserve sbtCodes(sbtInstance)
