@@ -84,7 +84,7 @@ Partial Public Class FrmWarrPaylines
     ''' <summary>
     ''' An empty string means the retirement codes are acceptable. Any other value is the message
     ''' for the first problem found. If an exception occurs partway through, whatever message was
-    ''' set by then is returned.
+    ''' set by then is returned, or a general message if none was set yet.
     ''' </summary>
     Private Function ValidateACPC(ByVal holdPayline As HandWarrantManager.Payline) As String
         Dim bHaveSD As Boolean = False
@@ -191,7 +191,7 @@ Partial Public Class FrmWarrPaylines
                             ' One SD found in the profile is enough to pass. The other SDs on the
                             ' ret-edit row are not checked.
                             For ircounter As Integer = 0 To UBound(ret.Sd)
-                                If Trim(ret.Sd(ircounter)) <> "" Then
+                                If Trim(ret.Sd(ircounter)) <> "" AndAlso pfroleHaveSD Then
                                     For istataddedCounter As Integer = 0 To UBound(StatDedList)
                                         If Trim(ret.Sd(ircounter)) = Trim(StatDedList(istataddedCounter).StaDedCode) Then
                                             bFound = True
@@ -212,7 +212,7 @@ Partial Public Class FrmWarrPaylines
                         If bHaveSD Then
                             Dim bFound As Boolean = False
                             For ircounter As Integer = 0 To UBound(ret.Sd)
-                                If Trim(ret.Sd(ircounter)) <> "" Then
+                                If Trim(ret.Sd(ircounter)) <> "" AndAlso pfroleHaveSD Then
                                     For istataddedCounter As Integer = 0 To UBound(StatDedList)
                                         If Trim(ret.Sd(ircounter)) = Trim(StatDedList(istataddedCounter).StaDedCode) Then
                                             bFound = True
@@ -232,6 +232,7 @@ Partial Public Class FrmWarrPaylines
                 End If
             End With
         Catch ex As Exception
+            If specificErrText = "" Then specificErrText = "Retirement codes could not be validated."
         End Try
 
         Return specificErrText
