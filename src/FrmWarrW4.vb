@@ -226,7 +226,7 @@ Public Class FrmWarrW4
                 Dim cmbTempTaxCC As TELTANORComboBox = Me.grp1.Controls(cmbName)
                 cmbTempTaxCC.Clear()
                 taxCCMaritalStatusCodes = _TaxCCMaritalStatusTable.GetTaxCCCodes(CInt(i))
-                If taxCCMaritalStatusCodes(0) IsNot Nothing Then
+                If taxCCMaritalStatusCodes IsNot Nothing AndAlso taxCCMaritalStatusCodes.Length > 0 AndAlso taxCCMaritalStatusCodes(0) IsNot Nothing Then
                     For Each taxC As String In taxCCMaritalStatusCodes
                         cmbTempTaxCC.AddItem(taxC, taxC)
                     Next
