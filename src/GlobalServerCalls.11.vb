@@ -1090,7 +1090,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Private _vendorNumber As String
         Private _vendorAddressNumber As String
 
-        Public Shared ReadOnly SIZE As Int32 = 8
+        Public Shared ReadOnly SIZE As Int32 = 10
 
         Public Sub New(ipDist As String, ipVendorNumber As String, ipVendorAddressNumber As String)
             _district = ipDist
