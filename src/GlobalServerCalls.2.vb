@@ -106,10 +106,11 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
+                _GetWarrantPAYPDFListResults = Nothing
+                _GetWarrantPAYPDFListResultErrorMsg = ex.Message
             Finally
-                ' Exceptions are swallowed, but clearing the flag here always releases the
-                ' caller's second wait loop. The results may then be Nothing or only partly
-                ' filled.
+                ' Clearing the flag here always releases the caller's second wait loop, also
+                ' after an exception, which leaves the results Nothing.
                 _IsProcessing = False
             End Try
 
@@ -242,8 +243,8 @@ Partial Public NotInheritable Class GlobalServerCalls
 
                             sRecs(sRecs.Length - 1) = Mid(RecString, 1, iEnd)
                             ' If ToCharArray throws here, sRecs and the results have already
-                            ' grown, so the filling loop never runs and every element of the
-                            ' results stays Nothing.
+                            ' grown, so the filling loop never runs and the outer Catch sets the
+                            ' results to Nothing.
                             bytdata = RecString.ToCharArray(iEnd, iBegin)
                             Try
                                 lstbytdata.Add(bytdata)
@@ -269,6 +270,8 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
+                _GetWarrantPAYPDFResults = Nothing
+                _GetWarrantPAYPDFResultErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try
