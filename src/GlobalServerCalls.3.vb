@@ -15,6 +15,9 @@ Partial Public NotInheritable Class GlobalServerCalls
 #End Region
 
     Public Shared Function GetWarrantPAYPDFProductionRunDocs(ByRef SearchSocket As TELTANORSocketProxy, parms As WarrantPAYPDFProductionRunDocParms) As WarrantPAYPDFProductionRunDoc()
+        If _IsProcessing Or _IsSearching Then
+            Return Nothing
+        End If
         Dim strParms As String = parms.AsString()
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         EntryPoint._SCB.ResetRecords()
@@ -145,6 +148,9 @@ Partial Public NotInheritable Class GlobalServerCalls
     End Sub
 
     Public Shared Function GetWarrantAPYPDFProductionRuns(ByRef SearchSocket As TELTANORSocketProxy, parms As WarrantAPYPDFProductionRunListParms) As WarrantAPYPDFProductionRun()
+        If _IsProcessing Or _IsSearching Then
+            Return Nothing
+        End If
         Dim strParms As String = parms.AsString()
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         EntryPoint._SCB.ResetRecords()
@@ -204,6 +210,9 @@ Partial Public NotInheritable Class GlobalServerCalls
     End Sub
 
     Public Shared Function GetWarrantAPYPDFProductionRunDocs(ByRef SearchSocket As TELTANORSocketProxy, parms As WarrantAPYPDFProductionRunDocParms) As WarrantAPYPDFProductionRunDoc()
+        If _IsProcessing Or _IsSearching Then
+            Return Nothing
+        End If
         Dim strParms As String = parms.AsString()
         EntryPoint._SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         EntryPoint._SCB.ResetRecords()
@@ -335,6 +344,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 System.Windows.Forms.Application.DoEvents()
             Loop
         Catch ex As Exception
+            _IsSearching = False
+            _GetWROUTLResultErrorMsg = ex.Message
+            Return Nothing
         End Try
         ' If no matching reply was parsed, or the server answered with an error, this is the empty
         ' WROUTL created before sending, not Nothing.
@@ -416,10 +428,9 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Select Case status
                     Case STR_03
                         ' An empty reply still counts as success. The message goes to
-                        ' _GetWRSTOPRSResultsErrorMsg, not _GetWROUTLSResultsErrorMsg, and the
-                        ' results stay Nothing.
+                        ' _GetWROUTLSResultsErrorMsg, and the results stay Nothing.
                         If records Is Nothing OrElse records(0) Is Nothing Then
-                            _GetWRSTOPRSResultsErrorMsg = "No records found"
+                            _GetWROUTLSResultsErrorMsg = "No records found"
                         Else
                             ' The record size comes from the reply header. If it is not numeric,
                             ' CInt throws, the Catch swallows it, and the caller gets Nothing.
