@@ -54,9 +54,14 @@ Partial Public NotInheritable Class GlobalServerCalls
                 System.Windows.Forms.Application.DoEvents()
             Loop
         Catch ex As Exception
+            RemoveHandler EntryPoint._SCB.NotifyReceiveComplete, AddressOf ProcessUpdateWROUTL
+            RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
+            _IsSearching = False
+            _IsProcessing = False
+            _UpdateWROUTLResultErrorMsg = ex.Message
         End Try
         ' Exceptions are swallowed, so False can mean a refusal, an exception or a call blocked by
-        ' another pending request. Only a refusal sets the message field.
+        ' another pending request. A refusal or an exception sets the message field.
         Return _UpdateWROUTLResult
     End Function
     Private Shared Sub ProcessUpdateWROUTL(ByVal sender As Object, ByRef MH As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET, ByVal strInfo As String, ByVal ServerReqStatus As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
@@ -141,6 +146,11 @@ Partial Public NotInheritable Class GlobalServerCalls
                 System.Windows.Forms.Application.DoEvents()
             Loop
         Catch ex As Exception
+            RemoveHandler EntryPoint._SCB.NotifyReceiveComplete, AddressOf ProcessGetWRSTOPS
+            RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
+            _IsSearching = False
+            _IsProcessing = False
+            _GetWRSTOPSResultErrorMsg = ex.Message
         End Try
         Return _GetWRSTOPSResult
     End Function
@@ -217,6 +227,11 @@ Partial Public NotInheritable Class GlobalServerCalls
                 System.Windows.Forms.Application.DoEvents()
             Loop
         Catch ex As Exception
+            RemoveHandler EntryPoint._SCB.NotifyReceiveComplete, AddressOf ProcessGetWRSTOPSS
+            RemoveHandler EntryPoint._SCB.NotifyServerTimeout, AddressOf HandleTimeout
+            _IsSearching = False
+            _IsProcessing = False
+            _GetWRSTOPSSResultsErrorMsg = ex.Message
         End Try
         Return _GetWRSTOPSSResults
     End Function
