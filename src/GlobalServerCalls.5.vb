@@ -84,6 +84,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         _SCB.SuppressStatus = True
         '
         AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetVendorRecord
+        RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
         AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
         '
         _IsSearching = True
@@ -271,12 +272,14 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return ""
     End Function
     Public Shared Function GetVendorHoldMessageInfo(ByRef SearchSocket As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy, ByVal Spec As VendorHoldMessageInfoRequestBuffer) As VendorHoldMessageInfo
-        ' Static flag: only the first call sends a request. Every later call returns that first
-        ' result, even Nothing, whatever Spec it is given.
+        ' Static flag and key: a request is sent only when Spec differs from the last request.
+        ' A later call with the same Spec returns the last result, even Nothing.
         Static bProcessed As Boolean = False
-        ' Make this static so that we only allow call per instance of the program.
-        If bProcessed Then Return _GetVendorHoldMessageInfoResult
+        Static strLastKey As String = Nothing
+        ' Make this static so that we only allow one call per Spec in a row.
+        If bProcessed AndAlso Spec.ToString = strLastKey Then Return _GetVendorHoldMessageInfoResult
         bProcessed = True
+        strLastKey = Spec.ToString
         '
         _GetVendorHoldMessageInfoResult = Nothing
         '
@@ -335,6 +338,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         _SCB.SuppressStatus = True
         '
         AddHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetVendorAddtlAddressRecords
+        RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
         AddHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
         '
         _IsSearching = True
@@ -452,7 +456,7 @@ Partial Public NotInheritable Class GlobalServerCalls
                     End Try
                     ' A failed TryParse writes 0 into the cached result, so a malformed record
                     ' yields a 0 percent default.
-                    Double.TryParse(decP, _getDefaultDiscountPercentageResult)
+                    Double.TryParse(decP, System.Globalization.NumberStyles.Float Or System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture, _getDefaultDiscountPercentageResult)
                 Catch ex As Exception
                 End Try
                 _IsProcessing = False
