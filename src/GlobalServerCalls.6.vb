@@ -225,6 +225,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         If MH.strCmd = STR_10 And MH.strOption = STR_06 Then
             'Ok, no real reason to keep listening now
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetAdditionalAcctClassValidationInfo
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
             'Get the data
             Try
