@@ -27,7 +27,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 
 		' _IsSearching must be True before SendCommand, because only the matching reply handler
 		' clears it and ends the first wait loop.
-		_IsProcessing = False : _IsSearching = True : _GetPayScheduleCodeResult = New PayScheduleCode : _GetPayScheduleCodeResultErrorMsg = ""
+		_IsProcessing = False : _IsSearching = True : _GetPayScheduleCodeResult = New PayScheduleCode : _GetPayScheduleCodeResultErrorMsg = "" : _GetPayScheduleCodeResults = Nothing
 		Dim MST As New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerTaskInfo("HRE", "PCTSUB", "GENERAL")
 		Dim SCI As New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(MST, "12", STR_05, "00", "N", FiscalYear)
 		HRSearchSocket.SendCommand(MST, SCI)
@@ -41,8 +41,8 @@ Partial Public NotInheritable Class GlobalServerCalls
 		Do While _IsProcessing
 			Windows.Forms.Application.DoEvents()
 		Loop
-		' The result array is not cleared when the call starts. On an error reply it still holds
-		' the last successful result, so check _GetPayScheduleCodeResultErrorMsg.
+		' The result array is cleared when the call starts. On an error reply or timeout it is
+		' Nothing, so check _GetPayScheduleCodeResultErrorMsg.
 		Return _GetPayScheduleCodeResults
 
 	End Function
@@ -77,6 +77,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 						_GetPayScheduleCodeResultErrorMsg = strInfo
 				End Select
 			Catch ex As Exception
+				_GetPayScheduleCodeResults = Nothing : _GetPayScheduleCodeResultErrorMsg = ex.Message
 			Finally
 				_IsProcessing = False
 			End Try
@@ -345,6 +346,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 			Loop
 
 		Catch ex As Exception
+			_IsSearching = False : _IsProcessing = False : _GetRD_RECORDResultErrorMsg = ex.Message
 		End Try
 
 		Return _GetRD_RECORDResult
@@ -372,6 +374,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 					Case STR_04 : _GetRD_RECORDResultErrorMsg = strInfo
 				End Select
 			Catch ex As Exception
+				_GetRD_RECORDResult = Nothing : _GetRD_RECORDResultErrorMsg = ex.Message
 			Finally : _IsProcessing = False
 			End Try
 		End If
@@ -412,7 +415,7 @@ Partial Public NotInheritable Class GlobalServerCalls
 			Loop
 
 		Catch ex As Exception
-
+			_IsSearching = False : _IsProcessing = False : _UpdateRD_RECORDResultErrorMsg = ex.Message
 		End Try
 
 		Return _UpdateRD_RECORDResult
