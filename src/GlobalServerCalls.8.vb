@@ -100,7 +100,11 @@ Partial Public NotInheritable Class GlobalServerCalls
             Loop
 
         Catch ex As Exception
-
+            RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetM_ACCOUNT
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+            _IsSearching = False
+            _GetM_ACCOUNTResults = Nothing
+            _GetM_ACCOUNTResultsErrorMsg = ex.Message
         End Try
 
         ' Nothing means the call was busy, the server replied with status 04 (text in
@@ -230,7 +234,11 @@ Partial Public NotInheritable Class GlobalServerCalls
                 Application.DoEvents()       ' give the thread control so other threads can process
             Loop
         Catch ex As Exception
-
+            RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessUpdateM_ACCOUNT
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
+            _IsSearching = False
+            _UpdateM_ACCOUNTResult = False
+            _UpdateM_ACCOUNTResultErrorMsg = ex.Message
         End Try
 
         ' Set True only by a status 03 reply in ProcessUpdateM_ACCOUNT.
@@ -333,6 +341,10 @@ Partial Public NotInheritable Class GlobalServerCalls
             ' GLD/WARR77
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetWROUTL
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessUpdateWROUTL
+
+            ' GLD/WARR account search and update
+            RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetM_ACCOUNT
+            RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessUpdateM_ACCOUNT
 
             RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
 
