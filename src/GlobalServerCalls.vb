@@ -116,6 +116,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         ' path and command/option both match ends this wait.
         If Trim(MH.strTask_App) & "." & Trim(MH.strTask_Module) & "." & Trim(MH.strTask_Task) & "." & MH.strCmd & "." & MH.strOption = taskKey AndAlso (MH.strCmd = "18" And MH.strOption = STR_03) Then
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetResolvedAcctClassFromPseudoCode
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
             ' A reply with any status other than "00", or one shorter than 28 characters, leaves
             ' the result as Nothing, and the caller receives Nothing.
             If MH.strStatus = "00" AndAlso Not String.IsNullOrEmpty(strInfo) AndAlso strInfo.Length >= 28 Then
@@ -439,6 +440,7 @@ Partial Public NotInheritable Class GlobalServerCalls
         Dim taskKey As String = "GLD.GLD.GENERAL.36.01"
         If Trim(MH.strTask_App) & "." & Trim(MH.strTask_Module) & "." & Trim(MH.strTask_Task) & "." & MH.strCmd & "." & MH.strOption = taskKey AndAlso (MH.strCmd = "36" And MH.strOption = STR_01) Then
             RemoveHandler _SCB.NotifyReceiveComplete, AddressOf ProcessGetSoftwareDate
+            RemoveHandler _SCB.NotifyServerTimeout, AddressOf HandleTimeout
             _IsProcessing = True
             Dim records() As String = _SCB.Records
             Try
