@@ -1815,7 +1815,7 @@ Public NotInheritable Class UserSecurityManager
         Friend ReadOnly Property OverrideAmtsOK() As Boolean
             Get
                 Dim bCheckType As Boolean = False
-                If Trim(_OverideAmount.ToUpper()) = "Y" Or _
+                If Trim(_OverideAmount).ToUpper() = "Y" Or _
                     Trim(_OverideAmount) = "" Then bCheckType = True
                 Return bCheckType
             End Get
@@ -1827,7 +1827,7 @@ Public NotInheritable Class UserSecurityManager
         Friend ReadOnly Property NoOverrideAmts() As Boolean
             Get
                 Dim bCheckType As Boolean = False
-                If Trim(_OverideAmount.ToUpper()) = "N" Then bCheckType = True
+                If Trim(_OverideAmount).ToUpper() = "N" Then bCheckType = True
                 Return bCheckType
             End Get
         End Property
@@ -1835,7 +1835,7 @@ Public NotInheritable Class UserSecurityManager
         Friend ReadOnly Property OverrideAmtsWarning() As Boolean
             Get
                 Dim bCheckType As Boolean = False
-                If Trim(_OverideAmount.ToUpper()) = "W" Then bCheckType = True
+                If Trim(_OverideAmount).ToUpper() = "W" Then bCheckType = True
                 Return bCheckType
             End Get
         End Property
