@@ -40,6 +40,7 @@ Public Class frmCancelWarrantInfo
     ''' failed show, leaves both unset.
     ''' </summary>
     Public Shared Sub GetCancelWarrantParms(ByRef cwrp As WarrantManager.CancelWarrantParms, ByVal MyTitle As String)
+        If _theForm IsNot Nothing Then _theForm.Dispose()
         _theForm = Nothing
         _theForm = New frmCancelWarrantInfo
         Call _theForm.ClearForm()
