@@ -247,7 +247,7 @@ Public Class frmREC010
                 ' Nothing leaves it empty.
                 .Rows.Clear()
                 'check if error message was returned
-                If Accounts Is Nothing Then
+                If Accounts Is Nothing OrElse Accounts.Length = 0 Then
                     DisplayStatus("no accounts found")
                     Exit Sub
                 End If
@@ -697,7 +697,11 @@ Public Class frmREC010
         If IsNumeric(txt.Text) Then
             ' Reformats on leaving the box only when the text is numeric; anything else is left as
             ' typed for AddAccount to reject.
-            txt.Text = GetFixedLengthString(CInt(txt.Text), 6, "0"c, False)
+            Try
+                txt.Text = GetFixedLengthString(CInt(txt.Text), 6, "0"c, False)
+            Catch ex As OverflowException
+
+            End Try
         End If
     End Sub
 
