@@ -358,7 +358,7 @@ Public Class frmRECUPD
             grpDetails.Width = qcbAccts.Left + qcbAccts.Width + 20
 
         Catch ex As Exception
-
+            MessageBox.Show("Cannot get the accounts: " & ex.Message, "Accounts", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
         Finally
             ClearDirtyFlag()
             _SkipValidation = False
@@ -785,7 +785,7 @@ Public Class frmRECUPD
             End If
 
         Catch ex As Exception
-
+            DisplayStatus("Failed to delete: " & ex.Message)
         End Try
     End Sub
 #End Region
@@ -980,7 +980,7 @@ Public Class frmRECUPD
             End If
 
         Catch ex As Exception
-
+            DisplayStatus("Cannot get the warrant: " & ex.Message)
         Finally
             ' Runs even on failure, so every search ends in Inspect mode. This also clears any
             ' dirty flag raised by the assignments above when searching from Add or Change mode.
@@ -995,11 +995,15 @@ Public Class frmRECUPD
 
 #Region " Local Controls "
     ''' <summary>
-    ''' Handles changes to all three fields; only the warrant number's changes are handled
-    ''' elsewhere.
+    ''' Handles changes to all three fields; the warrant number's changes, and the bank control
+    ''' date's changes in Inspect mode, are also handled elsewhere.
     ''' </summary>
     Private Sub qdpDatePaid_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qdpDatePaid.ValueChanged, qmbAmount.TextChanged, qdpBankControlDate.ValueChanged
         SetDirtyFlag()
+    End Sub
+    Private Sub qdpBankControlDate_KeyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qdpBankControlDate.ValueChanged
+        If Not _FormLoaded Then Exit Sub
+        qtbWarrantNo_TextChanged(sender, e)
     End Sub
     Private Sub DateControlEndEdit(ByVal qdp As TELTANORDateTimePicker2)
         Try

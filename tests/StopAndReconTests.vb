@@ -104,6 +104,7 @@ Public Class StopAndReconTests
     <Fact>
     Public Sub ReconRecordAddThenDuplicateAddIsRefused()
         Dim firstStatus As String = Nothing, secondStatus As String = Nothing
+        Dim changeOffered As New List(Of Boolean)
         StartProgram({"USER=WARRUSER"}, Sub(main)
                                             main.OpenScreen("RECUPD")
                                             Dim f = Opened(Of frmRECUPD)()
@@ -119,6 +120,13 @@ Public Class StopAndReconTests
                                                       End Function
                                             firstStatus = add()
                                             secondStatus = add()
+                                            f.tsbInspect.PerformClick()
+                                            f.qdpBankControlDate.Text = "10/31/2025"
+                                            f.qtbWarrantNo.Text = "100002"
+                                            f.tsbSearch.PerformClick()
+                                            changeOffered.Add(f.tsbChange.Enabled)
+                                            f.qdpBankControlDate.Value = New Date(2025, 11, 30)
+                                            changeOffered.Add(f.tsbChange.Enabled)
                                             f.Close()
                                         End Sub)
         Dim rec = Row("GLDSYS.RD_RECORD", "Rd_WrNo", "00100001")
@@ -126,5 +134,7 @@ Public Class StopAndReconTests
         Assert.Equal("+00000125075", rec("Rd_Amount"))
         Assert.Equal("A record for this control date and warrant already exists", secondStatus)
         Assert.Equal(1, TELTANORSystem.StandIn.Server.Current.Table("GLDSYS.RD_RECORD").Rows.Where(Function(r) r("Rd_WrNo") = "00100001").Count)
+        ' A record found by its control date and warrant is changed only under that key.
+        Assert.Equal({True, False}, changeOffered)
     End Sub
 End Class
