@@ -535,11 +535,12 @@ Public Class frmViewWarrantPAYPdf
         CloseProgress()
 
         Try
-            ' An empty result, or one whose first element is Nothing, means no records. The grid
-            ' stays empty because it was cleared on entry.
+            ' An empty result, or one whose first element is Nothing, means no records, or a
+            ' failure when the server returned an error message. The grid stays empty because it
+            ' was cleared on entry.
             If _Warrantlist Is Nothing OrElse _Warrantlist.Length = 0 OrElse _Warrantlist(0) Is Nothing Then
                 Dim errorMsg As String = Trim(GlobalServerCalls._GetWarrantPAYPDFListResultErrorMsg)
-                DisplayStatus("No records found")
+                If errorMsg <> "" Then DisplayStatus(errorMsg) Else DisplayStatus("No records found")
                 Exit Sub
             End If
         Catch ex As Exception
