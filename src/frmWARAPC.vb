@@ -290,8 +290,8 @@ Partial Public Class frmWARAPC
                 tsmViewWarrantOnlineImage.Click, tsbViewWarrantOnlineImage.Click
 
         ' A click or shortcut that arrives while the wait cursor is up is ignored, so actions do
-        ' not re-enter. Exceptions from actions are swallowed, and the cursor is reset in every
-        ' case.
+        ' not re-enter. Exceptions from actions are shown in a message box, and the cursor is reset
+        ' in every case.
         If Me.Cursor = Cursors.WaitCursor Then
             Exit Sub
         End If
@@ -300,6 +300,7 @@ Partial Public Class frmWARAPC
             HandleMenuItemClick(sender, e)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -943,7 +944,9 @@ Partial Public Class frmWARAPC
             Exit Sub
         End If
 
-        SetUpAccountClass(acctDummy, CurrGLDSYSDISTObject.Value, True)
+        If CurrGLDSYSDISTObject IsNot Nothing Then
+            SetUpAccountClass(acctDummy, CurrGLDSYSDISTObject.Value, True)
+        End If
         ' Set again after SetUpAccountClass so that lookup stays off on the formatter.
         acctDummy.AllowLookUp = False
 
