@@ -314,6 +314,11 @@ Partial Public Class frmWARAPH
                     ' account; it is not turned back on in this method.
                     qacAccount.AllowLookUp = False
                     Dim row = 0
+                    Dim msWasEnabled = msMain.Enabled
+                    Dim tsWasEnabled = tsMain.Enabled
+                    msMain.Enabled = False
+                    tsMain.Enabled = False
+                    Try
                     grdDetails.Rows.Clear()
                     ' Rows are cleared and then added in one count, so row index i holds
                     ' APYAccounts(i).
@@ -347,6 +352,10 @@ Partial Public Class frmWARAPH
                     ' The total is computed only after every row is filled.
                     UpdatePaymentTotal()
                     Application.DoEvents()
+                    Finally
+                        msMain.Enabled = msWasEnabled
+                        tsMain.Enabled = tsWasEnabled
+                    End Try
                 End If
             End If
 		End If
@@ -668,7 +677,8 @@ Partial Public Class frmWARAPH
                 End If
 
             Catch ex As Exception
-                'do nothing
+                MessageBox.Show("Could not refresh warrant #" & WarrantNo & ": " & ex.Message, "Refresh Data", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1,
+                                "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
             End Try
         End If
     End Sub
