@@ -354,6 +354,7 @@ Partial Public Class frmWARAPH
                     msg = "Add Hand Warrant Account failed: " & WarrantManager._AddWarrantAccountsFailedReason
                 End If
             Catch thrownException As Exception
+                msg = "Add Hand Warrant failed: " & thrownException.Message
             End Try
             DisplayStatus(msg)
             MessageBox.Show(msg, "")
@@ -439,6 +440,7 @@ Partial Public Class frmWARAPH
             txtTotalPayment.Editable = False
             txtTotalUseTax.Editable = False
             txtVendorNo.Editable = False
+            txtActionDesc.Editable = False
             txtWarrantNo.Editable = False
 
             grdDetails.Editable = False
