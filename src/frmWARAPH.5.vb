@@ -413,8 +413,8 @@ Partial Public Class frmWARAPH
                 Exit Function
             End If
             Dim cr As GlobalServerCalls.AdditionalAcctClassValidationInfo = GlobalServerCalls.GetAdditionalAcctClassValidationInfo(EntryPoint._MySocketProxy, _
-                                                                                                 New GlobalServerCalls.AdditionalAcctClassValidationRequestBuffer(QSSClass.UserDiNo, _
-                                                                                                 QSSClass.UserYear, _
+                                                                                                 New GlobalServerCalls.AdditionalAcctClassValidationRequestBuffer(CurrDist, _
+                                                                                                 CurrFY2, _
                                                                                                  "HW", _
                                                                                                  sTmp, _
                                                                                                  GlobalServerCalls.AdditionalAcctClassValidationRequestBuffer.CheckFlagEnum.CheckCoRecord))
