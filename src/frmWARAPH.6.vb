@@ -33,7 +33,7 @@ Partial Public Class frmWARAPH
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Save failed")
         End Try
     End Sub
 
@@ -49,7 +49,7 @@ Partial Public Class frmWARAPH
             ' The form stays open whatever the save result.
             SaveData()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Save failed")
         End Try
     End Sub
 
@@ -107,7 +107,7 @@ Partial Public Class frmWARAPH
                             'problems because the event gets raised again after
                             'doing the addhandler (AddHandler grdDetails.EditingControlShowing)
                             Try
-                                RemoveHandler ctlCombo.SelectionChangeCommitted, AddressOf HandleComboBox_SelectedIndexChanged
+                                RemoveHandler ctlCombo.SelectedIndexChanged, AddressOf HandleComboBox_SelectedIndexChanged
                             Catch ex As Exception
                             End Try
 
