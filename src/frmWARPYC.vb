@@ -251,6 +251,8 @@ Public Class frmWARPYC : Implements IDataForm
             Me.Cursor = Cursors.WaitCursor
             Call HandleMenuItemClick(sender, e)
         Catch ex As Exception
+            Me.DisplayStatus(ex.Message)
+            MessageBox.Show(ex.Message, "Payroll Warrant Cancel", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -645,7 +647,7 @@ Public Class frmWARPYC : Implements IDataForm
                 CurrPAYAccountsRecords.PAYAccounts IsNot Nothing AndAlso
                 CurrPAYAccountsRecords.PAYAccounts.Length >= 1 Then
 
-                SetUpAccountClass(Me.acctDummy, Me.CurrGLDSYSDISTObject.Value, False)
+                If Me.CurrGLDSYSDISTObject IsNot Nothing Then SetUpAccountClass(Me.acctDummy, Me.CurrGLDSYSDISTObject.Value, False)
                 With Me.grdDetails
                     ' A grid with no columns stops the method here, leaving the account lines
                     ' empty.
