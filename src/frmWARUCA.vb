@@ -410,6 +410,10 @@ Public Class frmWARUCA
         Me.txtStatus.Clear()
         Me.txtVendorNo.Clear()
         Me.txtWarrantNo.Clear()
+        Me.txtAddress.Clear()
+        Me.txtFY.Clear()
+        Me.txtActionDate.Clear()
+        Me.txtActionDesc.Clear()
 
         Me.grdDetails.ClearGrid()
         DisplayStatus(Nothing)
@@ -506,7 +510,7 @@ Public Class frmWARUCA
 
             End Try
             If Not CurrAPYAccountsRecords Is Nothing AndAlso Not CurrAPYAccountsRecords.APYAccounts Is Nothing AndAlso CurrAPYAccountsRecords.APYAccounts.Length >= 1 Then
-                SetUpAccountClass(acctDummy, CurrGLDSYSDISTObject.Value, True)
+                If CurrGLDSYSDISTObject IsNot Nothing Then SetUpAccountClass(acctDummy, CurrGLDSYSDISTObject.Value, True)
                 ' This is set again after SetUpAccountClass so lookup stays off whatever that
                 ' setup leaves.
                 Me.acctDummy.AllowLookUp = False
