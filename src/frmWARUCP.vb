@@ -336,7 +336,8 @@ Public Class frmWARUCP
                 Me.Cursor = Cursors.WaitCursor
                 Me.HandleMenuItemClick(sender, e)
             Catch ex As Exception
-                'DO NOTHING (for the moment)
+                'Report the error on the status strip
+                DisplayStatus(ex.Message)
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -638,12 +639,11 @@ Public Class frmWARUCP
             End Try
 
             ' The grid is filled only when at least one account row came back. The account-class
-            ' setup below uses the district object without a Nothing check, so the district lookup
-            ' must have returned one.
+            ' setup below runs only when the district lookup returned an object.
             If CurrPAYAccountsRecords IsNot Nothing AndAlso _
                     CurrPAYAccountsRecords.PAYAccounts IsNot Nothing AndAlso _
                     CurrPAYAccountsRecords.PAYAccounts.Length >= 1 Then
-                Call modGlobal.SetUpAccountClass(acctDummy, CurrGLDSYSDISTObject.Value, False)
+                If CurrGLDSYSDISTObject IsNot Nothing Then Call modGlobal.SetUpAccountClass(acctDummy, CurrGLDSYSDISTObject.Value, False)
                 With grdDetails
                     If .ColumnCount <> 0 Then
                         Dim strTemp As String = ""
