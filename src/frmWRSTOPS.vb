@@ -369,7 +369,9 @@ Public Class frmWRSTOPS
                 FocusDate(Me.qdtStopDate)
             End If
         Catch ex As Exception
-            'do nothing?
+            Me.Cursor = Cursors.Default
+            Me.TeltanorPanel1.Cursor = Cursors.Default
+            Me._Busy = False
         End Try
 
         Return Me._SaveSucceeded
@@ -507,7 +509,11 @@ Public Class frmWRSTOPS
                     Me.CloseForm(Me)
                 End If
             Catch ex As Exception
-                'do nothing - it happens
+                ' Restore the lookup controls a failed lookup may have left disabled.
+                Me.DisplayStatus(ex.Message)
+                Me.qtbWarrant.Enabled = True
+                Me.tsbGetWarrant.Enabled = True
+                Me.tsmGetWarrant.Enabled = True
             End Try
         End If
     End Sub
