@@ -242,7 +242,7 @@ Public Class ucPAYWarrantUncancelSearch
         End If
 
         'date range validation
-        If qdtEndDate.DateOnScreen < qdtStartDate.DateOnScreen Then
+        If Not isZeroDate(qdtEndDate.DateOnScreen) AndAlso qdtEndDate.DateOnScreen < qdtStartDate.DateOnScreen Then
             DisplayStatusInMainForm("'Date from' value should be less/equal to 'Date to'")
 
             qdtStartDate.Focus()
@@ -720,6 +720,7 @@ Public Class ucPAYWarrantUncancelSearch
             End If
 
         Catch ex As Exception
+            DisplayStatusInMainForm(ex.Message)
         End Try
 
         Return ThisWarrant

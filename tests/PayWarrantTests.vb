@@ -157,10 +157,15 @@ Public Class PayWarrantTests
                                             panel.txtEmployeeID.Text = ""
                                             panel.qdtStartDate.Text = "03/01/2026" : panel.qdtEndDate.Text = "02/01/2026"
                                             search()
+                                            panel.txtWarrantFrom.Text = ""
+                                            panel.qdtStartDate.Text = "10/31/2025" : panel.qdtEndDate.ClearDate()
+                                            WhenOpen(Of frmWARUCP)(Sub(f) f.Close())
+                                            search()
                                         End Sub)
         Assert.Equal({"A search in all districts or all years must be limited by warrant number (individual or range)",
                       "To search by Employee ID or SSN, a District must be selected",
-                      "'Date from' value should be less/equal to 'Date to'"}, statuses)
+                      "'Date from' value should be less/equal to 'Date to'",
+                      "1 warrant record found"}, statuses)
     End Sub
 
     <Fact>
