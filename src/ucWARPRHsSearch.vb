@@ -104,8 +104,9 @@ Public Class ucWARPRHSSearch
     ''' </summary>
     Private Sub CmnuCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TsbCancel.Click, CmnuCancel.Click
         Try
-            Dim frm As New FrmWarrCancel(DATA_FORM_MODE.ViewMode, SelectedWarrant, FrmWarrCancel.FormMode.Cancel)
-            frm.ShowDialog(Me)
+            Using frm As New FrmWarrCancel(DATA_FORM_MODE.ViewMode, SelectedWarrant, FrmWarrCancel.FormMode.Cancel)
+                frm.ShowDialog(Me)
+            End Using
         Catch ex As Exception
         Finally
             EnableDisableFields()
@@ -114,8 +115,9 @@ Public Class ucWARPRHSSearch
 
     Private Sub CmnuUncancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TsbUncancel.Click, CmnuUncancel.Click
         Try
-            Dim frm As New FrmWarrCancel(DATA_FORM_MODE.ViewMode, SelectedWarrant, FrmWarrCancel.FormMode.Uncancel)
-            frm.ShowDialog(Me)
+            Using frm As New FrmWarrCancel(DATA_FORM_MODE.ViewMode, SelectedWarrant, FrmWarrCancel.FormMode.Uncancel)
+                frm.ShowDialog(Me)
+            End Using
         Catch ex As Exception
         Finally
             EnableDisableFields()
@@ -124,8 +126,9 @@ Public Class ucWARPRHSSearch
 
     Private Sub CmnuReissue_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TsbReissue.Click, CmnuReissue.Click
         Try
-            Dim frm As New FrmWarrCancel(DATA_FORM_MODE.ViewMode, SelectedWarrant, FrmWarrCancel.FormMode.Reissue)
-            frm.ShowDialog(Me)
+            Using frm As New FrmWarrCancel(DATA_FORM_MODE.ViewMode, SelectedWarrant, FrmWarrCancel.FormMode.Reissue)
+                frm.ShowDialog(Me)
+            End Using
         Catch ex As Exception
         Finally
             EnableDisableFields()
@@ -134,8 +137,9 @@ Public Class ucWARPRHSSearch
 
     Private Sub CmnuReissueIdentical_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TsbReissueIdentical.Click, CmnuReissueIdentical.Click
         Try
-            Dim frm As New FrmWarrCancel(DATA_FORM_MODE.ViewMode, SelectedWarrant, FrmWarrCancel.FormMode.ReissueIdentical)
-            frm.ShowDialog(Me)
+            Using frm As New FrmWarrCancel(DATA_FORM_MODE.ViewMode, SelectedWarrant, FrmWarrCancel.FormMode.ReissueIdentical)
+                frm.ShowDialog(Me)
+            End Using
         Catch ex As Exception
         Finally
             EnableDisableFields()
