@@ -110,9 +110,9 @@ Public Class FrmWarrCancel
     End Sub
 
     ''' <summary>
-    ''' Clears the status message on mouse movement, despite the handler's name.
+    ''' Clears the status message on a mouse click.
     ''' </summary>
-    Private Sub FrmWarrCancel_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub FrmWarrCancel_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
         SetFormDisplayStatus(Me, "")
     End Sub
 
