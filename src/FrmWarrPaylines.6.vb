@@ -554,8 +554,8 @@ Partial Public Class FrmWarrPaylines
 
                         opErrInfo = Nothing
 
-                        ' The pay type is taken from the payline at paylineNum.
-                        If Not ValidateAccountClassObjectRange(updateObj, objRange, Me._HandWarrantManager.UpdatePaylines(paylineNum).PayPaymentRecord.PppPayType, opErrInfo) Then
+                        ' The pay type is taken from the payline being validated.
+                        If Not ValidateAccountClassObjectRange(updateObj, objRange, thePayline.PayPaymentRecord.PppPayType, opErrInfo) Then
                             isInError = True
                             Call errString.AppendLine(Trim(acctClassesUpdate(acctClassCtr)) & " - " & opErrInfo)
                         End If
