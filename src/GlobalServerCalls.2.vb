@@ -351,6 +351,8 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
+                _GetWarrantAPYPDFListResults = Nothing
+                _GetWarrantAPYPDFListResultErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try
@@ -488,6 +490,8 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
+                _GetWarrantAPYPDFResults = Nothing
+                _GetWarrantAPYPDFResultErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try
@@ -572,6 +576,8 @@ Partial Public NotInheritable Class GlobalServerCalls
                 End Select
 
             Catch ex As Exception
+                _GetWarrantPAYPDFProductionRunResults = Nothing
+                _GetWarrantPAYPDFProductionRunResultErrorMsg = ex.Message
             Finally
                 _IsProcessing = False
             End Try

@@ -507,10 +507,10 @@ Public Class frmViewWarrantAPYPdf
 
         Try
             ' The server call signals no data as Nothing, an empty array, or a Nothing first
-            ' element.
+            ' element, and a failure by an error message as well.
             If _Warrantlist Is Nothing OrElse _Warrantlist.Length = 0 OrElse _Warrantlist(0) Is Nothing Then
                 Dim sMsg As String = Trim(_GetWarrantAPYPDFListResultErrorMsg)
-                DisplayStatus("No records found")
+                If sMsg <> "" Then DisplayStatus(sMsg) Else DisplayStatus("No records found")
                 Exit Sub
             End If
         Catch ex As Exception
