@@ -16,6 +16,9 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' Nothing on an error reply, on an unmatched status or on a parse failure.
     ''' </summary>
     Public Shared Function GetWarrantPAYPDFLists(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantPAYPDFListParms) As WarrantPAYPDFList()
+        If _IsProcessing Or _IsSearching Then
+            Return Nothing
+        End If
         Dim S As String = parms.AsString
         ' Stored records are reset before sending, so the handler reads only records that belong
         ' to this request.
@@ -124,6 +127,9 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' of a fixed record size.
     ''' </summary>
     Public Shared Function GetWarrantPAYPDFs(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantPAYPDFParms) As WarrantPAYPDF()
+        If _IsProcessing Or _IsSearching Then
+            Return Nothing
+        End If
         Dim S As String = parms.AsString
 
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -282,6 +288,9 @@ Partial Public NotInheritable Class GlobalServerCalls
 
     'GetWarrantAPYPDFLists
     Public Shared Function GetWarrantAPYPDFLists(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantAPYPDFListParms) As WarrantAPYPDFList()
+        If _IsProcessing Or _IsSearching Then
+            Return Nothing
+        End If
         Dim S As String = parms.AsString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
@@ -367,6 +376,9 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' reply text. Which result set is filled depends only on which handler is attached.
     ''' </summary>
     Public Shared Function GetWarrantAPYPDFs(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantAPYPDFParms) As WarrantAPYPDF()
+        If _IsProcessing Or _IsSearching Then
+            Return Nothing
+        End If
         Dim S As String = parms.AsString
 
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
@@ -506,6 +518,9 @@ Partial Public NotInheritable Class GlobalServerCalls
     ''' Sends option 04 and splits the reply into fixed-size records, like the list calls.
     ''' </summary>
     Public Shared Function GetWarrantPAYPDFProductionRuns(ByRef SearchSocket As TELTANORSocketProxy, ByVal parms As WarrantPAYPDFProductionRunListParms) As WarrantPAYPDFProductionRun()
+        If _IsProcessing Or _IsSearching Then
+            Return Nothing
+        End If
         Dim S As String = parms.AsString
         _SCB.Caching = MySocketCallBack.CACHING_MODE.CACHE_RECORDS
         _SCB.ResetRecords()
