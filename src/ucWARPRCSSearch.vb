@@ -102,8 +102,9 @@ Public Class ucWARPRCSSearch
             ' Reset before the dialog so only a save made in this dialog triggers the refresh
             ' below.
             __SaveWasCompleted = False
-            Dim frm As New FrmWarrCancel(DATA_FORM_MODE.DisplayMode, Me.SelectedWarrant, FrmWarrCancel.FormMode.Cancel)
-            frm.ShowDialog(Me)
+            Using frm As New FrmWarrCancel(DATA_FORM_MODE.DisplayMode, Me.SelectedWarrant, FrmWarrCancel.FormMode.Cancel)
+                frm.ShowDialog(Me)
+            End Using
             If __SaveWasCompleted = True Then
                 Try
                     ' The row index is taken before re-searching because DisplayWarrants rebuilds
@@ -127,8 +128,9 @@ Public Class ucWARPRCSSearch
         Try
             ' Same reset-and-refresh sequence as Cancel, but the dialog opens in Uncancel mode.
             __SaveWasCompleted = False
-            Dim frm As New FrmWarrCancel(DATA_FORM_MODE.DisplayMode, Me.SelectedWarrant, FrmWarrCancel.FormMode.Uncancel)
-            frm.ShowDialog(Me)
+            Using frm As New FrmWarrCancel(DATA_FORM_MODE.DisplayMode, Me.SelectedWarrant, FrmWarrCancel.FormMode.Uncancel)
+                frm.ShowDialog(Me)
+            End Using
             If __SaveWasCompleted = True Then
                 Try
                     Dim idx As Integer = grdSearchResults.GetCurrentRow
@@ -147,8 +149,9 @@ Public Class ucWARPRCSSearch
         Try
             ' Same reset-and-refresh sequence as Cancel, but the dialog opens in Reissue mode.
             __SaveWasCompleted = False
-            Dim frm As New FrmWarrCancel(DATA_FORM_MODE.DisplayMode, Me.SelectedWarrant, FrmWarrCancel.FormMode.Reissue)
-            frm.ShowDialog(Me)
+            Using frm As New FrmWarrCancel(DATA_FORM_MODE.DisplayMode, Me.SelectedWarrant, FrmWarrCancel.FormMode.Reissue)
+                frm.ShowDialog(Me)
+            End Using
 
             If __SaveWasCompleted = True Then
                 Try
