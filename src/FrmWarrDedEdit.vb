@@ -839,10 +839,8 @@ Public Class FrmWarrDedEdit
          _SortCriteria = "Code"
       End If
 
-      'DED/VOL Step 10
       With _CurrRecs
 
-         'DED/VOL Step 11
          _DedSchedDataSet = .DedSchedDataSet
 
          Try
@@ -850,7 +848,6 @@ Public Class FrmWarrDedEdit
          Catch ex As Exception
          End Try
 
-         'DED/VOL Step 12
          With cboDedSchedule
             .DataSource = _DedSchedDataSet
             ' Every list displays the Code column even when it is sorted by Name, and every list
@@ -859,9 +856,7 @@ Public Class FrmWarrDedEdit
             .ValueMember = "Value"
          End With
 
-         'DED/VOL Step 13
          BuildCodeDropDown("")
-         'DED/VOL Step 16
          BuildPlanDropDown("")
 
          _TranCodeDataSet = .TranCodeDataSet

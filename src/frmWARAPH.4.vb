@@ -33,7 +33,7 @@ Partial Public Class frmWARAPH
         Dim liabflagCombo As DataGridViewComboBoxColumn = grdDetails.Columns(LIABFLAG)
         Try
             ' Any exception from Clear is ignored and the list is rebuilt anyway.
-            liabflagCombo.Items.Clear() 'ticket 24887
+            liabflagCombo.Items.Clear()
         Catch ex As Exception
 
         End Try
@@ -56,14 +56,14 @@ Partial Public Class frmWARAPH
         'cell refers to a control embedded in the cell
         Dim t99flagCombo As DataGridViewComboBoxColumn = grdDetails.Columns(TEN99FLAG)
         Try
-            t99flagCombo.Items.Clear() 'ticket 24887
+            t99flagCombo.Items.Clear()
         Catch ex As Exception
 
         End Try
         t99flagCombo.Items.Add(Space(1))
         ' Characters at or below a space are skipped. "Y" and "N" are appended below only if the
         ' vendor string did not supply them, e.g. "7 " gives " ", "7", "N", "Y".
-        For Each c As Char In UcVendorDisplay1.The1099stuff.ToCharArray 'ticket 14383
+        For Each c As Char In UcVendorDisplay1.The1099stuff.ToCharArray
             If c > Chr(32) Then
                 t99flagCombo.Items.Add(c.ToString)
             End If
@@ -88,14 +88,14 @@ Partial Public Class frmWARAPH
         Dim utApDetail As New APDetailRecord
         Dim u() As String = {"N", "Y", "1", "2"}
         Try
-            utCombo.Items.Clear() 'ticket 24887
+            utCombo.Items.Clear()
         Catch ex As Exception
 
         End Try
 
         ' Only "N" is added as is; each other flag goes through ComputeUTax and is listed only
         ' when it yields a rate above zero, shown as flag and rate, e.g. "1 - 0.0725".
-        For i As Integer = 0 To u.Length - 1 'ticket 14383, per interface specs
+        For i As Integer = 0 To u.Length - 1 'per interface specs
             If i > 0 Then
                 ' The detail value is read out, given the flag and assigned back as a whole. The
                 ' same record is reused for every flag.
@@ -250,7 +250,7 @@ Partial Public Class frmWARAPH
                 End If
             End If
 
-            Dim theWarrantNo As String 'ticket 9217
+            Dim theWarrantNo As String
             theWarrantNo = Trim(txtWarrantNo.Text)
             ' The warrant number is normalized to 8 characters with "0" fill before the duplicate
             ' check. An empty entry stays empty so ValidateData reports it as missing.
@@ -360,7 +360,7 @@ Partial Public Class frmWARAPH
             MessageBox.Show(msg, "")
 
             'Deselect saved data from grid - we must call the search function so that the grid gets updated
-            If _AddSucceeded Then 'ticket 33448 - use the Hand warrant Search Parms
+            If _AddSucceeded Then 'use the Hand warrant Search Parms
                 Try
                     Dim hwsp As WarrantManager.HANDWarrantSearchParms
                     ' The search uses this warrant number as both the from and to value, so the
@@ -486,7 +486,7 @@ Partial Public Class frmWARAPH
 
     End Sub
     Public Sub ShowForm(ByVal caller As Object) Implements IDataForm.ShowForm
-        'ticket 22337 - a user cannot open more than one instance of a form that is MDI and set as a single instance in the menu
+        'a user cannot open more than one instance of a form that is MDI and set as a single instance in the menu
         If _FormIsShowing = False Then
             _FormIsShowing = True
             Dim callingForm As Form = TryCast(caller, Form)
@@ -526,7 +526,7 @@ Partial Public Class frmWARAPH
 
                 End Try
 
-                DisplayStatus("A Warrant Number must be entered") 'ticket 38765 
+                DisplayStatus("A Warrant Number must be entered")
                 Return False
             End If
 
@@ -670,7 +670,7 @@ Partial Public Class frmWARAPH
                 ElseIf hr <> 0 Then
                     MsgBox("QSSGLAccountLookup is currently in use - Please close the current QSSGLAccountLookup screen")
                 Else
-                    _SSManager.clearStatusMessage() 'ticket 21072
+                    _SSManager.clearStatusMessage()
                     ' An empty (DBNull) account cell opens the lookup with no starting account.
                     If (.GetCellValue(grdDetails.Columns(ACCTNUM).Index, .GetCurrentRow)) Is DBNull.Value Then
                         GLLookupWrapper.ShowLookUp(Nothing)
@@ -679,7 +679,7 @@ Partial Public Class frmWARAPH
                     End If
 
 
-                    'case 55612 - update the #chart_of_accounts# table
+                    'update the #chart_of_accounts# table
 
                     If Me.BackgroundWorker1.IsBusy <> True Then
                         ' Start the asynchronous operation.
