@@ -1,4 +1,0 @@
-Partial Class FrmWarrPaylines
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmWARAPH
-    Inherits System.Windows.Forms.Form
-
-End Class
