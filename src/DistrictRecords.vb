@@ -77,8 +77,6 @@ Public Class DistrictRecords
                 ' An empty array gives UBound -1 and adds no rows. A Nothing array throws, and the
                 ' empty Catch leaves the table as it was. Rows added before a failure are kept.
                 For i = 0 To UBound(holdRecs)
-                    Dim holdRec = holdRecs.GetValue(i)
-
                     'Add a row to the datatable
                     dr = glDistrictsDataSet.NewRow
 

@@ -364,7 +364,6 @@ Module EntryPoint
             For J As Integer = 0 To CInt(Math.Ceiling(A(I).Length / L)) - 1
                 SplitsTotal = SplitsTotal + 1
                 ReDim Preserve b(SplitsTotal - 1)
-                Dim a2 As String = Mid(A(I), E, L)
                 b(SplitsTotal - 1) = Mid(A(I), E, L)
                 E = E + L
             Next J

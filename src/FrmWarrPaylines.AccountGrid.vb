@@ -457,11 +457,6 @@ UseAcct:
 
             grdAccounts.EndEdit()
 
-            Dim lngRowsThisRecord_STU As Int32 = 0
-
-            Dim rowCount As Int32 = grdAccounts.RowCount
-            Dim rowCountNoTotals As Int32 = rowCount - 1
-
             Try
                 For i As Integer = 0 To UBound(_HandWarrantManager.UpdatePaylines(idx).Accounts)
                     Dim iRow As Int32 = -1
@@ -579,14 +574,6 @@ UseAcct:
 
         Dirty = True
 
-        Try
-            If _HandWarrantManager.UpdatePaylines IsNot Nothing Then
-                Dim paylineCount As Integer = _HandWarrantManager.UpdatePaylines.Length
-                Dim idx As Integer = _CurrentTabIndex
-            End If
-
-        Catch ex As Exception
-        End Try
         EnableDisableFields()
 
     End Sub

@@ -324,7 +324,6 @@ Partial Public Class FrmWarrPaylines
         Try
             Dim theReturn As Boolean = False
             'Does this payline require entering the account information into the PP2
-            Dim intCurIndex As Integer = _CurrentTabIndex
 
             Try
                 If _HandWarrantManager.USEMDAFlag AndAlso theAccounts.PayPaymentRecord.PppPosition <> 0 AndAlso _
