@@ -116,7 +116,7 @@ Public Class FrmWarrCancel
         SetFormDisplayStatus(Me, "")
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmWarrCancel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         SetupIcons()

@@ -86,7 +86,7 @@ Partial Public Class FrmWarrPaylines
         SetFormDisplayStatus(Me, "")
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FrmWarrPaylines_Load(sender As Object, e As EventArgs) Handles Me.Load
         SetupIcons()
         LoadSettings()
         setupFormCaption()

@@ -44,7 +44,7 @@ Public Class FrmWarrW4
             _Mode = Value
             Try
                 ' Inside the constructor _SSManager is still Nothing, so this call throws and the
-                ' Catch ignores it. Form1_Load creates the manager and sets up the strips itself.
+                ' Catch ignores it. FrmWarrW4_Load creates the manager and sets up the strips itself.
                 _SSManager.SetUpStatusStrips(True, True, True, False, True, True, True, True, _
                                              True, TELTANORStatusStripMode.sbSimple, Mode)
 
@@ -103,7 +103,7 @@ Public Class FrmWarrW4
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmWarrW4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' set up icons
         SetupIcons()

@@ -1001,7 +1001,7 @@ Public Class frmRECUPD
     Private Sub qdpDatePaid_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qdpDatePaid.ValueChanged, qmbAmount.TextChanged, qdpBankControlDate.ValueChanged
         SetDirtyFlag()
     End Sub
-    Private Sub qdpBankControlDate_KeyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qdpBankControlDate.ValueChanged
+    Private Sub qdpBankControlDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qdpBankControlDate.ValueChanged
         If Not _FormLoaded Then Exit Sub
         qtbWarrantNo_TextChanged(sender, e)
     End Sub
