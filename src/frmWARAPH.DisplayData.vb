@@ -319,39 +319,39 @@ Partial Public Class frmWARAPH
                     msMain.Enabled = False
                     tsMain.Enabled = False
                     Try
-                    grdDetails.Rows.Clear()
-                    ' Rows are cleared and then added in one count, so row index i holds
-                    ' APYAccounts(i).
-                    grdDetails.AddRow(CurrAPYAccountsRecords.APYAccounts.Length)
-                    Me.RenumberLines()
+                        grdDetails.Rows.Clear()
+                        ' Rows are cleared and then added in one count, so row index i holds
+                        ' APYAccounts(i).
+                        grdDetails.AddRow(CurrAPYAccountsRecords.APYAccounts.Length)
+                        Me.RenumberLines()
 
-                    For Each APYRec In CurrAPYAccountsRecords.APYAccounts
+                        For Each APYRec In CurrAPYAccountsRecords.APYAccounts
 
-                        qacAccount.ClipText = APYRec.Value.Acctclass
+                            qacAccount.ClipText = APYRec.Value.Acctclass
 
-                        grdDetails.SetCellValue(grdDetails.Columns(ACCTNUM).Index, row,
-                                                qacAccount.FormatAcct(APYRec.Value.Acctclass))
+                            grdDetails.SetCellValue(grdDetails.Columns(ACCTNUM).Index, row,
+                                                    qacAccount.FormatAcct(APYRec.Value.Acctclass))
 
-                        Dim amount = FormatNumericString(APYRec.Value.Amount)
-                        grdDetails.SetCellValue(grdDetails.Columns(PAYMENT).Index, row, amount)
+                            Dim amount = FormatNumericString(APYRec.Value.Amount)
+                            grdDetails.SetCellValue(grdDetails.Columns(PAYMENT).Index, row, amount)
 
-                        grdDetails.SetCellValue(grdDetails.Columns(DESCRIPTION).Index, row, APYRec.Value.InvNo)
-                        grdDetails.SetCellValue(grdDetails.Columns(LIABFLAG).Index, row, APYRec.Value.LiabFlag)
-                        grdDetails.SetCellValue(grdDetails.Columns(UTFLAG).Index, row, APYRec.Value.UtFlag)
-                        grdDetails.SetCellValue(grdDetails.Columns(TEN99FLAG).Index, row, APYRec.Value.Aa1099Flag)
-                        grdDetails.EndEdit()
-                        ' DoEvents processes pending messages, so other handlers can run before
-                        ' the loop ends.
+                            grdDetails.SetCellValue(grdDetails.Columns(DESCRIPTION).Index, row, APYRec.Value.InvNo)
+                            grdDetails.SetCellValue(grdDetails.Columns(LIABFLAG).Index, row, APYRec.Value.LiabFlag)
+                            grdDetails.SetCellValue(grdDetails.Columns(UTFLAG).Index, row, APYRec.Value.UtFlag)
+                            grdDetails.SetCellValue(grdDetails.Columns(TEN99FLAG).Index, row, APYRec.Value.Aa1099Flag)
+                            grdDetails.EndEdit()
+                            ' DoEvents processes pending messages, so other handlers can run before
+                            ' the loop ends.
+                            Application.DoEvents()
+                            row += 1
+
+                        Next
+
                         Application.DoEvents()
-                        row += 1
 
-                    Next
-
-                    Application.DoEvents()
-
-                    ' The total is computed only after every row is filled.
-                    UpdatePaymentTotal()
-                    Application.DoEvents()
+                        ' The total is computed only after every row is filled.
+                        UpdatePaymentTotal()
+                        Application.DoEvents()
                     Finally
                         msMain.Enabled = msWasEnabled
                         tsMain.Enabled = tsWasEnabled
