@@ -272,13 +272,11 @@ Partial Public NotInheritable Class GlobalServerCalls
         Return ""
     End Function
     Public Shared Function GetVendorHoldMessageInfo(ByRef SearchSocket As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy, ByVal Spec As VendorHoldMessageInfoRequestBuffer) As VendorHoldMessageInfo
-        ' Static flag and key: a request is sent only when Spec differs from the last request.
-        ' A later call with the same Spec returns the last result, even Nothing.
-        Static bProcessed As Boolean = False
+        ' Static key: a request is sent only when Spec differs from the last request. A later
+        ' call with the same Spec returns the last result, even Nothing.
         Static strLastKey As String = Nothing
         ' Make this static so that we only allow one call per Spec in a row.
-        If bProcessed AndAlso Spec.ToString = strLastKey Then Return _GetVendorHoldMessageInfoResult
-        bProcessed = True
+        If Spec.ToString = strLastKey Then Return _GetVendorHoldMessageInfoResult
         strLastKey = Spec.ToString
         '
         _GetVendorHoldMessageInfoResult = Nothing
