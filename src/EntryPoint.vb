@@ -134,6 +134,8 @@ Module EntryPoint
             If TELTANORCommandLineParser.ParseCmdLineString(Join(cmdArgs)) Then
                 TELTANORGlobal.CmdLineDictionary = TELTANORCommandLineParser.GetCmdLineKeyPairs
             End If
+            ' Arguments that give no PORT, or do not parse, take it from the string resources too.
+            If Not TELTANORGlobal.CmdLineDictionary.ContainsKey("PORT") Then TELTANORGlobal.CmdLineDictionary.Add("PORT", TELTANORGlobal.GetTELTANORStringRes("PORT"))
         Else
             ' With no arguments, PORT and SID come from the string resources. SetupHRSocket and
             ' SetupMFSocket both read PORT.

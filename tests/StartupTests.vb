@@ -14,6 +14,14 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub ArgumentsWithoutAPortStillReachTheMainWindow()
+        Dim shown As Boolean = False
+        TELTANORGlobal.CmdLineDictionary = New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        StartProgram({"WARRUSER"}, Sub(f) shown = f.Visible)
+        Assert.True(shown)
+    End Sub
+
+    <Fact>
     Public Sub UnknownDistrictYearEndsWithMessage()
         Dim shown As Boolean = False
         CurrentDistRecord = Nothing
