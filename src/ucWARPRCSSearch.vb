@@ -494,6 +494,7 @@ Public Class ucWARPRCSSearch
 
         If UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "N" Then
             MessageBox.Show("You cannot use this screen unless you are in Immediate mode for warrants", "Search", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
+            Exit Sub
         End If
 
         '-------------------------------------------

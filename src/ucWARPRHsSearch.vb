@@ -437,10 +437,10 @@ Public Class ucWARPRHSSearch
     Private _KeepMsg As Boolean
     Friend Sub PerformSearch()
 
-        ' The message does not stop the search; execution carries on below.
         If UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "N" Then
             MessageBox.Show("You cannot use this screen unless you are in Immediate mode for warrants", "Search", MessageBoxButtons.OK, _
                 MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1, "OK", "Yes", "No", "Cancel", "Abort", "Retry", "Ignore", 0, Nothing, ContentAlignment.TopLeft)
+            Exit Sub
         End If
 
         ' _KeepMsg is True only while validation runs and is False on every exit.
