@@ -588,7 +588,7 @@ Public Class HandWarrantManager
 
         ''' <summary>
         ''' Adds a blank account linked to this payment by DiSsn, SSN, year and sequence number.
-        ''' Accounts must not be Nothing.
+        ''' A payline without accounts gets its first one.
         ''' </summary>
         Public Sub AddAnAccount()
             Dim acct As New TELTANORSystem.Databases.PERPAY.D_PAY_ACCOUNT("init")
@@ -620,6 +620,7 @@ Public Class HandWarrantManager
             '' now determine what sequence number to give the new account.
 
             Dim intSeq As Integer = 1
+            If IsNothing(Me.Accounts) Then Me.Accounts = New D_PAY_ACCOUNT() {}
             ' The new account number is one above the highest existing one, and at least 1.
             ' Example: existing 1, 2 and 4 give 5. No accounts give 1.
             For Each item In Me.Accounts
@@ -2051,8 +2052,8 @@ Public Class HandWarrantManager
                 End If
 
                 ' Each payline's accounts follow right after its payment record. Positions go in a
-                ' separate pass after all deductions.
-                For Each acct In item.Accounts
+                ' separate pass after all deductions. A payline without accounts sends none.
+                For Each acct In If(item.Accounts, New D_PAY_ACCOUNT() {})
 
                     Dim RecLen = TELTANORSystem.Databases.PERPAY.D_PAY_ACCOUNT.GetSize(_SearchSocket.ServerDataType)
 
@@ -2066,7 +2067,7 @@ Public Class HandWarrantManager
             Next
 
             '' write out PayrollDeductions
-            For Each item In Me.PDRecords
+            For Each item In If(Me.PDRecords, New PAY_DEDUCTIONS() {})
 
                 ' Deductions are sent after every payline's payments and accounts, in array order.
                 Dim RecLen = TELTANORSystem.Databases.PERPAY.PAY_DEDUCTIONS.GetSize(_SearchSocket.ServerDataType)
@@ -2134,7 +2135,7 @@ Public Class HandWarrantManager
                 ' The year is padded to two digits before getFullYear. Example: "5" becomes "05".
                 ' The key matches the 26-character change key.
                 .Append(getFullYear(Me.Year.PadLeft(2, "0"c)))
-                .Append(Me.WarrantNo.PadLeft(8, "0"c))
+                .Append(Me.WarrantNo.Trim.PadLeft(8, "0"c))
                 .Append(Me.SSN.PadLeft(9, "0"c))
                 .Append(Me.SequenceNumber.ToString.PadLeft(2, "0"c))
 
@@ -2375,7 +2376,7 @@ Public Class HandWarrantManager
                 .Append(Me.District.PadLeft(3, "0"c))
                 ' Uses the same 26-character key as BeginHWDetailUpdate, with command 15/06.
                 .Append(getFullYear(Me.Year.PadLeft(2, "0"c)))
-                .Append(Me.WarrantNo.PadLeft(8, "0"c))
+                .Append(Me.WarrantNo.Trim.PadLeft(8, "0"c))
                 .Append(Me.SSN.PadLeft(9, "0"c))
                 .Append(Me.SequenceNumber.ToString.PadLeft(2, "0"c))
 

@@ -3,10 +3,10 @@ Imports TELTANORSystem.StandIn
 ''' each action pressed only when the panel offers it.</summary>
 Public Class PayHandWarrantTests
     ''' <summary>Opens WARPRCS and searches warrant warrantNo of district 05, year 2026.</summary>
-    Friend Shared Function Search(ByVal main As frmMain, ByVal warrantNo As String) As ucWARPRCSSearch
+    Friend Shared Function Search(ByVal main As frmMain, ByVal warrantNo As String, Optional ByVal district As String = "05") As ucWARPRCSSearch
         main.OpenScreen("WARPRCS")
         Dim panel = CType(main.pnlRight.Controls(0), ucWARPRCSSearch)
-        panel.CboWarrDist.SelectedValue = "05"
+        panel.CboWarrDist.SelectedValue = district
         panel.CboWarrFY.SelectedValue = "2026"
         panel.TxtWarrantFrom.Text = warrantNo
         main.mnuSearch.PerformClick()
@@ -43,7 +43,8 @@ Public Class PayHandWarrantTests
         Return StatusText(f)
     End Function
 
-    ''' <summary>Cancels the selected warrant through the cancel form (the Cancel button must be offered).</summary>
+    ''' <summary>Cancels the selected warrant through the cancel form (the Cancel button must be offered); given the
+    ''' Reissue button, it reissues it the same way.</summary>
     Private Shared Function CancelWith(ByVal cancelButton As ToolStripItem, ByVal reason As String) As Boolean
         WhenOpen(Of FrmWarrCancel)(Sub(f)
                                        Save(f, "03/15/2026", reason, "26", "26", "3")
@@ -137,6 +138,40 @@ Public Class PayHandWarrantTests
         Dim detail = Server.Current.Table("PERPAY.HW_DETAIL").Rows.Select(Function(r) r("Type")).ToList
         Assert.Equal({"WR", "PPM", "PPP", "PPA", "PPA", "PD", "PD", "PPO"}, detail)
         Assert.Equal("20260315", Row("GLDSYS.WARRANT", "No", "00300001")("DateStamp"))
+    End Sub
+
+    <Fact>
+    Public Sub ReissueOfAWarrantWithoutDeductionsOrSecondLineAccountsSavesItsDetail()
+        Dim reissued As Boolean
+        StartProgram({"USER=WARRUSER"}, Sub(main)
+                                            Dim panel = Search(main, "400001", "12")
+                                            CancelWith(panel.TsbCancel, "REPLACE DAMAGED")
+                                            reissued = CancelWith(panel.TsbReissue, "REPLACE DAMAGED")
+                                        End Sub)
+        Assert.True(reissued)
+        Assert.Equal({"WR", "PPM", "PPP", "PPA", "PPP"}, Server.Current.Table("PERPAY.HW_DETAIL").Rows.Select(Function(r) r("Type")))
+    End Sub
+
+    <Fact>
+    Public Sub HandWarrantPanelsSearchOnlyInImmediateMode()
+        Dim found As New List(Of Integer)
+        UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "N"
+        Try
+            StartProgram({"USER=WARRUSER"}, Sub(main)
+                                                found.Add(Search(main, "300001").grdSearchResults.RowCount)
+                                                main.OpenScreen("WARPRHS")
+                                                Dim panel = CType(main.pnlRight.Controls(0), ucWARPRHSSearch)
+                                                panel.CboEmpDist.SelectedValue = "05"
+                                                panel.CboEmpFY.SelectedValue = "2026"
+                                                panel.TxtEmployeeID.Text = "123456789"
+                                                main.mnuSearch.PerformClick()
+                                                found.Add(panel.grdSearchResults.RowCount)
+                                            End Sub)
+        Finally
+            UserSecurityManager.USERSEC_PAYCTL.ImmediateFlag = "Y"
+        End Try
+        Assert.Equal({0, 0}, found)
+        Assert.Equal(2, Messages.Where(Function(m) m.StartsWith("You cannot use this screen unless you are in Immediate mode")).Count)
     End Sub
 
     <Fact>
