@@ -37,7 +37,7 @@ Public Class SettingsTests
         StartProgram({"USER=WARRUSER"}, Sub(main)
                                             frmSettings.GradientMode = LinearGradientMode.ForwardDiagonal
                                             WhenOpen(Of frmSettings)(Sub(dlg)
-                                                                         shownChecked = dlg.rdoForwardDiagonal.Checked
+                                                                         shownChecked = dlg.rdoForwardDiagonal.Checked And Not dlg.rdoNone.Checked
                                                                          dlg.rdoHorizontal.Checked = True
                                                                          dlg.btnCancel.PerformClick()
                                                                      End Sub)
